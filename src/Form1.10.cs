@@ -1,15 +1,11 @@
 using System;
 using System.Windows.Forms;
 using ConnectionDesign.BoltedConnection;
-using ConnectionDesign.FEM;
-using ConnectionDesign.Member;
 using ConnectionDesign.WeldedConnection;
 using ConnectionDesign.BoltedConnection.BeamToBeam;
-using ConnectionDesign.BoltedConnection.BeamToColumn;
 
 using ETABSv1;
 
-using Excel = Microsoft.Office.Interop.Excel;
 
 using AutoCAD;
 

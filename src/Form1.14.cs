@@ -5,13 +5,11 @@ using System.Drawing.Imaging;
 using System.IO;
 using System.Linq;
 using System.Windows.Forms;
-using ConnectionDesign.Printer;
 using ConnectionDesign.WeldedConnection;
 using Microsoft.Office.Interop.Word;
 using Word = Microsoft.Office.Interop.Word;
 using ETABSv1;
 using System.Runtime.InteropServices;
-using ConnectionDesign.HSS_Diaphragm;
 namespace ConnectionDesign
 {
     public partial class Form1 : Form

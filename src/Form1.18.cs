@@ -1,7 +1,6 @@
 using System;
 using System.Drawing;
 using System.Windows.Forms;
-using Excel = Microsoft.Office.Interop.Excel;
 using Word=Microsoft.Office.Interop.Word;
 using ETABSv1;
 using AutoCAD;

@@ -5,9 +5,7 @@ using Microsoft.Office.Interop.Word;
 using ConnectionDesign.WeldedConnection;
 using ConnectionDesign.BoltedConnection;
 using Application = Microsoft.Office.Interop.Word.Application;
-using Microsoft.Office.Interop.Excel;
 using Material = ConnectionDesign.WeldedConnection.Material;
-using Excel = Microsoft.Office.Interop.Excel;
 
 namespace ConnectionDesign
 {

@@ -14,9 +14,7 @@ using ConnectionDesign.BoltedConnection.BeamToBeam;
 using ConnectionDesign.BoltedConnection.ColumnToColumn;
 using ConnectionDesign.WeldedConnection;
 using System.Drawing.Text;
-using ConnectionDesign.Format;
 using Microsoft.CSharp.RuntimeBinder;
-using fmodel;
 using System.Runtime.Remoting.Messaging;
 using static System.Windows.Forms.VisualStyles.VisualStyleElement.Window;
 

@@ -3,12 +3,9 @@ using System.Drawing;
 using System.Drawing.Drawing2D;
 using System.Reflection.Emit;
 using System.Windows.Forms;
-using ConnectionDesign.ComLib;
-using ConnectionDesign.ETABS;
 using ConnectionDesign.BoltedConnection;
 using ConnectionDesign.BoltedConnection.BeamToBeam;
 using ConnectionDesign.WeldedConnection;
-using ConnectionDesign.CheckConnectionMaterials;
 using ETABSv1;
 using System.Runtime.CompilerServices;
 

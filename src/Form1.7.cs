@@ -6,11 +6,8 @@ using System.Reflection;
 using System.Windows.Forms;
 using ETABSv1;
 using Microsoft.Office.Interop.Word;
-using ConnectionDesign.Steel;
 using ConnectionDesign.BoltedConnection.BeamToBeam;
 using ConnectionDesign.BoltedConnection;
-using ConnectionDesign.Connection;
-using ConnectionDesign.PaintAndPrint;
 
 namespace ConnectionDesign
 {

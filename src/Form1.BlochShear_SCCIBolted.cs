@@ -9,9 +9,6 @@ namespace ConnectionDesign
 {
     public partial class Form1 : Form
     {
-        private Graphics g1;
-        SCConIBolted SCCIBolted = new SCConIBolted();
-        float Sc;
 
 
         /// <summary>

@@ -1,4 +1,3 @@
-using ConnectionDesign.ConnectionSections;
 using System;
 using System.Drawing;
 using System.Drawing.Drawing2D;

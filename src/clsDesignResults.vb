@@ -892,7 +892,7 @@ Public Class clsDesignResults
     End Property
     Public ReadOnly Property e_beamtoCol As Double
         Get
-            Return brk.ebeamtobeam
+            Return Con.e
         End Get
     End Property
 

@@ -134,7 +134,7 @@ Partial Public Class frmMain
             Connection.Vg = Ln * Vg / 2
 
 
-            Connection.BeamSection1 = (frmSection("IPE400"))
+            Connection.BeamSection1 = (clsSharedParam.frmSection("IPE400"))
             Connection.IsMidleFrame = False
             ' Val returns 0 for an empty or non-numeric txtFy, which makes M zero and V equal to
             ' Vg + W alone.

@@ -93,6 +93,7 @@ Partial Public Class frmMain
     Public V As Double
     Public M As Double
     Public ImageName As String
+    Dim timecounter As Integer
     Public M2 As Double
     ''' <summary>
     ''' Bool is an array declared without bounds. It has to be sized with ReDim or assigned before

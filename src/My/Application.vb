@@ -1,0 +1,20 @@
+Namespace My
+    ''' <summary>
+    ''' The program's start: the main window is frmMain's default instance, which the connection
+    ''' classes and the dialogs reach as frmMain.
+    ''' </summary>
+    Partial Friend Class MyApplication
+
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = False
+            Me.EnableVisualStyles = True
+            Me.SaveMySettingsOnExit = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.ConnectionDesign.frmMain
+        End Sub
+    End Class
+End Namespace
