@@ -688,7 +688,7 @@ namespace ConnectionDesign
             }
             double Fy = 0.0;
             double.TryParse(SBC_IW_Fu_TxtBox.Text, out Fy);
-            Mat.PlateFy = Fy;
+            Mat.PlateFu = Fy;
         }
         private void SBC_IW_WeldFlange_TxtBox_TextChanged(object sender, EventArgs e)
         {

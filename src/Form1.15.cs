@@ -1012,8 +1012,8 @@ namespace ConnectionDesign
             double We1 = 0;
             Double.TryParse(SCC_IB_we2_TxtBox.Text, out We1);
 
-            // This handler stores its parsed value into We1 without recomputing Wa1.
-            SCCIBolted.We1 = We1;
+            // This handler stores its parsed value into We2.
+            SCCIBolted.We2 = We1;
             DrawPanel.Invalidate();
         }
 

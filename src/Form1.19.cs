@@ -653,6 +653,7 @@ public partial class Form1 : System.Windows.Forms.Form
 		this.SCC_IB_Tb_ComboBox.Name = "SCC_IB_Tb_ComboBox";
 		this.SCC_IB_Tb_ComboBox.Size = new System.Drawing.Size(53, 23);
 		this.SCC_IB_Tb_ComboBox.TabIndex = 45;
+		this.SCC_IB_Tb_ComboBox.SelectedIndexChanged += new System.EventHandler(SCC_IB_Tb_ComboBox_SelectedIndexChanged);
 		this.label73.AutoSize = true;
 		this.label73.Location = new System.Drawing.Point(182, 41);
 		this.label73.Name = "label73";
@@ -1366,6 +1367,7 @@ public partial class Form1 : System.Windows.Forms.Form
 		this.SBC_IW_Electrod_ComboBox.Name = "SBC_IW_Electrod_ComboBox";
 		this.SBC_IW_Electrod_ComboBox.Size = new System.Drawing.Size(60, 23);
 		this.SBC_IW_Electrod_ComboBox.TabIndex = 74;
+		this.SBC_IW_Electrod_ComboBox.SelectedIndexChanged += new System.EventHandler(SBC_IW_Electrod_ComboBox_SelectedIndexChanged);
 		this.label68.AutoSize = true;
 		this.label68.Location = new System.Drawing.Point(2, 123);
 		this.label68.Name = "label68";

@@ -408,6 +408,16 @@ namespace ConnectionDesign
             if (SBCIBolted != null)
                 SBCIBolted.Tb = GetBoltTb(SBC_IB_BoltTb_ComboBox.SelectedIndex);
         }
+        private void SBC_IW_Electrod_ComboBox_SelectedIndexChanged(object sender, EventArgs e)
+        {
+            if (SBCIWelded != null)
+                SBCIWelded.Elec = GetElectrod(SBC_IW_Electrod_ComboBox.SelectedIndex);
+        }
+        private void SCC_IB_Tb_ComboBox_SelectedIndexChanged(object sender, EventArgs e)
+        {
+            if (SCCIBolted != null)
+                SCCIBolted.Tb = GetBoltTb(SCC_IB_Tb_ComboBox.SelectedIndex);
+        }
         // Function
         // GetBoltDia
         private BoltDia GetBoltDia(int index)

@@ -9,9 +9,8 @@ public partial class Form1 : Form
 {
     void SBC_IW_Ry_TxtBox_TextChanged(object sender, EventArgs e)
     {
-        string Lw = SBC_IW_Lw_TxtBox.Text;
-        // A default of 1.2 is put back only while the Lw box is still blank, so clearing Ry before
-        // Lw has been filled in restores the default without a message.
+        string Lw = SBC_IW_Ry_TxtBox.Text;
+        // A default of 1.2 is put back while the Ry box is blank.
         if (string.IsNullOrWhiteSpace(Lw))
         {
             string sRy = SBC_IW_Ry_TxtBox.Text;
@@ -33,8 +32,7 @@ public partial class Form1 : Form
         }
         else
         {
-            // Text that fails to parse, including an empty box while Lw has a value, shows the
-            // message and falls back to 1.2.
+            // Text that fails to parse shows the message and falls back to 1.2.
             MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
             SBC_IW_Ry_TxtBox.Text = "1.2";
         }

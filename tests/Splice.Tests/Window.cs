@@ -1,4 +1,5 @@
 using System.Drawing;
+using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using ConnectionDesign;
@@ -37,6 +38,28 @@ static class Window
     {
         Get<Control>(box).Text = text;
         Application.DoEvents();
+    }
+
+    /// <summary>
+    /// Runs an action while a timer closes each message box or dialog it opens, as the user would;
+    /// gives the number closed.
+    /// </summary>
+    public static int Dismissed(System.Action action)
+    {
+        int closed = 0;
+        var closer = new Timer { Interval = 50 };
+        closer.Tick += (s, e) =>
+        {
+            foreach (var dialog in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList())
+            {
+                dialog.Close();
+                closed++;
+            }
+        };
+        closer.Start();
+        action();
+        closer.Stop();
+        return closed;
     }
 
     /// <summary>The preview panel, painted by its own Paint handler into a bitmap.</summary>
