@@ -439,9 +439,9 @@ namespace ConnectionDesign
             WordApp.Visible = true;
             // The COM references are released only after Word has been made visible. Word keeps
             // running with the open document for the user.
-            Marshal.ReleaseComObject(WordDoc);
+            if (Marshal.IsComObject(WordDoc)) Marshal.ReleaseComObject(WordDoc);
             WordDoc = null;
-            Marshal.ReleaseComObject(WordApp);
+            if (Marshal.IsComObject(WordApp)) Marshal.ReleaseComObject(WordApp);
             WordApp = null;
             MessageBox.Show("The document is produced", "Information",
             MessageBoxButtons.OK, MessageBoxIcon.Information);

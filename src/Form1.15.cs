@@ -78,11 +78,11 @@ namespace ConnectionDesign
                             MessageBoxButtons.OK, MessageBoxIcon.Information);
 
                 // Release AutoCAD objects
-                if (AcadApp != null)
+                if (AcadApp != null && Marshal.IsComObject(AcadApp))
                     Marshal.ReleaseComObject(AcadApp);
                 // After release, AcadApp and AcadDoc still hold references to released COM
                 // objects, so they must be reconnected before another drawing call.
-                if (AcadDoc != null)
+                if (AcadDoc != null && Marshal.IsComObject(AcadDoc))
                     Marshal.ReleaseComObject(AcadDoc);
             }
         }

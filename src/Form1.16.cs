@@ -432,8 +432,8 @@ namespace ConnectionDesign
                 MessageBox.Show("The AutoCad drawing is finished", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                 // The COM references are released after drawing, so they must not be used again
                 // without being reacquired.
-                if (AcadApp != null) System.Runtime.InteropServices.Marshal.ReleaseComObject(AcadApp);
-                if (AcadDoc != null) System.Runtime.InteropServices.Marshal.ReleaseComObject(AcadDoc);
+                if (AcadApp != null && System.Runtime.InteropServices.Marshal.IsComObject(AcadApp)) System.Runtime.InteropServices.Marshal.ReleaseComObject(AcadApp);
+                if (AcadDoc != null && System.Runtime.InteropServices.Marshal.IsComObject(AcadDoc)) System.Runtime.InteropServices.Marshal.ReleaseComObject(AcadDoc);
             }
         }
 

@@ -810,9 +810,9 @@ namespace ConnectionDesign
             // Word.
             WordApp.Visible = true;
             // Release Word objects
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(WordDoc);
+            if (System.Runtime.InteropServices.Marshal.IsComObject(WordDoc)) System.Runtime.InteropServices.Marshal.ReleaseComObject(WordDoc);
             WordDoc = null;
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(WordApp);
+            if (System.Runtime.InteropServices.Marshal.IsComObject(WordApp)) System.Runtime.InteropServices.Marshal.ReleaseComObject(WordApp);
             WordApp = null;
             MessageBox.Show("The document is produced", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
         }

@@ -33,6 +33,8 @@ namespace ConnectionDesign
 
             WordDocIndex_SBCIWelded = 1;
             CadDocIndex_SBCIWelded = 1;
+            WordDocIndex_SCCIBolted = 0;
+            CadDocIndex_SCCIBolted = 0;
 
             ScaleUpBtn.Enabled = true;
             ScaleDownBtn.Enabled = true;

@@ -830,9 +830,9 @@ namespace ConnectionDesign
             WordApp.Visible = true;
             // Both COM objects are released and the fields nulled so this form no longer holds the
             // Word process, which stays open for the user.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(WordDoc);
+            if (System.Runtime.InteropServices.Marshal.IsComObject(WordDoc)) System.Runtime.InteropServices.Marshal.ReleaseComObject(WordDoc);
             WordDoc = null;
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(WordApp);
+            if (System.Runtime.InteropServices.Marshal.IsComObject(WordApp)) System.Runtime.InteropServices.Marshal.ReleaseComObject(WordApp);
             WordApp = null;
             MessageBox.Show("The document is produced", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
 

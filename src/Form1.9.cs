@@ -156,8 +156,8 @@ namespace ConnectionDesign
                 // The COM references are released after the message box, so they must not be used
                 // again on this form until they are reassigned.
                 MessageBox.Show("The AutoCad drawing is finished", "Information", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
-                if (this.AcadApp != null) Marshal.ReleaseComObject(this.AcadApp);
-                if (this.AcadDoc != null) Marshal.ReleaseComObject(this.AcadDoc);
+                if (this.AcadApp != null && Marshal.IsComObject(this.AcadApp)) Marshal.ReleaseComObject(this.AcadApp);
+                if (this.AcadDoc != null && Marshal.IsComObject(this.AcadDoc)) Marshal.ReleaseComObject(this.AcadDoc);
             }
         }
         /// <summary>

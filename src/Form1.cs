@@ -418,11 +418,11 @@ namespace ConnectionDesign
                 // Step 1: Connect to running AutoCAD instance
                 for (int i = 0; i < ProgID.Count(); i++)
                 {
-                    // Marshal.GetActiveObject throws a COMException when no object is registered
-                    // under the ProgID, so a missing AutoCAD normally ends up in the COM catch
-                    // below rather than in the null check.
-                    AcadApp = (AutoCAD.AcadApplication)Marshal.GetActiveObject(progID);
-                    if (AcadApp == null)
+                    // CreateObject throws when no object is registered under the ProgID, so a
+                    // missing AutoCAD normally ends up in a catch below rather than in the null
+                    // check.
+                    AcadApp = (AutoCAD.AcadApplication)Microsoft.VisualBasic.Interaction.CreateObject(progID);
+                    if (AcadApp != null)
                     {
                         break;
                     }
@@ -598,6 +598,7 @@ namespace ConnectionDesign
             CadDocIndex_SBCIBolted = 1;
             WordDocIndex_SBCIWelded = 0;
             CadDocIndex_SBCIWelded = 0;
+            WordDocIndex_SCCIBolted = 0;
             CadDocIndex_SCCIBolted = 0;
             ScaleUpBtn.Enabled = true;
             ScaleDownBtn.Enabled = true;
