@@ -326,7 +326,7 @@ Public Class clsDesignResults
     End Property
     Public ReadOnly Property W_betaB As Double
         Get
-            Return Con.WConnector.BetaTop
+            Return Con.WConnector.BetaBot
         End Get
     End Property
 

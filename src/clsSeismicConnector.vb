@@ -345,7 +345,7 @@ Public Class clsSeismicConnector
                 MyTemp_Bstot = (Bcol - MyTemp_s) / 2
             End If
 
-            If Me.ContinutyPlate.t < Math.Max(MyTemp_D, MyTemp_D) / 15 Then Me.err_st(5) = True
+            If Me.ContinutyPlate.t < Math.Max(MyTemp_D, MyTemp_Bstot) / 15 Then Me.err_st(5) = True
 
             Me.Bstots = Math.Max(MyTemp_D, MyTemp_Bstot) / Me.ContinutyPlate.t
         Else

@@ -32,7 +32,7 @@ Public Class clsSharedParam
     ''' The angle lookups search only indices 0 to LNumber - 1. The array length does not limit the
     ''' search, so any change to the angle list has to be matched here.
     ''' </summary>
-    Public Shared LNumber As Integer = 55
+    Public Shared LNumber As Integer = 56
     Public Shared LSections(93) As SSection
 
     ''' <summary>
@@ -120,7 +120,7 @@ Public Class clsSharedParam
         Sections(i).tw = 4.1
         Sections(i).k = 13
         Sections(i).s = 34200
-        Sections(i).W = 5781.81818181818
+        Sections(i).W = 39400
         Sections(i).type = Sectype.I
 
         i = 1
@@ -141,7 +141,7 @@ Public Class clsSharedParam
         Sections(i).tf = 6.9
         Sections(i).tw = 4.7
         Sections(i).k = 14.0
-        Sections(i).s = 7285.7142857143
+        Sections(i).s = 77300
         Sections(i).W = 88300
         Sections(i).type = Sectype.I
 
@@ -576,7 +576,7 @@ Public Class clsSharedParam
         Sections(i).tw = 4.1
         Sections(i).k = 13
         Sections(i).s = 2 * 34200
-        Sections(i).W = 2 * 5781.81818
+        Sections(i).W = 2 * 39400
         Sections(i).type = Sectype.II
 
 
@@ -598,7 +598,7 @@ Public Class clsSharedParam
         Sections(i).tf = 6.9
         Sections(i).tw = 4.7
         Sections(i).k = 14
-        Sections(i).s = 2 * 7285.714285
+        Sections(i).s = 2 * 77300
         Sections(i).W = 2 * 88300
         Sections(i).type = Sectype.II
 

@@ -1,16 +1,16 @@
 Namespace ConnectionDesign
 Public Class frmErrList
 
-    Dim ErrList(64) As String
-    Dim ErrListBool(64) As Boolean
-    Dim DesignMode(64) As String
+    Dim ErrList(65) As String
+    Dim ErrListBool(65) As Boolean
+    Dim DesignMode(65) As String
 
     Private Sub FillDataGrid()
         ' Clearing first keeps Rows(i) aligned with array index i.
         DataGridView1.Rows.Clear()
 
-        ' Always 65 rows, so each array passed to New needs at least 65 elements.
-        For i = 0 To 64
+        ' Always 66 rows, so each array passed to New needs at least 66 elements.
+        For i = 0 To 65
             Me.DataGridView1.Rows.Add()
             If ErrListBool(i) Then
                 Me.DataGridView1.Rows(i).Cells(0).Style.BackColor = Color.DarkRed

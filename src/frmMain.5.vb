@@ -172,7 +172,7 @@ Partial Public Class frmMain
                 ImageName = "12"
             Case Bool(12)
                 PictureBox1.Image = My.Resources._13
-                Connection.ImageName = "13"
+                ImageName = "13"
             Case Bool(13)
                 PictureBox1.Image = My.Resources._14
                 ImageName = "14"
@@ -199,7 +199,7 @@ Partial Public Class frmMain
                 ImageName = "21"
             Case Bool(21)
                 PictureBox1.Image = My.Resources._22
-                Connection.ImageName = "22"
+                ImageName = "22"
             Case Bool(22)
                 ' The "-1" block follows the drawing codes 1, 2, 6 to 13 and 17 to 22, which are
                 ' exactly the drawings whose rows test ChkIsDoubleW. Indices 22 to 37 map onto

@@ -52,6 +52,7 @@ Public Class frmSection
       frmMain.Connection.BeamSection.e = CDbl(txte.Text)
       frmMain.Connection.BeamSection.s = CDbl(txtS.Text)
       frmMain.Connection.BeamSection.W = CDbl(txtW.Text)
+      frmMain.Connection.BeamSection.type = PictureBox1.Image.Tag
     Else
       frmMain.Connection.ColumnSection.Name = ComboBox1.Text
       frmMain.Connection.ColumnSection.H = CDbl(txtH.Text)
@@ -62,8 +63,8 @@ Public Class frmSection
       frmMain.Connection.ColumnSection.e = CDbl(txte.Text)
       frmMain.Connection.ColumnSection.s = CDbl(txtS.Text)
       frmMain.Connection.ColumnSection.W = CDbl(txtW.Text)
+      frmMain.Connection.ColumnSection.type = PictureBox1.Image.Tag
     End If
-    frmMain.Connection.ColumnSection.type = PictureBox1.Image.Tag
   End Sub
 
   Private Sub SetConnection1()
@@ -76,7 +77,7 @@ Public Class frmSection
     frmMain.Connection.BeamSection1.e = CDbl(txte.Text)
     frmMain.Connection.BeamSection1.s = CDbl(txtS.Text)
     frmMain.Connection.BeamSection1.W = CDbl(txtW.Text)
-    frmMain.Connection.ColumnSection.type = PictureBox1.Image.Tag
+    frmMain.Connection.BeamSection1.type = PictureBox1.Image.Tag
   End Sub
 
   Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
