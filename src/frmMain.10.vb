@@ -13,7 +13,7 @@ Partial Public Class frmMain
     ''' if several are set only the lowest index is drawn. If none is set, no drawing routine runs.
     ''' This code sits outside the Try, so a missing or short Bool array throws here.
     ''' </summary>
-    Private Sub ذخیرهنقشهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ذخیرهنقشهToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ذخیرهنقشهToolStripMenuItem.Click
         ' Results are rebuilt from the current Connection on each save, so the export follows the
         ' latest design.
         RES = New clsDesignResults(Me.Connection)
@@ -339,7 +339,7 @@ Partial Public Class frmMain
     ''' The seismic dialog opens only while ASD is the checked method. The redesign below runs
     ''' whenever AffterSetConn is True, whichever button changed.
     ''' </summary>
-    Private Sub rdoasd_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rdoasd_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoASD.CheckedChanged
 
         SetConnectionPicture()
 
@@ -363,7 +363,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub rdoLRFD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rdoLRFD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoLRFD.CheckedChanged
 
         SetConnectionPicture()
 

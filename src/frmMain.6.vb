@@ -334,7 +334,7 @@ Partial Public Class frmMain
             RealTimeDXF1()
         End If
     End Sub
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAssumed.Click
         SetSectionBasedParameters(False)
         SetConnection()
         If AffterSetConn Then
@@ -877,7 +877,7 @@ Partial Public Class frmMain
         RF_ST.ShowDialog()
     End Sub
 
-    Private Sub txtLC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtLC_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLC.TextChanged
         SetConnection()
         If AffterSetConn Then
             Connection.DoDesign()
