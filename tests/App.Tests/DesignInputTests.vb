@@ -1,0 +1,54 @@
+''' <summary>
+''' Inputs of the main window whose handlers were not joined: each change re-runs the design.
+''' </summary>
+Public Class DesignInputTests
+    ''' <summary>The seismic dialog that a switch opens for the default (seismic) design is cancelled.</summary>
+    Private Shared Function CancelSeismic(dialog As Form) As Boolean
+        If Not TypeOf dialog Is frmSeismic Then Return False
+        DirectCast(dialog, frmSeismic).btnCancle.PerformClick()
+        Return True
+    End Function
+
+    <Fact>
+    Public Sub SwitchingToLrfdRerunsTheDesign()
+        Dim f As frmMain = MainWindow.Open()
+        Dim asd As String = f.ToolStripStatusLabel1.Text
+        Try
+            Assert.Empty(Dialogs.Answer(Sub() f.rdoLRFD.PerformClick(), AddressOf CancelSeismic))
+            Assert.Equal(clsParameters.eDesignType.LRFD, f.Connection.DsignType)
+            Assert.Equal("ظرفیت تنش اتصال جان19.1%", f.ToolStripStatusLabel1.Text)
+        Finally
+            Assert.Empty(Dialogs.Answer(Sub() f.rdoASD.PerformClick(), AddressOf CancelSeismic))
+        End Try
+        Assert.Equal(asd, f.ToolStripStatusLabel1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ChangingLcRerunsTheDesign()
+        Dim f As frmMain = MainWindow.Open()
+        Dim start As String = f.ToolStripStatusLabel4.Text
+        Try
+            f.txtLC.Text = "150"
+            Assert.Equal(150, f.Connection.SeismicConnector.ContinutyPlate.L)
+            Assert.NotEqual(start, f.ToolStripStatusLabel4.Text)
+        Finally
+            f.txtLC.Text = "208"
+        End Try
+        Assert.Equal(start, f.ToolStripStatusLabel4.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AssumedButtonRestoresTheDefaults()
+        Dim f As frmMain = MainWindow.Open()
+        Dim start As String = f.ToolStripStatusLabel1.Text
+        f.txte.Text = "20"
+        Try
+            Assert.NotEqual(start, f.ToolStripStatusLabel1.Text)
+            f.btnAssumed.PerformClick()
+            Assert.Equal(12, f.Connection.e)
+            Assert.Equal(start, f.ToolStripStatusLabel1.Text)
+        Finally
+            f.txte.Text = "12"
+        End Try
+    End Sub
+End Class
