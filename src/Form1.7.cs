@@ -348,6 +348,20 @@ namespace ConnectionDesign
             return Para;
         }
 
+        private void CreateHeading(Color color, WdBuiltinStyle style, string font, int size, string text)
+        {
+            Paragraph Para = WordDoc.Paragraphs.Add();
+            object headingStyle = style;
+            Para.Range.set_Style(ref headingStyle);
+            Para.Range.Font.NameBi = font;
+            Para.Range.Font.SizeBi = size;
+            // WdColor packs colours as R + 256*G + 65536*B.
+            Para.Range.Font.Color = (WdColor)(color.R + 0x100 * color.G + 0x10000 * color.B);
+            Para.Range.Text = text;
+            Para.ReadingOrder = Microsoft.Office.Interop.Word.WdReadingOrder.wdReadingOrderRtl;
+            Para.Range.InsertParagraphAfter();
+        }
+
         private void CreateMath(string MathText)
         {
             Microsoft.Office.Interop.Word.Paragraphs paras = WordDoc.Content.Paragraphs;
