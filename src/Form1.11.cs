@@ -174,9 +174,9 @@ namespace ConnectionDesign
             double Wa1 = SBCIBolted.Wa1;
             double Wa2 = SBCIBolted.Wa2;
             //螺栓直径、孔径、垫圈直径、垫圈厚度、螺母外接圆直径、螺母高度
-            double FlangeBoltDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0];
+            double FlangeBoltDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[0];
             double FlangeBoltHoleDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
-            double WashDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2];
+            double WashDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[2];
             double WashThi = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
             double NutDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4];
             double NutHei = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5];

@@ -366,10 +366,10 @@ namespace ConnectionDesign
             CreateParagraph("B Nazanin", 11, p21, "نیروی برشی و لنگر پیچشی در طراحی. ");
 
             String randomFileName1 = Path.Combine(Path.GetTempPath(), "WeldWeb.png");
-            DrawWeldOnWebPlate(Sc, 50, 50, randomFileName);
+            DrawWeldOnWebPlate(Sc, 50, 50, randomFileName1);
 
             Paragraph para1 = WordDoc.Content.Paragraphs.Add();
-            InlineShape isd00 = WordDoc.InlineShapes.AddPicture(randomFileName, false, true, para1.Range);
+            InlineShape isd00 = WordDoc.InlineShapes.AddPicture(randomFileName1, false, true, para1.Range);
             para1.Range.ParagraphFormat.Alignment = Microsoft.Office.Interop.Word.WdParagraphAlignment.wdAlignParagraphCenter;
 
             Paragraph pd = WordDoc.Paragraphs.Add();

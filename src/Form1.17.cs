@@ -415,14 +415,14 @@ namespace ConnectionDesign
             double Agv1 = (SCCIBolted.Fe2 + (SCCIBolted.FBoltN_Along - 1) * SCCIBolted.Fa2) * SCCIBolted.t1;
             double holeDia = 0;
             Double.TryParse(ConnectionDesign.BoltedConnection.Bolt.GetHoleDia(SCCIBolted.FlangeBoltDia),out holeDia);
-            double AnvP1 = Agv1 - (SCCIBolted.FBoltN_Accross - 0.5)* 
+            double AnvP1 = Agv1 - (SCCIBolted.FBoltN_Along - 0.5)* 
                 holeDia * SCCIBolted.t1;
             double AntP1 = (b1- SCCIBolted.Fe1 - holeDia * (SCCIBolted.FBoltN_Accross - 0.5)) * SCCIBolted.t1;
             // The tension-area term uses Ubs = 0.5. R_n1 uses gross shear with Fy, and R_n2 uses
             // net shear with Fu; the smaller of the two governs below.
             double RnP1_1 = R(0.6 * Fy * Agv1 * 0.001 * 0.001 + 0.5 * Fu * AntP1 * 0.001 * 0.001);
             double RnP2_1 = R(0.6 * Fu * AnvP1 * 0.001 * 0.001 + 0.5 * Fu * AntP1 * 0.001 * 0.001);
-            Text = "A_gv=(f_e2+(N-1)f_a2)t_1=" + Agv1 + " mm^2   ,N=" + SCCIBolted.FBoltN_Accross;
+            Text = "A_gv=(f_e2+(N-1)f_a2)t_1=" + Agv1 + " mm^2   ,N=" + SCCIBolted.FBoltN_Along;
             string Text2 = "  ,A_nv=A_gv-(N-0.5)d_b=" + AnvP1 + "  mm^2  ,d_b=" + ConnectionDesign.BoltedConnection.Bolt.GetHoleDia(SCCIBolted.FlangeBoltDia);
             CreateMath(Text + Text2);
             Text = "A_nt=(b_1-f_a1-d_b(N-0.5))t_1=" + AntP1 + " mm^2 N=" + SCCIBolted.FBoltN_Accross;
@@ -475,17 +475,17 @@ namespace ConnectionDesign
             InlineShape imageShape3 = WordDoc.InlineShapes.AddPicture(imagepath, false, true, paragraphP2.Range);
             double Agv2 = (SCCIBolted.Fe2 + (SCCIBolted.FBoltN_Along - 1) * SCCIBolted.Fa2) * SCCIBolted.t_one;
             double AnVFlang = Agv2 - (SCCIBolted.FBoltN_Along - 0.5) * holeDia * SCCIBolted.t_one;
-            // FBoltN_Accross / 2 is half the bolts across the splice, on one side of the web. This
-            // value is used directly as the tension-area term in the two following lines, without
-            // a thickness.
-            double f_e1_Beam = SCCIBolted.Fe1 + (SCCIBolted.FBoltN_Accross / 2 - 1) * SCCIBolted.Fa1 - (SCCIBolted.FBoltN_Accross / 2 - 1 - 0.5) * holeDia;
+            // FBoltN_Accross / 2 is half the bolts across the splice, on one side of the web. The
+            // net tension length times the flange thickness is the tension area of the two
+            // following lines.
+            double f_e1_Beam = (SCCIBolted.Fe1 + (SCCIBolted.FBoltN_Accross / 2 - 1) * SCCIBolted.Fa1 - (SCCIBolted.FBoltN_Accross / 2 - 1 - 0.5) * holeDia) * SCCIBolted.t_one;
             double AntFlang = R(0.6 * Fy * Agv2 * 0.001 * 0.001 + 0.5 * Fu * f_e1_Beam * 0.001 * 0.001);
             double RnfBlock = R(0.6 * Fu * AnVFlang * 0.001 * 0.001 + 0.5 * Fu * f_e1_Beam * 0.001 * 0.001);
             Text =  "A_gv=(f_e2+(N-1)f_a2)t=" + Agv2 + " mm^2   ,N=" + SCCIBolted.FBoltN_Along;
             Text2 = "  ,A_nv=A_gv-(N-0.5)d_b t=" + AnVFlang + "  mm^2  ,d_b="
               + ConnectionDesign.BoltedConnection.Bolt.GetHoleDia(SCCIBolted.FlangeBoltDia);
             CreateMath(Text + Text2);
-            Text = "A_nt=f_e1+(N-1)f_a1-(N-1-0.5)*d_b" + f_e1_Beam + " mm^2  N=" + SCCIBolted.FBoltN_Accross / 2;
+            Text = "A_nt=(f_e1+(N-1)f_a1-(N-1-0.5)*d_b)t=" + f_e1_Beam + " mm^2  N=" + SCCIBolted.FBoltN_Accross / 2;
             CreateMath(Text);
             Text = "R_n1=0.6f_y A_gv+U_bs f_u A_nt=" + (AntFlang) + " T   ,R_n2=0.6f_u A_nv+U_bs f_u A_nt=" + (RnfBlock)
               + " T  ,φ=0.75  ,U_bs=0.5";
@@ -588,21 +588,20 @@ namespace ConnectionDesign
             Text ="Check {  b_1/t_1 ≤1.12√(E/f_y )" + "  ,   "  + "b_2/t_2 ≤1.12√(E/f_y )  }";
             CreateMath(Text);
             Text= SCCIBolted.b1 + "/" + SCCIBolted.t1 + "=" + SCCIBolted.b1 / SCCIBolted.t1;
-            // E = 2.1e7 is taken in the same ×10 units as Fy, so E/Fy is dimensionless. The
-            // printed label says 1.12, but this test uses 1.2.
-            if (SCCIBolted.b1 / SCCIBolted.t1 <= 1.2 * Math.Sqrt(2.1e7 / Fy)) Text2 = "<" + R(1.2 * Math.Sqrt(2.1e7 / Fy)) + "  App";
+            // E = 2.1e7 is taken in the same ×10 units as Fy, so E/Fy is dimensionless.
+            if (SCCIBolted.b1 / SCCIBolted.t1 <= 1.12 * Math.Sqrt(2.1e7 / Fy)) Text2 = "<" + R(1.12 * Math.Sqrt(2.1e7 / Fy)) + "  App";
             else
             {
-                Text2 = ">" + R(1.2 * Math.Sqrt(2.1e7 / Fy)) + "  N.A";
+                Text2 = ">" + R(1.12 * Math.Sqrt(2.1e7 / Fy)) + "  N.A";
                 Report += " کنترل فشردگی ورق ها فیل شد\n";
             }
               
             CreateMath(Text + Text2);
             Text = SCCIBolted.b2 + "/" + SCCIBolted.t2 + "=" + SCCIBolted.b2 / SCCIBolted.t2;
-            if (SCCIBolted.b2 / SCCIBolted.t2 <= 1.2 * Math.Sqrt(2.1e7 / Fy)) Text2 = "<" + R(1.2 * Math.Sqrt(2.1e7 / Fy)) + "  App";
+            if (SCCIBolted.b2 / SCCIBolted.t2 <= 1.12 * Math.Sqrt(2.1e7 / Fy)) Text2 = "<" + R(1.12 * Math.Sqrt(2.1e7 / Fy)) + "  App";
             else
             {
-                Text2 = ">" + R(1.2 * Math.Sqrt(2.1e7 / Fy)) + "  N.A";
+                Text2 = ">" + R(1.12 * Math.Sqrt(2.1e7 / Fy)) + "  N.A";
                 Report += " کنترل فشردگی ورق ها فیل شد\n";
             }
                
@@ -628,8 +627,8 @@ namespace ConnectionDesign
             }
             Text = Exp + extra;
             CreateMath(Text);
-            Exp = "f_a1=" + SCCIBolted.Fa1 + "  ,check if f_a1>2d_b" + "  ,d_b=" + dbWeb;
-            if (SCCIBolted.Fa1 >= 2 * dbWeb) extra = "  APP";
+            Exp = "w_a1=" + SCCIBolted.Wa1 + "  ,check if w_a1>2d_b" + "  ,d_b=" + dbWeb;
+            if (SCCIBolted.Wa1 >= 2 * dbWeb) extra = "  APP";
             else
             {
                 extra = "  N/A";
@@ -637,8 +636,8 @@ namespace ConnectionDesign
             }
             Text = Exp + extra;
             CreateMath(Text);
-            Exp = "f_a2=" + SCCIBolted.Fa2 + "  ,check if f_a2>2d_b" + "  ,d_b=" + dbWeb;
-            if (SCCIBolted.Fa2 >= 2 * dbWeb) extra = "  APP";
+            Exp = "w_a2=" + SCCIBolted.Wa2 + "  ,check if w_a2>2d_b" + "  ,d_b=" + dbWeb;
+            if (SCCIBolted.Wa2 >= 2 * dbWeb) extra = "  APP";
             else
             {
                 extra = "  N/A";
@@ -686,24 +685,23 @@ namespace ConnectionDesign
             Text = "θ=" + R(Theta * 180 / 3.14) + "°" + "  ,τ_1x=τ_1  cos\u2061θ=" + T1X + "  kg/cm^2" + "   ," + 
               "τ_1y=τ_1  sin\u2061θ=" + T1Y + "  kg/cm^2";
             CreateMath(Text);
-            // Vy in T times 1000 gives kg, spread over all nx·ny bolts and added to the torsion
-            // component. Vx is added to τ_1x without this factor.
+            // Vy and Vx in T times 1000 give kg, spread over all nx·ny bolts and added to the
+            // torsion components.
             double Tau1_num = Math.Pow(Vy * 1000 / (nx * ny * Ad) + T1Y, 2);
-            double Tau2_num = Math.Pow(Vx / (nx * ny * Ad) + T1X, 2);
+            double Tau2_num = Math.Pow(Vx * 1000 / (nx * ny * Ad) + T1X, 2);
             double Tau_Tot = R(Math.Sqrt(Tau1_num + Tau2_num));
             Text = "⟹    τ=√((V_y/(nA_d )+τ_1y )^2+(τ_1x+V_x/(nA_d ))^2 )=" + Tau_Tot + "  kg/cm^2" + 
               "  ," + "  A_d=π/4 〖d_b〗^2=" + Ad + " cm^2  ,n=" + nx * ny;
             CreateMath(Text);
             Paragraph p318sx = WordDoc.Paragraphs.Add();
             p318sx = CreateParagraph("B Nazanin", 12, p318sx, "کنترل کفایت ضخامت پیچ ");
-            double RnWeb = R(0.3390 * BoltedConnection.Bolt.GetBoltTb(SCCIBolted.WebBoltDia, BoltedConnection.BoltTb.A325) * 2);
+            double RnWeb = R(0.3390 * BoltedConnection.Bolt.GetBoltTb(SCCIBolted.WebBoltDia, SCCIBolted.Tb) * 2);
             Text = "R_n=μD_u h_f T_b n_s=" + RnWeb + " T  ,μ=0.3 ,D_u=1.13 ,h_f=1 ,T_b="
-            + BoltedConnection.Bolt.GetBoltTb(SCCIBolted.WebBoltDia, BoltedConnection.BoltTb.A325) + " T  ,n_s=2";
+            + BoltedConnection.Bolt.GetBoltTb(SCCIBolted.WebBoltDia, SCCIBolted.Tb) + " T  ,n_s=2";
             CreateMath(Text);
-            // τ in kg/cm² times Ad in cm² gives kg, and times 0.001 gives T. The comparison with
-            // RnWeb·1000 then mixes T with kg.
+            // τ in kg/cm² times Ad in cm² gives kg, and times 0.001 gives T, as RnWeb.
             double checkBolt = R(Tau_Tot * Ad * 0.001);
-            if (checkBolt <= RnWeb * 1000)
+            if (checkBolt <= RnWeb)
                 Text = "Check τA_d=" + checkBolt + " ≤φR_n    App" +
                     "    ,φ=1,استاندارد سوراخ ";
             else
@@ -745,7 +743,7 @@ namespace ConnectionDesign
             Paragraph p320sx = WordDoc.Paragraphs.Add();
             p320sx = CreateParagraph("B Nazanin", 12, p320sx, "کنترل خمش و نیروی محوری سهم جان در ورق ");
             double ZpWeb = 2 * SCCIBolted.h1 * SCCIBolted.h1 * SCCIBolted.s1 / 4;
-            double RnPlWeb = R(Fy * 2 * SCCIBolted.h1 * SCCIBolted.s1 * 0.01 * 0.001);
+            double RnPlWeb = R(Fy * 2 * SCCIBolted.h1 * SCCIBolted.s1 * 0.001 * 0.001);
             double RnZpWeb = R(Fy * ZpWeb * Math.Pow(0.001,3));
             Text = "R_n2=f_y Z_p=" + RnZpWeb + " T.m" + "   ,Z_p=2 (h_w^2 t_w)/4=" + R(ZpWeb * 0.001) + " cm^3" + "  ,φ=0.9";
             CreateMath(Text);
@@ -775,14 +773,14 @@ namespace ConnectionDesign
             paragraphW1.Range.ParagraphFormat.Alignment = Microsoft.Office.Interop.Word.WdParagraphAlignment.wdAlignParagraphRight;
             double AgvW = 2 * SCCIBolted.s1 * (SCCIBolted.We2 + (nx - 1) * SCCIBolted.Wa2); 
             double AntW = 2 * SCCIBolted.s1 * (SCCIBolted.We1 - holediaWeb * 0.5);
-            double AnvW = AgvW - 2 * (nx - 0.5) * SCCIBolted.s1;
+            double AnvW = AgvW - 2 * (nx - 0.5) * holediaWeb * SCCIBolted.s1;
             double RnW_block1 = R(0.6 * Fy * AgvW * 0.001 * 0.001 + 0.5 * Fu * AntW * 0.001 * 0.001);
             double RnW_block2 = R(0.6 * Fu * AnvW * 0.001 * 0.001 + 0.5 * Fu * AntW * 0.001 * 0.001);
             Text = "R_n1=0.6f_y A_gv+U_bs f_u A_nt=" + RnW_block1 + " T" + "   ," + "U_bs=0.5";
             Text2 = "   ,R_n2=0.6f_u A_nv+U_bs f_u A_nt=" + RnW_block2 + " T";
             CreateMath(Text + Text2);
             Text = "A_gv=2(w_e2+(N_x-1)W_a2)t_w=" + AgvW + " mm^2" + "   ,A_nt=2(w_e1-d_b/2)t_w=" + AntW + " mm^2";
-            Text2 = "A_nv=A_gv-2(N_x-0.5)t_w=" + AnvW + " mm^2" + "  N_x=" + nx + 
+            Text2 = "A_nv=A_gv-2(N_x-0.5)d_b t_w=" + AnvW + " mm^2" + "  N_x=" + nx + 
             "   ,A_d=π/4 〖d_b〗^2=" + Ad + "  cm^2";
             CreateMath(Text);
             CreateMath(Text2);

@@ -382,11 +382,9 @@ namespace ConnectionDesign
             int WBoltNx = SBCIBolted.WBoltNx;
             int WBoltNy = SBCIBolted.WBoltNy;
 
-            // Bitmap width holds two plate figures side by side, each one flange plate of Fe1 +
-            // (FBoltN - 1) * Fa1 + Fe1 plus 50 * Sc of margin on both sides. The figures
-            // themselves are drawn with Fe2 and Fa2 along x, so when Fe2/Fa2 exceed Fe1/Fa1 the
-            // right figure can run past the image edge.
-            int x = System.Convert.ToInt32(50 * Sc + Fe1 + (FBoltN - 1) * Fa1 + Fe1 + 50 * Sc) * 2;
+            // Bitmap width holds two plate figures side by side, each one flange plate of Fe2 +
+            // (FBoltN - 1) * Fa2 + Fe2, as drawn along x, plus 50 * Sc of margin on both sides.
+            int x = System.Convert.ToInt32(50 * Sc + Fe2 + (FBoltN - 1) * Fa2 + Fe2 + 50 * Sc) * 2;
             // Height stacks a top margin, plate width b1, a gap, plate width b2 and a bottom
             // margin, each margin 50 * Sc. Example: Sc = 1, b1 = 200, b2 = 150 gives 50 + 200 + 50
             // + 150 + 50 = 500 px.

@@ -44,10 +44,9 @@ namespace ConnectionDesign
             int nRowW = SBCIBolted.WBoltNx;
             int nColW = SBCIBolted.WBoltNy;
 
-            // The bitmap is twice the plate length plus a 50 * Sc margin on each side. Fe1 and Fa1
-            // are used here while the plate is drawn with Fe2 and Fa2, so the width fits the
-            // drawing only when those distances allow it.
-            int NewW = 2 * Convert.ToInt32(50 * Sc + Fe1 + (nColF - 1) * Fa1 + Fe1 + 50 * Sc);
+            // The bitmap is twice the plate length, Fe2 + (nColF - 1) * Fa2 + Fe2 as drawn, plus a
+            // 50 * Sc margin on each side.
+            int NewW = 2 * Convert.ToInt32(50 * Sc + Fe2 + (nColF - 1) * Fa2 + Fe2 + 50 * Sc);
             // y1 is kept as equal top and bottom padding around the flange width b.
             int NewH = Convert.ToInt32(y1 + b + y1);
             Bitmap bitmap1 = new Bitmap(NewW, NewH);

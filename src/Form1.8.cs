@@ -98,9 +98,7 @@ namespace ConnectionDesign
 
             CreateHeading(Color.Blue, Microsoft.Office.Interop.Word.WdBuiltinStyle.wdStyleHeading2,
                "B Zar", 12, "مصالح");
-            // This material line is fixed text and is not built from Mat.PlateFy or Mat.PlateFu,
-            // which the calculations actually use.
-            AppMemoRes ="F_y=2400 kg/cm^2   ,Fu=3700 kg/cm^2    ,(plate and profile)";
+            AppMemoRes ="F_y=" + Mat.PlateFy + " kg/cm^2   ,Fu=" + Mat.PlateFu + " kg/cm^2    ,(plate and profile)";
             CreateMath( AppMemoRes);
 
             CreateHeading(Color.Blue, Microsoft.Office.Interop.Word.WdBuiltinStyle.wdStyleHeading2,
@@ -604,22 +602,21 @@ namespace ConnectionDesign
             x = "Check {  b_f1/t_f1 ≤1.12√(E/f_y )  ,   b_f2/t_f2 ≤1.12√(E/f_y )  }";
             CreateMath(x);
             x = SBCIBolted.b1 + "/" + SBCIBolted.t1 + "=" + SBCIBolted.b1 / SBCIBolted.t1;
-            // The limit uses 1.2 while the printed rule says 1.12, and 21000000 is E in the same
-            // scaled units as Fy.
-            if (SBCIBolted.b1 / SBCIBolted.t1 <= 1.2 * Math.Sqrt(21000000 / Fy))
-                AppMemoRes = "<" + R(1.2 * Math.Sqrt(21000000 / Fy)) + "  App";
+            // 21000000 is E in the same scaled units as Fy.
+            if (SBCIBolted.b1 / SBCIBolted.t1 <= 1.12 * Math.Sqrt(21000000 / Fy))
+                AppMemoRes = "<" + R(1.12 * Math.Sqrt(21000000 / Fy)) + "  App";
             else
             {
-                AppMemoRes = ">" + R(1.2 * Math.Sqrt(21000000 / Fy)) + "  N.A";
+                AppMemoRes = ">" + R(1.12 * Math.Sqrt(21000000 / Fy)) + "  N.A";
                 Report += " کنترل فشردگی ورق ها فیل شد\n";
             }
             CreateMath( x + AppMemoRes);
             x = SBCIBolted.b2 + "/" + SBCIBolted.t2 + "=" + SBCIBolted.b2 / SBCIBolted.t2;
-            if (SBCIBolted.b2 / SBCIBolted.t2 <= 1.2 * Math.Sqrt(21000000 / Fy))
-                AppMemoRes = "<" + R(1.2 * Math.Sqrt(21000000 / Fy)) + "  App";
+            if (SBCIBolted.b2 / SBCIBolted.t2 <= 1.12 * Math.Sqrt(21000000 / Fy))
+                AppMemoRes = "<" + R(1.12 * Math.Sqrt(21000000 / Fy)) + "  App";
             else
             {
-                AppMemoRes = ">" + R(1.2 * Math.Sqrt(21000000 / Fy)) + "  N.A";
+                AppMemoRes = ">" + R(1.12 * Math.Sqrt(21000000 / Fy)) + "  N.A";
                 Report += " کنترل فشردگی ورق ها فیل شد\n";
             }
             CreateMath( x + AppMemoRes);
@@ -631,8 +628,6 @@ namespace ConnectionDesign
             Paragraph ps36 = WordDoc.Paragraphs.Add();
             ps36 = CreateParagraph("B Nazanin", 12, ps36, "کنترل چیدمان سوراخ های ورق جان  ( حداقل و حداکثر فواصل مجاز )  ");
             double Dw = 0;
-            // The web spacing checks use the web bolt diameter but the flange pitches Fa1 and Fa2,
-            // not the web pitches Wa1 and Wa2.
             double.TryParse(Bolt.GetBoltDia(SBCIBolted.WebBoltDia), out Dw);//d_b
             x = "w_e1=" + SBCIBolted.We1 + "  ,check if w_e1>1.5d_b  ,d_b=" + Dw;
             if (SBCIBolted.We1 >= 1.5 * Dw)
@@ -654,8 +649,8 @@ namespace ConnectionDesign
             }
             CreateMath( x + AppMemoRes);
 
-            x = "f_a1=" + SBCIBolted.Fa1 + "  ,check if f_a1>2d_b  ,d_b=" + Dw;
-            if (SBCIBolted.Fa1 >= 2 * Dw)
+            x = "w_a1=" + SBCIBolted.Wa1 + "  ,check if w_a1>2d_b  ,d_b=" + Dw;
+            if (SBCIBolted.Wa1 >= 2 * Dw)
                 AppMemoRes = "  APP";
             else
             {
@@ -664,8 +659,8 @@ namespace ConnectionDesign
             }
             CreateMath( x + AppMemoRes);
 
-            x = "f_a2=" + SBCIBolted.Fa2 + "  ,check if f_a2>2d_b  ,d_b=" + Dw;
-            if (SBCIBolted.Fa2 >= 2 * Dw)
+            x = "w_a2=" + SBCIBolted.Wa2 + "  ,check if w_a2>2d_b  ,d_b=" + Dw;
+            if (SBCIBolted.Wa2 >= 2 * Dw)
                 AppMemoRes = "  APP";
             else
             {
@@ -719,9 +714,8 @@ namespace ConnectionDesign
             CreateMath(x);
             Paragraph ps38 = WordDoc.Paragraphs.Add();
             ps38 = CreateParagraph("B Nazanin", 12, ps38, "کنترل کفایت ضخامت پیچ ");
-            // Web bolts always use the A325 grade here, regardless of SBCIBolted.Tb.
-            Rslip = R(0.3 * 1.13 * Bolt.GetBoltTb(SBCIBolted.WebBoltDia, BoltTb.A325) * 2);
-            x = "R_n=μD_u h_f T_b n_s=" + Rslip + " T  ,μ=0.3 ,D_u=1.13 ,h_f=1 ,T_b=" + Bolt.GetBoltTb(SBCIBolted.WebBoltDia, BoltTb.A325) + " T  ,n_s=2";
+            Rslip = R(0.3 * 1.13 * Bolt.GetBoltTb(SBCIBolted.WebBoltDia, SBCIBolted.Tb) * 2);
+            x = "R_n=μD_u h_f T_b n_s=" + Rslip + " T  ,μ=0.3 ,D_u=1.13 ,h_f=1 ,T_b=" + Bolt.GetBoltTb(SBCIBolted.WebBoltDia, SBCIBolted.Tb) + " T  ,n_s=2";
             CreateMath( x);
             // tau*Ad gives kg per bolt; x0.001 converts it to T for the comparison with Rslip.
             double tauAd = R(tau * Ad * 0.001);
@@ -767,9 +761,7 @@ namespace ConnectionDesign
             // Zx is the plastic modulus 2*h1^2*s1/4 for two plates in mm^3. Rn = Fy*Zx*1e-9 comes
             // out in T.m.
             double Zx = 2 * SBCIBolted.h1 * SBCIBolted.h1 * SBCIBolted.s1 / 4;
-            // Hy uses 0.01*0.001 (mm^2 to cm^2 times a further 0.001), which differs from the 1e-6
-            // factor used for the other areas.
-            double Hy = R(Fy * 2 * SBCIBolted.h1 * SBCIBolted.s1 * 0.01 * 0.001);
+            double Hy = R(Fy * 2 * SBCIBolted.h1 * SBCIBolted.s1 * 0.001 * 0.001);
             double Rn = R(Fy * Zx * Math.Pow(0.001, 3));
             x = "R_n2=f_y Z_p=" + Rn + " T.m   ,Z_p=2 (h_w^2 t_w)/4=" + R(Zx * 0.001) + " cm^3  ,φ=0.9";
             CreateMath( x);
@@ -796,18 +788,17 @@ namespace ConnectionDesign
             Paragraph ps42 = WordDoc.Paragraphs.Add();
             ps42 = CreateParagraph("B Nazanin", 12, ps42, "کنترل برش قالبی در ورق ");
             ps42.Range.ParagraphFormat.Alignment = Microsoft.Office.Interop.Word.WdParagraphAlignment.wdAlignParagraphRight;
-            // Web block shear covers two plates (factor 2*s1). The net shear deduction
-            // 2*(nx-0.5)*s1 has no hole-diameter term.
+            // Web block shear covers two plates (factor 2*s1).
             Agv = 2 * SBCIBolted.s1 * (SBCIBolted.We2 + (nx - 1) * SBCIBolted.Wa2);
             Ant = 2 * SBCIBolted.s1 * (SBCIBolted.We1 - Anv3 * 0.5);
-            Anv2 = Agv - 2 * (nx - 0.5) * SBCIBolted.s1;
+            Anv2 = Agv - 2 * (nx - 0.5) * Anv3 * SBCIBolted.s1;
             Ubs = R(0.6 * Fy * Agv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
             Ubs2 = R(0.6 * Fu * Anv2 * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
             x = "R_n1=0.6f_y A_gv+U_bs f_u A_nt=" + Ubs + " T   ,U_bs=0.5";
             x2 = "   ,R_n2=0.6f_u A_nv+U_bs f_u A_nt=" + Ubs2 + " T";
             CreateMath(x + x2);
             x = "A_gv=2(w_e2+(N_x-1)W_a2)t_w=" + Agv + " mm^2   ,A_nt=2(w_e1-d_b/2)t_w=" + Ant + " mm^2";
-            x2 = "A_nv=A_gv-2(N_x-0.5)t_w=" + Anv2 + " mm^2  N_x=" + nx + "   ,A_d=π/4 〖d_b〗^2=" + Ad + "  cm^2";
+            x2 = "A_nv=A_gv-2(N_x-0.5)d_b t_w=" + Anv2 + " mm^2  N_x=" + nx + "   ,A_d=π/4 〖d_b〗^2=" + Ad + "  cm^2";
             CreateMath( x);
             CreateMath( x2);
             // The demand is the farthest-bolt stress times the bolt area, repeated over the nx

@@ -198,7 +198,7 @@ namespace ConnectionDesign
             N1 = (int)SCCIBolted.WBoltN_Along;
             M = (int)SCCIBolted.WBoltN_Accross;
             //Calculates the Image Width
-            int W1 = 2 * Convert.ToInt32((50f * Sc) + We2 + ((N - 1) * Wa2) + We2 + (50f * Sc));
+            int W1 = 2 * Convert.ToInt32((50f * Sc) + We2 + ((N1 - 1) * Wa2) + We2 + (50f * Sc));
             // The height is y1 + h1 + y1, so a y1 of zero leaves no margin and a negative y1 can
             // make the Bitmap constructor throw.
             int H1 = Convert.ToInt32(y1 + h1 + y1);
@@ -220,7 +220,7 @@ namespace ConnectionDesign
             //DRAWING START
             //*******************************************
             //Setting The Origin Point
-            x1 = (0.5f) * W1 - ((We2 + ((N - 1) * Wa2) + We2) * 0.5f);
+            x1 = (0.5f) * W1 - ((We2 + ((N1 - 1) * Wa2) + We2) * 0.5f);
             PointF point1, point2, point3, point4;
 
             //To Draw Web Plate
