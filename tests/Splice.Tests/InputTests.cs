@@ -28,6 +28,7 @@ public class InputTests
         Window.Type("SCC_IB_we2_TxtBox", "41");
         Assert.Equal(41, column.We2);
         Assert.Equal(we1, column.We1);
+        Window.Type("SCC_IB_we2_TxtBox", "35");
 
         Window.Click("SpliceBConWelded");
         var steel = Window.Get<Material>("Mat");
@@ -35,6 +36,7 @@ public class InputTests
         Window.Type("SBC_IW_Fu_TxtBox", "3900");
         Assert.Equal(3900, steel.PlateFu);
         Assert.Equal(fy, steel.PlateFy);
+        Window.Type("SBC_IW_Fu_TxtBox", "3700");
     }
 
     [Fact]
@@ -46,5 +48,6 @@ public class InputTests
         Assert.Equal(0, messages);
         Assert.Equal("1.2", Window.Get<TextBox>("SBC_IW_Ry_TxtBox").Text);
         Assert.Equal(1.2, Window.Get<Material>("Mat").Ry);
+        Window.Type("SBC_IW_Lw_TxtBox", "350");
     }
 }
