@@ -78,11 +78,11 @@ namespace ConnectionDesign
                             MessageBoxButtons.OK, MessageBoxIcon.Information);
 
                 // Release AutoCAD objects
-                if (AcadApp != null)
+                if (AcadApp != null && Marshal.IsComObject(AcadApp))
                     Marshal.ReleaseComObject(AcadApp);
                 // After release, AcadApp and AcadDoc still hold references to released COM
                 // objects, so they must be reconnected before another drawing call.
-                if (AcadDoc != null)
+                if (AcadDoc != null && Marshal.IsComObject(AcadDoc))
                     Marshal.ReleaseComObject(AcadDoc);
             }
         }
@@ -1012,8 +1012,8 @@ namespace ConnectionDesign
             double We1 = 0;
             Double.TryParse(SCC_IB_we2_TxtBox.Text, out We1);
 
-            // This handler stores its parsed value into We1 without recomputing Wa1.
-            SCCIBolted.We1 = We1;
+            // This handler stores its parsed value into We2.
+            SCCIBolted.We2 = We1;
             DrawPanel.Invalidate();
         }
 
