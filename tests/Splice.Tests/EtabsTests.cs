@@ -29,7 +29,7 @@ public class EtabsTests
     /// <summary>
     /// Clicks "Acquire Forces From Etabs" with ETABS_MODEL set to the given model (null: no ETABS
     /// running), while a timer picks the frame and combination in the dialog, if given, and closes it
-    /// and each message box once, as the user would. Gives the dialog and the message boxes' captions.
+    /// and each message box, as the user would. Gives the dialog and the message boxes' captions.
     /// </summary>
     static (EtabsFormForSCC, List<string>) Acquire(string model, string frame = null, string combo = null)
     {
@@ -38,19 +38,27 @@ public class EtabsTests
         Environment.SetEnvironmentVariable("ETABS_MODEL", model == null ? null : file);
         EtabsFormForSCC dialog = null;
         var messages = new List<string>();
-        var closed = new HashSet<Form>();
+        var closedAt = new Dictionary<Form, int>();
+        int tick = 0;
         var user = new Timer { Interval = 50 };
         user.Tick += (s, e) =>
         {
-            foreach (var form in Application.OpenForms.Cast<Form>().Where(f => f.Modal && closed.Add(f)).ToList())
+            tick++;
+            foreach (var form in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList())
             {
-                if (form is EtabsFormForSCC etabs)
+                if (!closedAt.TryGetValue(form, out int at))
                 {
-                    dialog = etabs;
-                    if (frame != null) ((ListBox)etabs.Controls["FramesListBox"]).SelectedItem = frame;
-                    if (combo != null) ((ListBox)etabs.Controls["CombosListBox"]).SelectedItem = combo;
+                    if (form is EtabsFormForSCC etabs)
+                    {
+                        dialog = etabs;
+                        if (frame != null) ((ListBox)etabs.Controls["FramesListBox"]).SelectedItem = frame;
+                        if (combo != null) ((ListBox)etabs.Controls["CombosListBox"]).SelectedItem = combo;
+                    }
+                    else messages.Add(form.Text);
                 }
-                else messages.Add(form.Text);
+                // A form still open 2 s after its closing is closed again, so no test hangs.
+                else if (tick - at < 40) continue;
+                closedAt[form] = tick;
                 // Closed after the tick, so a message box the closing opens meets the next tick.
                 form.BeginInvoke(new Action(form.Close));
             }
