@@ -16,5 +16,9 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.ConnectionDesign.frmMain
         End Sub
+
+        Private Sub MyApplication_Shutdown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shutdown
+            If Me.SaveMySettingsOnExit Then Global.My.Settings.Save()
+        End Sub
     End Class
 End Namespace
