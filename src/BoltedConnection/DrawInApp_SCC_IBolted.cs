@@ -22,15 +22,18 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawISectionOne(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
+            DrawISection(e.Graphics, x1, y1, (float)SCCIBolted.b_one * Sc, (float)SCCIBolted.t_one * Sc, (float)SCCIBolted.s_one * Sc, (float)SCCIBolted.h_one * Sc);
+        }
+
+        /// <summary>
+        /// Draws an I-section's outline: the top flange b by t with its top-left corner at x1, y1, the
+        /// web s wide centred on it and h tall, and the bottom flange.
+        /// </summary>
+        private static void DrawISection(Graphics g, float x1, float y1, float b, float t, float s, float h)
+        {
             g.SmoothingMode = SmoothingMode.AntiAlias;
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(166, 202, 219), 1);
-
-            float b = (float)SCCIBolted.b_one * Sc;
-            float t = (float)SCCIBolted.t_one * Sc;
-            float s = (float)SCCIBolted.s_one * Sc;
-            float h = (float)SCCIBolted.h_one * Sc;
 
             PointF point1 = new PointF(x1, y1);
             PointF point2 = new PointF(x1 + b, y1);
@@ -148,14 +151,18 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawBoltsOnFlangeISectionOne(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
+            DrawBoltsOnFlange(e.Graphics, Sc, x1, y1, SCCIBolted, (float)SCCIBolted.b_one * Sc, (float)SCCIBolted.t_one * Sc, (float)SCCIBolted.h_one * Sc, 0);
+        }
+
+        /// <summary>
+        /// Draws the flange bolts of a section b wide with flanges t thick and a web h tall, whose
+        /// outer plates stand dif_t off the flange faces.
+        /// </summary>
+        private static void DrawBoltsOnFlange(Graphics g, float Sc, float x1, float y1, SCConIBolted SCCIBolted, float b, float t, float h, float dif_t)
+        {
             g.SmoothingMode = SmoothingMode.AntiAlias;
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(76, 203, 76), 1);
-
-            float b = (float)SCCIBolted.b_one * Sc;
-            float t = (float)SCCIBolted.t_one * Sc;
-            float h = (float)SCCIBolted.h_one * Sc;
 
             float b1 = (float)SCCIBolted.b1 * Sc;
             float t1 = (float)SCCIBolted.t1 * Sc;
@@ -179,7 +186,7 @@ namespace ConnectionDesign.BoltedConnection
             // yIn is the inner plate face the head sits on and yOut the outer plate face; dir
             // points away from the section, up for the top flange and down for the bottom one.
             float[] yIn = { y1 + t + t2, y1 + t + h - t2 };
-            float[] yOut = { y1 - t1, y1 + t + h + t + t1 };
+            float[] yOut = { y1 - dif_t - t1, y1 + t + h + t + dif_t + t1 };
             float[] dir = { -1, 1 };
 
             for (int i = 1; i <= F_n_Accross / 2f; i++)
@@ -243,15 +250,20 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawBoltOnWebISectionOne(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
+            DrawBoltOnWeb(e.Graphics, Sc, x1, y1, SCCIBolted, (float)SCCIBolted.b_one * Sc, (float)SCCIBolted.t_one * Sc, (float)SCCIBolted.h_one * Sc);
+        }
+
+        /// <summary>
+        /// Draws the web bolts of a section b wide with flanges t thick and a web h tall, through web
+        /// plates on both faces of a web s_one thick.
+        /// </summary>
+        private static void DrawBoltOnWeb(Graphics g, float Sc, float x1, float y1, SCConIBolted SCCIBolted, float b, float t, float h)
+        {
             g.SmoothingMode = SmoothingMode.AntiAlias;
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(76, 203, 76), 1);
 
-            float b = (float)SCCIBolted.b_one * Sc;
-            float t = (float)SCCIBolted.t_one * Sc;
             float s = (float)SCCIBolted.s_one * Sc;
-            float h = (float)SCCIBolted.h_one * Sc;
 
             float s1 = (float)SCCIBolted.s1 * Sc;
             float h1 = (float)SCCIBolted.h1 * Sc;
@@ -325,39 +337,7 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawISectionTwo(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
-            g.SmoothingMode = SmoothingMode.AntiAlias;
-            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-            System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(166, 202, 219), 1);
-
-            float b1 = (float)SCCIBolted.b1 * Sc;
-
-            float b = (float)SCCIBolted.b_two * Sc;
-            float t = (float)SCCIBolted.t_two * Sc;
-            float s = (float)SCCIBolted.s_two * Sc;
-            float h = (float)SCCIBolted.h_two * Sc;
-
-            x1 = x1 + Math.Max(b1, (float)SCCIBolted.b_one * Sc) + 200 * Sc;
-
-            PointF point1 = new PointF(x1, y1);
-            PointF point2 = new PointF(x1 + b, y1);
-            PointF point3 = new PointF(x1 + b, y1 + t);
-            PointF point4 = new PointF(x1, y1 + t);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4, point1 });
-
-            point1 = new PointF(x1 + b * 0.5f - s * 0.5f, y1 + t);
-            point2 = new PointF(x1 + b * 0.5f - s * 0.5f, y1 + t + h);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            point1 = new PointF(x1 + b * 0.5f + s * 0.5f, y1 + t);
-            point2 = new PointF(x1 + b * 0.5f + s * 0.5f, y1 + t + h);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            point1 = new PointF(x1, y1 + t + h);
-            point2 = new PointF(x1 + b, y1 + t + h);
-            point3 = new PointF(x1 + b, y1 + t + h + t);
-            point4 = new PointF(x1, y1 + t + h + t);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4, point1 });
+            DrawISection(e.Graphics, x1 + Math.Max((float)SCCIBolted.b1, (float)SCCIBolted.b_one) * Sc + 200 * Sc, y1, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.s_two * Sc, (float)SCCIBolted.h_two * Sc);
         }
 
         /// <summary>
@@ -485,89 +465,7 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawBoltsOnFlangeISectionTwo(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
-            g.SmoothingMode = SmoothingMode.AntiAlias;
-            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-            System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(76, 203, 76), 1);
-
-            float b = (float)SCCIBolted.b_two * Sc;
-            float t = (float)SCCIBolted.t_two * Sc;
-            float h = (float)SCCIBolted.h_two * Sc;
-
-            float b1 = (float)SCCIBolted.b1 * Sc;
-            float t1 = (float)SCCIBolted.t1 * Sc;
-            float t2 = (float)SCCIBolted.t2 * Sc;
-
-            float Fe1 = (float)SCCIBolted.Fe1 * Sc;
-            float Fa1 = (float)SCCIBolted.Fa1 * Sc;
-
-            float FlangeDia = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[0] * Sc;
-            float FlangeHeadTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[1] * Sc;
-            float FlangeWd = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[2] * Sc;
-            float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
-            float FlangeHeadWd = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[4] * Sc;
-            float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
-
-            float F_n_Accross = (float)SCCIBolted.FBoltN_Accross;
-
-            float dif_t = (float)(SCCIBolted.t_one - SCCIBolted.t_two) * Sc;
-
-            x1 = x1 + Math.Max(b1, (float)SCCIBolted.b_one * Sc) + 200 * Sc;
-
-            float[] yIn = { y1 + t + t2, y1 + t + h - t2 };
-            float[] yOut = { y1 - dif_t - t1, y1 + t + h + t + dif_t + t1 };
-            float[] dir = { -1, 1 };
-
-            for (int i = 1; i <= F_n_Accross / 2f; i++)
-            {
-                float xb = x1 + Fe1 - (b1 - b) * 0.5f + (i - 1) * Fa1;
-                float[] xs = { xb, x1 + b - (xb - x1) };
-                foreach (float x in xs)
-                {
-                    for (int k = 0; k < 2; k++)
-                    {
-                        // head
-                        PointF point1 = new PointF(x - FlangeDia * 0.5f, yIn[k]);
-                        PointF point2 = new PointF(x - FlangeDia * 0.5f, yIn[k] - dir[k] * FlangeHeadTk);
-                        PointF point3 = new PointF(x + FlangeDia * 0.5f, yIn[k] - dir[k] * FlangeHeadTk);
-                        PointF point4 = new PointF(x + FlangeDia * 0.5f, yIn[k]);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                        point1 = new PointF(x - FlangeDia * 0.25f, yIn[k]);
-                        point2 = new PointF(x - FlangeDia * 0.25f, yIn[k] - dir[k] * FlangeHeadTk);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-                        point1 = new PointF(x + FlangeDia * 0.25f, yIn[k]);
-                        point2 = new PointF(x + FlangeDia * 0.25f, yIn[k] - dir[k] * FlangeHeadTk);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                        // washer
-                        point1 = new PointF(x - FlangeWd * 0.5f, yOut[k]);
-                        point2 = new PointF(x - FlangeWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        point3 = new PointF(x + FlangeWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        point4 = new PointF(x + FlangeWd * 0.5f, yOut[k]);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
-                        // nut
-                        point1 = new PointF(x - FlangeHeadWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        point2 = new PointF(x - FlangeHeadWd * 0.5f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        point3 = new PointF(x + FlangeHeadWd * 0.5f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        point4 = new PointF(x + FlangeHeadWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                        point1 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * FlangeNutTk);
-                        point2 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-                        point1 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * FlangeNutTk);
-                        point2 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                        // bolt end
-                        point1 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        point2 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength + 3 * Sc));
-                        point3 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength + 3 * Sc));
-                        point4 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                    }
-                }
-            }
+            DrawBoltsOnFlange(e.Graphics, Sc, x1 + Math.Max((float)SCCIBolted.b1, (float)SCCIBolted.b_one) * Sc + 200 * Sc, y1, SCCIBolted, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.h_two * Sc, (float)(SCCIBolted.t_one - SCCIBolted.t_two) * Sc);
         }
 
         /// <summary>
@@ -577,82 +475,7 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawBoltOnWebISectionTwo(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
-            g.SmoothingMode = SmoothingMode.AntiAlias;
-            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-            System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(76, 203, 76), 1);
-
-            float b = (float)SCCIBolted.b_two * Sc;
-            float t = (float)SCCIBolted.t_two * Sc;
-            float h = (float)SCCIBolted.h_two * Sc;
-            float S = (float)SCCIBolted.s_one * Sc;
-
-            float b1 = (float)SCCIBolted.b1 * Sc;
-            float s1 = (float)SCCIBolted.s1 * Sc;
-            float h1 = (float)SCCIBolted.h1 * Sc;
-
-            float We1 = (float)SCCIBolted.We1 * Sc;
-            float Wa1 = (float)SCCIBolted.Wa1 * Sc;
-
-            float WebDia = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[0] * Sc;
-            float WebHeadTk = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[1] * Sc;
-            float WebWd = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[2] * Sc;
-            float WebNutTk = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[3] * Sc;
-            float WebHeadWd = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[4] * Sc;
-            float WebLength = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[5] * Sc;
-
-            float W_n_Accross = (float)SCCIBolted.WBoltN_Accross;
-
-            x1 = x1 + Math.Max(b1, (float)SCCIBolted.b_one * Sc) + 200 * Sc;
-
-            float xl = x1 + b * 0.5f - S * 0.5f - s1;
-            float xr = x1 + b * 0.5f + S * 0.5f + s1;
-            y1 = y1 + t + (h - h1) * 0.5f;
-
-            for (int i = 1; i <= W_n_Accross; i++)
-            {
-                float y = y1 + We1 + (i - 1) * Wa1;
-
-                // head
-                PointF point1 = new PointF(xl, y - WebDia * 0.5f);
-                PointF point2 = new PointF(xl - WebHeadTk, y - WebDia * 0.5f);
-                PointF point3 = new PointF(xl - WebHeadTk, y + WebDia * 0.5f);
-                PointF point4 = new PointF(xl, y + WebDia * 0.5f);
-                g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                point1 = new PointF(xl, y - WebDia * 0.25f);
-                point2 = new PointF(xl - WebHeadTk, y - WebDia * 0.25f);
-                g.DrawLines(pen_8, new PointF[] { point1, point2 });
-                point1 = new PointF(xl, y + WebDia * 0.25f);
-                point2 = new PointF(xl - WebHeadTk, y + WebDia * 0.25f);
-                g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                // washer
-                point1 = new PointF(xr, y - WebWd * 0.5f);
-                point2 = new PointF(xr + WebNutTk, y - WebWd * 0.5f);
-                point3 = new PointF(xr + WebNutTk, y + WebWd * 0.5f);
-                point4 = new PointF(xr, y + WebWd * 0.5f);
-                g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
-                // nut
-                point1 = new PointF(xr + WebNutTk, y - WebHeadWd * 0.5f);
-                point2 = new PointF(xr + WebNutTk + WebLength, y - WebHeadWd * 0.5f);
-                point3 = new PointF(xr + WebNutTk + WebLength, y + WebHeadWd * 0.5f);
-                point4 = new PointF(xr + WebNutTk, y + WebHeadWd * 0.5f);
-                g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                point1 = new PointF(xr + WebNutTk, y - WebHeadWd * 0.25f);
-                point2 = new PointF(xr + WebNutTk + WebLength, y - WebHeadWd * 0.25f);
-                g.DrawLines(pen_8, new PointF[] { point1, point2 });
-                point1 = new PointF(xr + WebNutTk, y + WebHeadWd * 0.25f);
-                point2 = new PointF(xr + WebNutTk + WebLength, y + WebHeadWd * 0.25f);
-                g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                // bolt end
-                point1 = new PointF(xr + WebNutTk + WebLength, y - WebHeadWd * 0.25f);
-                point2 = new PointF(xr + WebNutTk + WebLength + 3 * Sc, y - WebHeadWd * 0.25f);
-                point3 = new PointF(xr + WebNutTk + WebLength + 3 * Sc, y + WebHeadWd * 0.25f);
-                point4 = new PointF(xr + WebNutTk + WebLength, y + WebHeadWd * 0.25f);
-                g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-            }
+            DrawBoltOnWeb(e.Graphics, Sc, x1 + Math.Max((float)SCCIBolted.b1, (float)SCCIBolted.b_one) * Sc + 200 * Sc, y1, SCCIBolted, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.h_two * Sc);
         }
 
         /// <summary>
