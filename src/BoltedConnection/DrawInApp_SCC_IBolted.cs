@@ -64,15 +64,19 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawPlatesOnISectionOne(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
+            DrawPlates(e.Graphics, Sc, x1, y1, SCCIBolted, (float)SCCIBolted.b_one * Sc, (float)SCCIBolted.t_one * Sc, (float)SCCIBolted.s_one * Sc, (float)SCCIBolted.h_one * Sc, 0, 0);
+        }
+
+        /// <summary>
+        /// Draws the splice plates of a section b wide with flanges t thick, a web s thick and h
+        /// tall: the outer plates dif_t off the flange faces, the web plates dif_s_by_two off the
+        /// web faces and the inner plates under the flanges.
+        /// </summary>
+        private static void DrawPlates(Graphics g, float Sc, float x1, float y1, SCConIBolted SCCIBolted, float b, float t, float s, float h, float dif_t, float dif_s_by_two)
+        {
             g.SmoothingMode = SmoothingMode.AntiAlias;
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 170, 42), 1);
-
-            float b = (float)SCCIBolted.b_one * Sc;
-            float t = (float)SCCIBolted.t_one * Sc;
-            float s = (float)SCCIBolted.s_one * Sc;
-            float h = (float)SCCIBolted.h_one * Sc;
 
             float b1 = (float)SCCIBolted.b1 * Sc;
             float t1 = (float)SCCIBolted.t1 * Sc;
@@ -86,35 +90,37 @@ namespace ConnectionDesign.BoltedConnection
             float B1_minus_B = b1 - b;
 
             // top outer plate, open along the flange face
-            PointF point1 = new PointF(x1, y1);
-            PointF point2 = new PointF(x1 - B1_minus_B * 0.5f, y1);
-            PointF point3 = new PointF(x1 - B1_minus_B * 0.5f, y1 - t1);
-            PointF point4 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 - t1);
-            PointF point5 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1);
-            PointF point6 = new PointF(x1 + b, y1);
+            PointF point1 = new PointF(x1, y1 - dif_t);
+            PointF point2 = new PointF(x1 - B1_minus_B * 0.5f, y1 - dif_t);
+            PointF point3 = new PointF(x1 - B1_minus_B * 0.5f, y1 - dif_t - t1);
+            PointF point4 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 - dif_t - t1);
+            PointF point5 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 - dif_t);
+            PointF point6 = new PointF(x1 + b, y1 - dif_t);
             g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4, point5, point6 });
 
             // bottom outer plate
-            point1 = new PointF(x1, y1 + t + h + t);
-            point2 = new PointF(x1 - B1_minus_B * 0.5f, y1 + t + h + t);
-            point3 = new PointF(x1 - B1_minus_B * 0.5f, y1 + t + h + t + t1);
-            point4 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 + t + h + t + t1);
-            point5 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 + t + h + t);
-            point6 = new PointF(x1 + b, y1 + t + h + t);
+            point1 = new PointF(x1, y1 + t + h + t + dif_t);
+            point2 = new PointF(x1 - B1_minus_B * 0.5f, y1 + t + h + t + dif_t);
+            point3 = new PointF(x1 - B1_minus_B * 0.5f, y1 + t + h + t + dif_t + t1);
+            point4 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 + t + h + t + dif_t + t1);
+            point5 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 + t + h + t + dif_t);
+            point6 = new PointF(x1 + b, y1 + t + h + t + dif_t);
             g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4, point5, point6 });
 
+            float y = y1 + t + (h - h1) * 0.5f;
+
             // left web plate
-            point1 = new PointF(x1 + b * 0.5f - s * 0.5f, y1 + t + (h - h1) * 0.5f);
-            point2 = new PointF(x1 + b * 0.5f - s * 0.5f - s1, y1 + t + (h - h1) * 0.5f);
-            point3 = new PointF(x1 + b * 0.5f - s * 0.5f - s1, y1 + t + (h - h1) * 0.5f + h1);
-            point4 = new PointF(x1 + b * 0.5f - s * 0.5f, y1 + t + (h - h1) * 0.5f + h1);
+            point1 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two, y);
+            point2 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two - s1, y);
+            point3 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two - s1, y + h1);
+            point4 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two, y + h1);
             g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
 
             // right web plate
-            point1 = new PointF(x1 + b * 0.5f + s * 0.5f, y1 + t + (h - h1) * 0.5f);
-            point2 = new PointF(x1 + b * 0.5f + s * 0.5f + s1, y1 + t + (h - h1) * 0.5f);
-            point3 = new PointF(x1 + b * 0.5f + s * 0.5f + s1, y1 + t + (h - h1) * 0.5f + h1);
-            point4 = new PointF(x1 + b * 0.5f + s * 0.5f, y1 + t + (h - h1) * 0.5f + h1);
+            point1 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two, y);
+            point2 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two + s1, y);
+            point3 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two + s1, y + h1);
+            point4 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two, y + h1);
             g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
 
             // inner plates, top left and top right, then bottom left and bottom right
@@ -171,15 +177,6 @@ namespace ConnectionDesign.BoltedConnection
             float Fe1 = (float)SCCIBolted.Fe1 * Sc;
             float Fa1 = (float)SCCIBolted.Fa1 * Sc;
 
-            // The six sizes in the order Bolt.GetBoltProp returns them, named as in
-            // DrawInCad_SCC_IBolted.
-            float FlangeDia = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[0] * Sc;
-            float FlangeHeadTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[1] * Sc;
-            float FlangeWd = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[2] * Sc;
-            float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
-            float FlangeHeadWd = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[4] * Sc;
-            float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
-
             // The count is halved as a float, so an odd count draws the whole columns below half.
             float F_n_Accross = (float)SCCIBolted.FBoltN_Accross;
 
@@ -198,49 +195,66 @@ namespace ConnectionDesign.BoltedConnection
                 foreach (float x in xs)
                 {
                     for (int k = 0; k < 2; k++)
-                    {
-                        // head
-                        PointF point1 = new PointF(x - FlangeDia * 0.5f, yIn[k]);
-                        PointF point2 = new PointF(x - FlangeDia * 0.5f, yIn[k] - dir[k] * FlangeHeadTk);
-                        PointF point3 = new PointF(x + FlangeDia * 0.5f, yIn[k] - dir[k] * FlangeHeadTk);
-                        PointF point4 = new PointF(x + FlangeDia * 0.5f, yIn[k]);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                        point1 = new PointF(x - FlangeDia * 0.25f, yIn[k]);
-                        point2 = new PointF(x - FlangeDia * 0.25f, yIn[k] - dir[k] * FlangeHeadTk);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-                        point1 = new PointF(x + FlangeDia * 0.25f, yIn[k]);
-                        point2 = new PointF(x + FlangeDia * 0.25f, yIn[k] - dir[k] * FlangeHeadTk);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                        // washer
-                        point1 = new PointF(x - FlangeWd * 0.5f, yOut[k]);
-                        point2 = new PointF(x - FlangeWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        point3 = new PointF(x + FlangeWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        point4 = new PointF(x + FlangeWd * 0.5f, yOut[k]);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
-                        // nut
-                        point1 = new PointF(x - FlangeHeadWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        point2 = new PointF(x - FlangeHeadWd * 0.5f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        point3 = new PointF(x + FlangeHeadWd * 0.5f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        point4 = new PointF(x + FlangeHeadWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                        point1 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * FlangeNutTk);
-                        point2 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-                        point1 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * FlangeNutTk);
-                        point2 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                        // bolt end
-                        point1 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        point2 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength + 3 * Sc));
-                        point3 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength + 3 * Sc));
-                        point4 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                    }
+                        DrawFlangeBolt(g, pen_8, Sc, SCCIBolted, x, yIn[k], yOut[k], dir[k]);
                 }
             }
+        }
+
+        /// <summary>
+        /// Draws one flange bolt seen from the side at x: the head on the inner plate face yIn,
+        /// and the washer, nut and a 3-unit bolt end on the outer plate face yOut; dir points away
+        /// from the section, -1 up for the top flange and 1 down for the bottom one.
+        /// </summary>
+        private static void DrawFlangeBolt(Graphics g, System.Drawing.Pen pen_8, float Sc, SCConIBolted SCCIBolted, float x, float yIn, float yOut, float dir)
+        {
+            // The six sizes in the order Bolt.GetBoltProp returns them, named as in
+            // DrawInCad_SCC_IBolted.
+            float FlangeDia = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[0] * Sc;
+            float FlangeHeadTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[1] * Sc;
+            float FlangeWd = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[2] * Sc;
+            float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
+            float FlangeHeadWd = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[4] * Sc;
+            float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
+
+            // head
+            PointF point1 = new PointF(x - FlangeDia * 0.5f, yIn);
+            PointF point2 = new PointF(x - FlangeDia * 0.5f, yIn - dir * FlangeHeadTk);
+            PointF point3 = new PointF(x + FlangeDia * 0.5f, yIn - dir * FlangeHeadTk);
+            PointF point4 = new PointF(x + FlangeDia * 0.5f, yIn);
+            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
+            point1 = new PointF(x - FlangeDia * 0.25f, yIn);
+            point2 = new PointF(x - FlangeDia * 0.25f, yIn - dir * FlangeHeadTk);
+            g.DrawLines(pen_8, new PointF[] { point1, point2 });
+            point1 = new PointF(x + FlangeDia * 0.25f, yIn);
+            point2 = new PointF(x + FlangeDia * 0.25f, yIn - dir * FlangeHeadTk);
+            g.DrawLines(pen_8, new PointF[] { point1, point2 });
+
+            // washer
+            point1 = new PointF(x - FlangeWd * 0.5f, yOut);
+            point2 = new PointF(x - FlangeWd * 0.5f, yOut + dir * FlangeNutTk);
+            point3 = new PointF(x + FlangeWd * 0.5f, yOut + dir * FlangeNutTk);
+            point4 = new PointF(x + FlangeWd * 0.5f, yOut);
+            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
+
+            // nut
+            point1 = new PointF(x - FlangeHeadWd * 0.5f, yOut + dir * FlangeNutTk);
+            point2 = new PointF(x - FlangeHeadWd * 0.5f, yOut + dir * (FlangeNutTk + FlangeLength));
+            point3 = new PointF(x + FlangeHeadWd * 0.5f, yOut + dir * (FlangeNutTk + FlangeLength));
+            point4 = new PointF(x + FlangeHeadWd * 0.5f, yOut + dir * FlangeNutTk);
+            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
+            point1 = new PointF(x - FlangeHeadWd * 0.25f, yOut + dir * FlangeNutTk);
+            point2 = new PointF(x - FlangeHeadWd * 0.25f, yOut + dir * (FlangeNutTk + FlangeLength));
+            g.DrawLines(pen_8, new PointF[] { point1, point2 });
+            point1 = new PointF(x + FlangeHeadWd * 0.25f, yOut + dir * FlangeNutTk);
+            point2 = new PointF(x + FlangeHeadWd * 0.25f, yOut + dir * (FlangeNutTk + FlangeLength));
+            g.DrawLines(pen_8, new PointF[] { point1, point2 });
+
+            // bolt end
+            point1 = new PointF(x - FlangeHeadWd * 0.25f, yOut + dir * (FlangeNutTk + FlangeLength));
+            point2 = new PointF(x - FlangeHeadWd * 0.25f, yOut + dir * (FlangeNutTk + FlangeLength + 3 * Sc));
+            point3 = new PointF(x + FlangeHeadWd * 0.25f, yOut + dir * (FlangeNutTk + FlangeLength + 3 * Sc));
+            point4 = new PointF(x + FlangeHeadWd * 0.25f, yOut + dir * (FlangeNutTk + FlangeLength));
+            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
         }
 
         /// <summary>
@@ -350,52 +364,27 @@ namespace ConnectionDesign.BoltedConnection
         public static void DrawPlatesOnISectionTwo(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
             g = e.Graphics;
-            g.SmoothingMode = SmoothingMode.AntiAlias;
-            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-            System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 170, 42), 1);
 
             float b = (float)SCCIBolted.b_two * Sc;
             float t = (float)SCCIBolted.t_two * Sc;
             float s = (float)SCCIBolted.s_two * Sc;
             float h = (float)SCCIBolted.h_two * Sc;
 
-            float b1 = (float)SCCIBolted.b1 * Sc;
-            float t1 = (float)SCCIBolted.t1 * Sc;
-            float s1 = (float)SCCIBolted.s1 * Sc;
             float h1 = (float)SCCIBolted.h1 * Sc;
-            float b2 = (float)SCCIBolted.b2 * Sc;
-            float t2 = (float)SCCIBolted.t2 * Sc;
 
             float dif_t = (float)(SCCIBolted.t_one - SCCIBolted.t_two) * Sc;
             float dif_s_by_two = (float)(SCCIBolted.s_one - SCCIBolted.s_two) * 0.5f * Sc;
 
-            x1 = x1 + Math.Max(b1, (float)SCCIBolted.b_one * Sc) + 200 * Sc;
+            x1 = x1 + Math.Max((float)SCCIBolted.b1 * Sc, (float)SCCIBolted.b_one * Sc) + 200 * Sc;
 
-            float B1_minus_B = b1 - b;
-
-            // top outer plate, raised by the filler
-            PointF point1 = new PointF(x1, y1 - dif_t);
-            PointF point2 = new PointF(x1 - B1_minus_B * 0.5f, y1 - dif_t);
-            PointF point3 = new PointF(x1 - B1_minus_B * 0.5f, y1 - dif_t - t1);
-            PointF point4 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 - dif_t - t1);
-            PointF point5 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 - dif_t);
-            PointF point6 = new PointF(x1 + b, y1 - dif_t);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4, point5, point6 });
-
-            // bottom outer plate
-            point1 = new PointF(x1, y1 + t + h + t + dif_t);
-            point2 = new PointF(x1 - B1_minus_B * 0.5f, y1 + t + h + t + dif_t);
-            point3 = new PointF(x1 - B1_minus_B * 0.5f, y1 + t + h + t + dif_t + t1);
-            point4 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 + t + h + t + dif_t + t1);
-            point5 = new PointF(x1 - B1_minus_B * 0.5f + b1, y1 + t + h + t + dif_t);
-            point6 = new PointF(x1 + b, y1 + t + h + t + dif_t);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4, point5, point6 });
+            DrawPlates(g, Sc, x1, y1, SCCIBolted, b, t, s, h, dif_t, dif_s_by_two);
+            System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 170, 42), 1);
 
             // flange fillers, open along the flange faces
-            point1 = new PointF(x1, y1);
-            point2 = new PointF(x1, y1 - dif_t);
-            point3 = new PointF(x1 + b, y1 - dif_t);
-            point4 = new PointF(x1 + b, y1);
+            PointF point1 = new PointF(x1, y1);
+            PointF point2 = new PointF(x1, y1 - dif_t);
+            PointF point3 = new PointF(x1 + b, y1 - dif_t);
+            PointF point4 = new PointF(x1 + b, y1);
             g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
 
             point1 = new PointF(x1, y1 + t + h + t);
@@ -406,55 +395,17 @@ namespace ConnectionDesign.BoltedConnection
 
             float y = y1 + t + (h - h1) * 0.5f;
 
-            // left web plate and its filler
-            point1 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two, y);
-            point2 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two - s1, y);
-            point3 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two - s1, y + h1);
-            point4 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two, y + h1);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
+            // web fillers, left then right
             point1 = new PointF(x1 + b * 0.5f - s * 0.5f, y);
             point2 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two, y);
             point3 = new PointF(x1 + b * 0.5f - s * 0.5f - dif_s_by_two, y + h1);
             point4 = new PointF(x1 + b * 0.5f - s * 0.5f, y + h1);
             g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
 
-            // right web plate and its filler
-            point1 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two, y);
-            point2 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two + s1, y);
-            point3 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two + s1, y + h1);
-            point4 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two, y + h1);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
             point1 = new PointF(x1 + b * 0.5f + s * 0.5f, y);
             point2 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two, y);
             point3 = new PointF(x1 + b * 0.5f + s * 0.5f + dif_s_by_two, y + h1);
             point4 = new PointF(x1 + b * 0.5f + s * 0.5f, y + h1);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
-            // inner plates, top left and top right, then bottom left and bottom right
-            point1 = new PointF(x1, y1 + t);
-            point2 = new PointF(x1, y1 + t + t2);
-            point3 = new PointF(x1 + b2, y1 + t + t2);
-            point4 = new PointF(x1 + b2, y1 + t);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
-            point1 = new PointF(x1 + b, y1 + t);
-            point2 = new PointF(x1 + b, y1 + t + t2);
-            point3 = new PointF(x1 + b - b2, y1 + t + t2);
-            point4 = new PointF(x1 + b - b2, y1 + t);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
-            point1 = new PointF(x1, y1 + t + h);
-            point2 = new PointF(x1, y1 + t + h - t2);
-            point3 = new PointF(x1 + b2, y1 + t + h - t2);
-            point4 = new PointF(x1 + b2, y1 + t + h);
-            g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
-            point1 = new PointF(x1 + b, y1 + t + h);
-            point2 = new PointF(x1 + b, y1 + t + h - t2);
-            point3 = new PointF(x1 + b - b2, y1 + t + h - t2);
-            point4 = new PointF(x1 + b - b2, y1 + t + h);
             g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
         }
 
@@ -484,16 +435,19 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawDimOnISectionOne(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
+            DrawDimOnISection(e.Graphics, Sc, x1, y1, (float)SCCIBolted.b_one * Sc, (float)SCCIBolted.t_one * Sc, (float)SCCIBolted.h_one * Sc, (float)SCCIBolted.b1 * Sc, SCCIBolted.t_one, SCCIBolted.h_one);
+        }
+
+        /// <summary>
+        /// Draws the t, h, t chain of a section b wide with flanges t thick and a web h tall,
+        /// labelled tLabel and hLabel, 30 units left of the wider of its flange and the outer
+        /// plate b1.
+        /// </summary>
+        private static void DrawDimOnISection(Graphics g, float Sc, float x1, float y1, float b, float t, float h, float b1, double tLabel, double hLabel)
+        {
             g.SmoothingMode = SmoothingMode.AntiAlias;
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 2);
-
-            float b = (float)SCCIBolted.b_one * Sc;
-            float t = (float)SCCIBolted.t_one * Sc;
-            float h = (float)SCCIBolted.h_one * Sc;
-
-            float b1 = (float)SCCIBolted.b1 * Sc;
 
             float B1_minus_B = b1 - b;
 
@@ -527,13 +481,13 @@ namespace ConnectionDesign.BoltedConnection
             System.Drawing.Brush solidBrush = new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(180, 180, 180));
 
             point1 = new PointF(x1 - 30 * Sc, y1);
-            g.DrawString(SCCIBolted.t_one.ToString(), drawFont, solidBrush, point1);
+            g.DrawString(tLabel.ToString(), drawFont, solidBrush, point1);
 
             point1 = new PointF(x1 - 30 * Sc, y1 + t + h * 0.5f);
-            g.DrawString(SCCIBolted.h_one.ToString(), drawFont, solidBrush, point1);
+            g.DrawString(hLabel.ToString(), drawFont, solidBrush, point1);
 
             point1 = new PointF(x1 - 30 * Sc, y1 + t + h);
-            g.DrawString(SCCIBolted.t_one.ToString(), drawFont, solidBrush, point1);
+            g.DrawString(tLabel.ToString(), drawFont, solidBrush, point1);
         }
 
         /// <summary>
@@ -907,58 +861,8 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawDimOnISectionTwo(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
-            g.SmoothingMode = SmoothingMode.AntiAlias;
-            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-            System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 2);
-
-            float b = (float)SCCIBolted.b_two * Sc;
-            float t = (float)SCCIBolted.t_two * Sc;
-            float h = (float)SCCIBolted.h_two * Sc;
-
             float b1 = (float)SCCIBolted.b1 * Sc;
-
-            float B1_minus_B = b1 - b;
-
-            x1 = x1 + Math.Max(b1, (float)SCCIBolted.b_one * Sc) + 200 * Sc;
-
-            if (B1_minus_B >= 0)
-                x1 = x1 - B1_minus_B * 0.5f - 30 * Sc;
-            if (B1_minus_B < 0)
-                x1 = x1 - 30 * Sc;
-
-            PointF point1 = new PointF(x1 - 5 * Sc, y1);
-            PointF point2 = new PointF(x1 + 5 * Sc, y1);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            point1 = new PointF(x1 - 5 * Sc, y1 + t);
-            point2 = new PointF(x1 + 5 * Sc, y1 + t);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            point1 = new PointF(x1 - 5 * Sc, y1 + t + h);
-            point2 = new PointF(x1 + 5 * Sc, y1 + t + h);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            point1 = new PointF(x1 - 5 * Sc, y1 + t + h + t);
-            point2 = new PointF(x1 + 5 * Sc, y1 + t + h + t);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 1);
-            point1 = new PointF(x1, y1);
-            point2 = new PointF(x1, y1 + t + h + t);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            System.Drawing.Font drawFont = new System.Drawing.Font("Arial", 12 * Sc);
-            System.Drawing.Brush solidBrush = new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(180, 180, 180));
-
-            point1 = new PointF(x1 - 30 * Sc, y1);
-            g.DrawString(SCCIBolted.t_two.ToString(), drawFont, solidBrush, point1);
-
-            point1 = new PointF(x1 - 30 * Sc, y1 + t + h * 0.5f);
-            g.DrawString(SCCIBolted.h_two.ToString(), drawFont, solidBrush, point1);
-
-            point1 = new PointF(x1 - 30 * Sc, y1 + t + h);
-            g.DrawString(SCCIBolted.t_two.ToString(), drawFont, solidBrush, point1);
+            DrawDimOnISection(e.Graphics, Sc, x1 + Math.Max(b1, (float)SCCIBolted.b_one * Sc) + 200 * Sc, y1, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.h_two * Sc, b1, SCCIBolted.t_two, SCCIBolted.h_two);
         }
 
         /// <summary>
@@ -1223,11 +1127,7 @@ namespace ConnectionDesign.BoltedConnection
             float Fe2 = (float)SCCIBolted.Fe2 * Sc;
             float Fa2 = (float)SCCIBolted.Fa2 * Sc;
 
-            float FlangeDia = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[0] * Sc;
-            float FlangeHeadTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[1] * Sc;
-            float FlangeWd = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[2] * Sc;
             float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
-            float FlangeHeadWd = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[4] * Sc;
             float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
 
             float F_n_Along = (float)SCCIBolted.FBoltN_Along;
@@ -1248,47 +1148,7 @@ namespace ConnectionDesign.BoltedConnection
                 foreach (float x in xs)
                 {
                     for (int k = 0; k < 2; k++)
-                    {
-                        // head
-                        PointF point1 = new PointF(x - FlangeDia * 0.5f, yIn[k]);
-                        PointF point2 = new PointF(x - FlangeDia * 0.5f, yIn[k] - dir[k] * FlangeHeadTk);
-                        PointF point3 = new PointF(x + FlangeDia * 0.5f, yIn[k] - dir[k] * FlangeHeadTk);
-                        PointF point4 = new PointF(x + FlangeDia * 0.5f, yIn[k]);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                        point1 = new PointF(x - FlangeDia * 0.25f, yIn[k]);
-                        point2 = new PointF(x - FlangeDia * 0.25f, yIn[k] - dir[k] * FlangeHeadTk);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-                        point1 = new PointF(x + FlangeDia * 0.25f, yIn[k]);
-                        point2 = new PointF(x + FlangeDia * 0.25f, yIn[k] - dir[k] * FlangeHeadTk);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                        // washer
-                        point1 = new PointF(x - FlangeWd * 0.5f, yOut[k]);
-                        point2 = new PointF(x - FlangeWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        point3 = new PointF(x + FlangeWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        point4 = new PointF(x + FlangeWd * 0.5f, yOut[k]);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-
-                        // nut
-                        point1 = new PointF(x - FlangeHeadWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        point2 = new PointF(x - FlangeHeadWd * 0.5f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        point3 = new PointF(x + FlangeHeadWd * 0.5f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        point4 = new PointF(x + FlangeHeadWd * 0.5f, yOut[k] + dir[k] * FlangeNutTk);
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                        point1 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * FlangeNutTk);
-                        point2 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-                        point1 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * FlangeNutTk);
-                        point2 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                        // bolt end
-                        point1 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        point2 = new PointF(x - FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength + 3 * Sc));
-                        point3 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength + 3 * Sc));
-                        point4 = new PointF(x + FlangeHeadWd * 0.25f, yOut[k] + dir[k] * (FlangeNutTk + FlangeLength));
-                        g.DrawLines(pen_8, new PointF[] { point1, point2, point3, point4 });
-                    }
+                        DrawFlangeBolt(g, pen_8, Sc, SCCIBolted, x, yIn[k], yOut[k], dir[k]);
                 }
             }
         }
