@@ -346,12 +346,20 @@ namespace ConnectionDesign.BoltedConnection
         }
 
         /// <summary>
-        /// Draws section two's outline with its sizes, 200 units right of the wider of section
-        /// one and its outer plate. The other section-two methods repeat this offset.
+        /// Gives section two's x1, 200 units right of the wider of section one and its outer
+        /// plate; every section-two method starts from it.
+        /// </summary>
+        private static float SectionTwoX(float Sc, float x1, SCConIBolted SCCIBolted)
+        {
+            return x1 + Math.Max((float)SCCIBolted.b1, (float)SCCIBolted.b_one) * Sc + 200 * Sc;
+        }
+
+        /// <summary>
+        /// Draws section two's outline with its sizes, at SectionTwoX.
         /// </summary>
         public static void DrawISectionTwo(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            DrawISection(e.Graphics, x1 + Math.Max((float)SCCIBolted.b1, (float)SCCIBolted.b_one) * Sc + 200 * Sc, y1, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.s_two * Sc, (float)SCCIBolted.h_two * Sc);
+            DrawISection(e.Graphics, SectionTwoX(Sc, x1, SCCIBolted), y1, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.s_two * Sc, (float)SCCIBolted.h_two * Sc);
         }
 
         /// <summary>
@@ -375,7 +383,7 @@ namespace ConnectionDesign.BoltedConnection
             float dif_t = (float)(SCCIBolted.t_one - SCCIBolted.t_two) * Sc;
             float dif_s_by_two = (float)(SCCIBolted.s_one - SCCIBolted.s_two) * 0.5f * Sc;
 
-            x1 = x1 + Math.Max((float)SCCIBolted.b1 * Sc, (float)SCCIBolted.b_one * Sc) + 200 * Sc;
+            x1 = SectionTwoX(Sc, x1, SCCIBolted);
 
             DrawPlates(g, Sc, x1, y1, SCCIBolted, b, t, s, h, dif_t, dif_s_by_two);
             System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(255, 170, 42), 1);
@@ -416,7 +424,7 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawBoltsOnFlangeISectionTwo(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            DrawBoltsOnFlange(e.Graphics, Sc, x1 + Math.Max((float)SCCIBolted.b1, (float)SCCIBolted.b_one) * Sc + 200 * Sc, y1, SCCIBolted, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.h_two * Sc, (float)(SCCIBolted.t_one - SCCIBolted.t_two) * Sc);
+            DrawBoltsOnFlange(e.Graphics, Sc, SectionTwoX(Sc, x1, SCCIBolted), y1, SCCIBolted, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.h_two * Sc, (float)(SCCIBolted.t_one - SCCIBolted.t_two) * Sc);
         }
 
         /// <summary>
@@ -426,7 +434,7 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawBoltOnWebISectionTwo(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            DrawBoltOnWeb(e.Graphics, Sc, x1 + Math.Max((float)SCCIBolted.b1, (float)SCCIBolted.b_one) * Sc + 200 * Sc, y1, SCCIBolted, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.h_two * Sc);
+            DrawBoltOnWeb(e.Graphics, Sc, SectionTwoX(Sc, x1, SCCIBolted), y1, SCCIBolted, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.h_two * Sc);
         }
 
         /// <summary>
@@ -861,8 +869,7 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawDimOnISectionTwo(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            float b1 = (float)SCCIBolted.b1 * Sc;
-            DrawDimOnISection(e.Graphics, Sc, x1 + Math.Max(b1, (float)SCCIBolted.b_one * Sc) + 200 * Sc, y1, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.h_two * Sc, b1, SCCIBolted.t_two, SCCIBolted.h_two);
+            DrawDimOnISection(e.Graphics, Sc, SectionTwoX(Sc, x1, SCCIBolted), y1, (float)SCCIBolted.b_two * Sc, (float)SCCIBolted.t_two * Sc, (float)SCCIBolted.h_two * Sc, (float)SCCIBolted.b1 * Sc, SCCIBolted.t_two, SCCIBolted.h_two);
         }
 
         /// <summary>
@@ -880,12 +887,11 @@ namespace ConnectionDesign.BoltedConnection
             float s = (float)SCCIBolted.s_two * Sc;
             float h = (float)SCCIBolted.h_two * Sc;
 
-            float b1 = (float)SCCIBolted.b1 * Sc;
             float t1 = (float)SCCIBolted.t1 * Sc;
 
             float dif_t = (float)(SCCIBolted.t_one - SCCIBolted.t_two) * Sc;
 
-            x1 = x1 + Math.Max(b1, (float)SCCIBolted.b_one * Sc) + 200 * Sc;
+            x1 = SectionTwoX(Sc, x1, SCCIBolted);
             y1 = y1 + t + h + t + dif_t + t1 + 50 * Sc;
 
             PointF point1 = new PointF(x1 + b * 0.5f - s * 0.5f, y1 - 5 * Sc);
@@ -909,12 +915,37 @@ namespace ConnectionDesign.BoltedConnection
         }
 
         /// <summary>
+        /// Works out where the elevation stands, for every elevation method: Lp is one half of
+        /// the flange plates, two edge distances Fe2 and F_n_Along - 1 pitches (Fe2 = 45,
+        /// Fa2 = 60 and 6 bolts along give 390); xj is column one's end, so its far end
+        /// (xj - Lp - 50) is at x1; ya is the outer face of the top flange, below section one's
+        /// lower chains and clear of the elevation's own bolts and upper chains.
+        /// </summary>
+        private static void ElevationPlace(float Sc, float x1, float y1, SCConIBolted SCCIBolted, out float Lp, out float xj, out float ya)
+        {
+            float t = (float)SCCIBolted.t_one * Sc;
+            float h = (float)SCCIBolted.h_one * Sc;
+            float t1 = (float)SCCIBolted.t1 * Sc;
+
+            float Fe2 = (float)SCCIBolted.Fe2 * Sc;
+            float Fa2 = (float)SCCIBolted.Fa2 * Sc;
+
+            float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
+            float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
+
+            float F_n_Along = (float)SCCIBolted.FBoltN_Along;
+
+            Lp = Fe2 + (F_n_Along - 1) * Fa2 + Fe2;
+            xj = x1 + 50 * Sc + Lp;
+            ya = y1 + t + h + t + t1 + 120 * Sc + t1 + FlangeNutTk + FlangeLength + 3 * Sc + 100 * Sc;
+        }
+
+        /// <summary>
         /// Draws the elevation along the column, below the two sections: column one on the left
         /// ending at xj, column two on the right starting 10 units further, each running 50 units
         /// past its half of the flange plates and ending in a break line. The flanges are drawn
         /// edge-on, section one's depth overall; column two's thinner flanges keep their inner
-        /// faces in line with column one's. xj and ya are repeated by every elevation method, so
-        /// they must change together.
+        /// faces in line with column one's.
         /// </summary>
         public static void DrawLongI(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
@@ -927,27 +958,10 @@ namespace ConnectionDesign.BoltedConnection
             float h = (float)SCCIBolted.h_one * Sc;
             float t_two = (float)SCCIBolted.t_two * Sc;
 
-            float t1 = (float)SCCIBolted.t1 * Sc;
             float h1 = (float)SCCIBolted.h1 * Sc;
 
-            float Fe2 = (float)SCCIBolted.Fe2 * Sc;
-            float Fa2 = (float)SCCIBolted.Fa2 * Sc;
-
-            float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
-            float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
-
-            float F_n_Along = (float)SCCIBolted.FBoltN_Along;
-
             float dif_t = t - t_two;
-            // Lp is one half of the flange plates: two edge distances Fe2 and F_n_Along - 1
-            // pitches. For example, Fe2 = 45, Fa2 = 60 and 6 bolts along give 390.
-            float Lp = Fe2 + (F_n_Along - 1) * Fa2 + Fe2;
-
-            // xj is column one's end, so its far end (xj - Lp - 50) is at x1. ya is the outer face
-            // of the top flange, below section one's lower chains and clear of the elevation's own
-            // bolts and upper chains.
-            float xj = x1 + 50 * Sc + Lp;
-            float ya = y1 + t + h + t + t1 + 120 * Sc + t1 + FlangeNutTk + FlangeLength + 3 * Sc + 100 * Sc;
+            ElevationPlace(Sc, x1, y1, SCCIBolted, out float Lp, out float xj, out float ya);
 
             // column one, top flange then bottom flange
             PointF point1 = new PointF(xj - Lp - 50 * Sc, ya);
@@ -1035,18 +1049,12 @@ namespace ConnectionDesign.BoltedConnection
             float We2 = (float)SCCIBolted.We2 * Sc;
             float Wa2 = (float)SCCIBolted.Wa2 * Sc;
 
-            float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
-            float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
-
             float F_n_Along = (float)SCCIBolted.FBoltN_Along;
             float W_n_Along = (float)SCCIBolted.WBoltN_Along;
 
             float dif_t = t - t_two;
-            float Lp = Fe2 + (F_n_Along - 1) * Fa2 + Fe2;
+            ElevationPlace(Sc, x1, y1, SCCIBolted, out float Lp, out float xj, out float ya);
             float Lw = We2 + (W_n_Along - 1) * Wa2 + We2;
-
-            float xj = x1 + 50 * Sc + Lp;
-            float ya = y1 + t + h + t + t1 + 120 * Sc + t1 + FlangeNutTk + FlangeLength + 3 * Sc + 100 * Sc;
 
             // web plate
             PointF point1 = new PointF(xj - Lw, ya + t + (h - h1) * 0.5f);
@@ -1127,15 +1135,9 @@ namespace ConnectionDesign.BoltedConnection
             float Fe2 = (float)SCCIBolted.Fe2 * Sc;
             float Fa2 = (float)SCCIBolted.Fa2 * Sc;
 
-            float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
-            float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
-
             float F_n_Along = (float)SCCIBolted.FBoltN_Along;
 
-            float Lp = Fe2 + (F_n_Along - 1) * Fa2 + Fe2;
-
-            float xj = x1 + 50 * Sc + Lp;
-            float ya = y1 + t + h + t + t1 + 120 * Sc + t1 + FlangeNutTk + FlangeLength + 3 * Sc + 100 * Sc;
+            ElevationPlace(Sc, x1, y1, SCCIBolted, out float Lp, out float xj, out float ya);
 
             float[] yIn = { ya + t + t2, ya + t + h - t2 };
             float[] yOut = { ya - t1, ya + t + h + t + t1 };
@@ -1168,7 +1170,6 @@ namespace ConnectionDesign.BoltedConnection
             float t = (float)SCCIBolted.t_one * Sc;
             float h = (float)SCCIBolted.h_one * Sc;
 
-            float t1 = (float)SCCIBolted.t1 * Sc;
             float h1 = (float)SCCIBolted.h1 * Sc;
 
             float Fe2 = (float)SCCIBolted.Fe2 * Sc;
@@ -1178,20 +1179,13 @@ namespace ConnectionDesign.BoltedConnection
             float Wa1 = (float)SCCIBolted.Wa1 * Sc;
             float Wa2 = (float)SCCIBolted.Wa2 * Sc;
 
-            float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
-            float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
-
             float WebDia = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[0] * Sc;
             float WebWd = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[2] * Sc;
 
-            float F_n_Along = (float)SCCIBolted.FBoltN_Along;
             float W_n_Along = (float)SCCIBolted.WBoltN_Along;
             float W_n_Accross = (float)SCCIBolted.WBoltN_Accross;
 
-            float Lp = Fe2 + (F_n_Along - 1) * Fa2 + Fe2;
-
-            float xj = x1 + 50 * Sc + Lp;
-            float ya = y1 + t + h + t + t1 + 120 * Sc + t1 + FlangeNutTk + FlangeLength + 3 * Sc + 100 * Sc;
+            ElevationPlace(Sc, x1, y1, SCCIBolted, out float Lp, out float xj, out float ya);
 
             float y0 = ya + t + (h - h1) * 0.5f;
 
@@ -1231,9 +1225,6 @@ namespace ConnectionDesign.BoltedConnection
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 2);
 
-            float t = (float)SCCIBolted.t_one * Sc;
-            float h = (float)SCCIBolted.h_one * Sc;
-
             float t1 = (float)SCCIBolted.t1 * Sc;
 
             float Fe2 = (float)SCCIBolted.Fe2 * Sc;
@@ -1244,10 +1235,7 @@ namespace ConnectionDesign.BoltedConnection
 
             float F_n_Along = (float)SCCIBolted.FBoltN_Along;
 
-            float Lp = Fe2 + (F_n_Along - 1) * Fa2 + Fe2;
-
-            float xj = x1 + 50 * Sc + Lp;
-            float ya = y1 + t + h + t + t1 + 120 * Sc + t1 + FlangeNutTk + FlangeLength + 3 * Sc + 100 * Sc;
+            ElevationPlace(Sc, x1, y1, SCCIBolted, out float Lp, out float xj, out float ya);
 
             float y = ya - t1 - FlangeNutTk - FlangeLength - 30 * Sc;
 
@@ -1333,22 +1321,16 @@ namespace ConnectionDesign.BoltedConnection
 
             float t1 = (float)SCCIBolted.t1 * Sc;
 
-            float Fe2 = (float)SCCIBolted.Fe2 * Sc;
-            float Fa2 = (float)SCCIBolted.Fa2 * Sc;
             float We2 = (float)SCCIBolted.We2 * Sc;
             float Wa2 = (float)SCCIBolted.Wa2 * Sc;
 
             float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
             float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
 
-            float F_n_Along = (float)SCCIBolted.FBoltN_Along;
             float W_n_Along = (float)SCCIBolted.WBoltN_Along;
 
-            float Lp = Fe2 + (F_n_Along - 1) * Fa2 + Fe2;
+            ElevationPlace(Sc, x1, y1, SCCIBolted, out float Lp, out float xj, out float ya);
             float Lw = We2 + (W_n_Along - 1) * Wa2 + We2;
-
-            float xj = x1 + 50 * Sc + Lp;
-            float ya = y1 + t + h + t + t1 + 120 * Sc + t1 + FlangeNutTk + FlangeLength + 3 * Sc + 100 * Sc;
 
             float y = ya + t + h + t + t1 + FlangeNutTk + FlangeLength + 30 * Sc;
 
