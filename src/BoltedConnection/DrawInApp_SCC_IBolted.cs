@@ -1220,88 +1220,17 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawDimFlangeBoltOnLongI(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
-            g.SmoothingMode = SmoothingMode.AntiAlias;
-            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-            System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 2);
-
             float t1 = (float)SCCIBolted.t1 * Sc;
-
-            float Fe2 = (float)SCCIBolted.Fe2 * Sc;
-            float Fa2 = (float)SCCIBolted.Fa2 * Sc;
 
             float FlangeNutTk = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[3] * Sc;
             float FlangeLength = (float)Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5] * Sc;
-
-            float F_n_Along = (float)SCCIBolted.FBoltN_Along;
 
             ElevationPlace(Sc, x1, y1, SCCIBolted, out float Lp, out float xj, out float ya);
 
             float y = ya - t1 - FlangeNutTk - FlangeLength - 30 * Sc;
 
-            System.Drawing.Font drawFont = new System.Drawing.Font("Arial", 12 * Sc);
-            System.Drawing.Brush solidBrush = new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(180, 180, 180));
-
-            // Column one's side runs left from its end xj, column two's right from xj + 10.
-            float[] xe = { xj, xj + 10 * Sc };
-            float[] dir = { -1, 1 };
-            PointF point1, point2;
-            for (int k = 0; k < 2; k++)
-            {
-                pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 2);
-
-                point1 = new PointF(xe[k], y - 5 * Sc);
-                point2 = new PointF(xe[k], y + 5 * Sc);
-                g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                point1 = new PointF(xe[k] + dir[k] * Lp, y - 5 * Sc);
-                point2 = new PointF(xe[k] + dir[k] * Lp, y + 5 * Sc);
-                g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                point1 = new PointF(xe[k] + dir[k] * Fe2 * 0.5f - 6 * Sc, y - 20 * Sc);
-                g.DrawString(SCCIBolted.Fe2.ToString(), drawFont, solidBrush, point1);
-
-                point1 = new PointF(xe[k] + dir[k] * (Lp - Fe2 * 0.5f) - 6 * Sc, y - 20 * Sc);
-                g.DrawString(SCCIBolted.Fe2.ToString(), drawFont, solidBrush, point1);
-
-                for (int i = 1; i <= F_n_Along; i++)
-                {
-                    point1 = new PointF(xe[k] + dir[k] * (Fe2 + (i - 1) * Fa2), y - 5 * Sc);
-                    point2 = new PointF(xe[k] + dir[k] * (Fe2 + (i - 1) * Fa2), y + 5 * Sc);
-                    g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-                    // No pitch follows the last bolt, so it gets no label.
-                    if (i != F_n_Along)
-                    {
-                        point1 = new PointF(xe[k] + dir[k] * (Fe2 + (i - 1) * Fa2 + Fa2 * 0.5f) - 6 * Sc, y - 20 * Sc);
-                        g.DrawString(SCCIBolted.Fa2.ToString(), drawFont, solidBrush, point1);
-                    }
-                }
-
-                pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 1);
-                point1 = new PointF(xe[k], y);
-                point2 = new PointF(xe[k] + dir[k] * Lp, y);
-                g.DrawLines(pen_8, new PointF[] { point1, point2 });
-            }
-
-            // overall length of the flange plates
-            y = y - 45 * Sc;
-            pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 2);
-            point1 = new PointF(xj - Lp, y - 5 * Sc);
-            point2 = new PointF(xj - Lp, y + 5 * Sc);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            point1 = new PointF(xj + 10 * Sc + Lp, y - 5 * Sc);
-            point2 = new PointF(xj + 10 * Sc + Lp, y + 5 * Sc);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 1);
-            point1 = new PointF(xj - Lp, y);
-            point2 = new PointF(xj + 10 * Sc + Lp, y);
-            g.DrawLines(pen_8, new PointF[] { point1, point2 });
-
-            point1 = new PointF(xj - 6 * Sc, y - 20 * Sc);
-            g.DrawString((2 * (SCCIBolted.Fe2 + (SCCIBolted.FBoltN_Along - 1) * SCCIBolted.Fa2 + SCCIBolted.Fe2) + 10).ToString(), drawFont, solidBrush, point1);
+            DrawElevationChain(e.Graphics, Sc, xj, y, -1, Lp, (float)SCCIBolted.Fe2 * Sc, (float)SCCIBolted.Fa2 * Sc, (float)SCCIBolted.FBoltN_Along,
+                SCCIBolted.Fe2, SCCIBolted.Fa2, 2 * (SCCIBolted.Fe2 + (SCCIBolted.FBoltN_Along - 1) * SCCIBolted.Fa2 + SCCIBolted.Fe2) + 10);
         }
 
         /// <summary>
@@ -1311,11 +1240,6 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawDimWebBoltOnLongI(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
-            g.SmoothingMode = SmoothingMode.AntiAlias;
-            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-            System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 2);
-
             float t = (float)SCCIBolted.t_one * Sc;
             float h = (float)SCCIBolted.h_one * Sc;
 
@@ -1334,6 +1258,22 @@ namespace ConnectionDesign.BoltedConnection
 
             float y = ya + t + h + t + t1 + FlangeNutTk + FlangeLength + 30 * Sc;
 
+            DrawElevationChain(e.Graphics, Sc, xj, y, 1, Lw, We2, Wa2, W_n_Along,
+                SCCIBolted.We2, SCCIBolted.Wa2, 2 * (SCCIBolted.We2 + (SCCIBolted.WBoltN_Along - 1) * SCCIBolted.Wa2 + SCCIBolted.We2) + 10);
+        }
+
+        /// <summary>
+        /// Draws a bolt chain of the elevation at height y on each side of the joint: column one's
+        /// side runs left from its end xj, column two's right from xj + 10, with the edge distance
+        /// from the column end, the pitch between the n bolts and the edge distance to the plate's
+        /// end, L in all; and, 45 units further in rowDir, the overall length 2*L + 10.
+        /// </summary>
+        private static void DrawElevationChain(Graphics g, float Sc, float xj, float y, float rowDir, float L, float edge, float pitch, float n, double edgeLabel, double pitchLabel, double overallLabel)
+        {
+            g.SmoothingMode = SmoothingMode.AntiAlias;
+            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
+            System.Drawing.Pen pen_8;
+
             System.Drawing.Font drawFont = new System.Drawing.Font("Arial", 12 * Sc);
             System.Drawing.Brush solidBrush = new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(180, 180, 180));
 
@@ -1348,53 +1288,54 @@ namespace ConnectionDesign.BoltedConnection
                 point2 = new PointF(xe[k], y + 5 * Sc);
                 g.DrawLines(pen_8, new PointF[] { point1, point2 });
 
-                point1 = new PointF(xe[k] + dir[k] * Lw, y - 5 * Sc);
-                point2 = new PointF(xe[k] + dir[k] * Lw, y + 5 * Sc);
+                point1 = new PointF(xe[k] + dir[k] * L, y - 5 * Sc);
+                point2 = new PointF(xe[k] + dir[k] * L, y + 5 * Sc);
                 g.DrawLines(pen_8, new PointF[] { point1, point2 });
 
-                point1 = new PointF(xe[k] + dir[k] * We2 * 0.5f - 6 * Sc, y - 20 * Sc);
-                g.DrawString(SCCIBolted.We2.ToString(), drawFont, solidBrush, point1);
+                point1 = new PointF(xe[k] + dir[k] * edge * 0.5f - 6 * Sc, y - 20 * Sc);
+                g.DrawString(edgeLabel.ToString(), drawFont, solidBrush, point1);
 
-                point1 = new PointF(xe[k] + dir[k] * (Lw - We2 * 0.5f) - 6 * Sc, y - 20 * Sc);
-                g.DrawString(SCCIBolted.We2.ToString(), drawFont, solidBrush, point1);
+                point1 = new PointF(xe[k] + dir[k] * (L - edge * 0.5f) - 6 * Sc, y - 20 * Sc);
+                g.DrawString(edgeLabel.ToString(), drawFont, solidBrush, point1);
 
-                for (int j = 1; j <= W_n_Along; j++)
+                for (int i = 1; i <= n; i++)
                 {
-                    point1 = new PointF(xe[k] + dir[k] * (We2 + (j - 1) * Wa2), y - 5 * Sc);
-                    point2 = new PointF(xe[k] + dir[k] * (We2 + (j - 1) * Wa2), y + 5 * Sc);
+                    point1 = new PointF(xe[k] + dir[k] * (edge + (i - 1) * pitch), y - 5 * Sc);
+                    point2 = new PointF(xe[k] + dir[k] * (edge + (i - 1) * pitch), y + 5 * Sc);
                     g.DrawLines(pen_8, new PointF[] { point1, point2 });
 
-                    if (j != W_n_Along)
+                    // No pitch follows the last bolt, so it gets no label.
+                    if (i != n)
                     {
-                        point1 = new PointF(xe[k] + dir[k] * (We2 + (j - 1) * Wa2 + Wa2 * 0.5f) - 6 * Sc, y - 20 * Sc);
-                        g.DrawString(SCCIBolted.Wa2.ToString(), drawFont, solidBrush, point1);
+                        point1 = new PointF(xe[k] + dir[k] * (edge + (i - 1) * pitch + pitch * 0.5f) - 6 * Sc, y - 20 * Sc);
+                        g.DrawString(pitchLabel.ToString(), drawFont, solidBrush, point1);
                     }
                 }
 
                 pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 1);
                 point1 = new PointF(xe[k], y);
-                point2 = new PointF(xe[k] + dir[k] * Lw, y);
+                point2 = new PointF(xe[k] + dir[k] * L, y);
                 g.DrawLines(pen_8, new PointF[] { point1, point2 });
             }
 
-            // overall length of the web plate
-            y = y + 45 * Sc;
+            // overall length
+            y = y + rowDir * 45 * Sc;
             pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 2);
-            point1 = new PointF(xj - Lw, y - 5 * Sc);
-            point2 = new PointF(xj - Lw, y + 5 * Sc);
+            point1 = new PointF(xj - L, y - 5 * Sc);
+            point2 = new PointF(xj - L, y + 5 * Sc);
             g.DrawLines(pen_8, new PointF[] { point1, point2 });
 
-            point1 = new PointF(xj + 10 * Sc + Lw, y - 5 * Sc);
-            point2 = new PointF(xj + 10 * Sc + Lw, y + 5 * Sc);
+            point1 = new PointF(xj + 10 * Sc + L, y - 5 * Sc);
+            point2 = new PointF(xj + 10 * Sc + L, y + 5 * Sc);
             g.DrawLines(pen_8, new PointF[] { point1, point2 });
 
             pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 1);
-            point1 = new PointF(xj - Lw, y);
-            point2 = new PointF(xj + 10 * Sc + Lw, y);
+            point1 = new PointF(xj - L, y);
+            point2 = new PointF(xj + 10 * Sc + L, y);
             g.DrawLines(pen_8, new PointF[] { point1, point2 });
 
             point1 = new PointF(xj - 6 * Sc, y - 20 * Sc);
-            g.DrawString((2 * (SCCIBolted.We2 + (SCCIBolted.WBoltN_Along - 1) * SCCIBolted.Wa2 + SCCIBolted.We2) + 10).ToString(), drawFont, solidBrush, point1);
+            g.DrawString(overallLabel.ToString(), drawFont, solidBrush, point1);
         }
     }
 }
