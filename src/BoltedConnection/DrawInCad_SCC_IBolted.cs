@@ -1886,7 +1886,7 @@ DrawIBeamAlong(double x1, double y1,
             double FlangeHeadWd = Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[4];
             double FlangeLength = Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5];
 
-            float F_n_AcrossOneHalf = (float)SCCIBolted.FBoltN_Accross;
+            float F_n_AlongOneHalf = (float)SCCIBolted.FBoltN_Along;
             float W_n_AlongOneHalf = (float)SCCIBolted.WBoltN_Along;
             float W_n_AcrossOneHalf = (float)SCCIBolted.WBoltN_Accross;
 
@@ -1899,15 +1899,15 @@ DrawIBeamAlong(double x1, double y1,
             // The side view starts past section one's width with a 150 + 50 gap, plus one half's
             // plate length Fe2 + (n-1)*Fa2 + Fe2. For example, b_one=300, Fe2=40, Fa2=70 and n=3
             // give x1 + 720, which is column one's end.
-            x1 = x1 + b_one + 150 + 50 + Fe2+(F_n_AcrossOneHalf-1)*Fa2+Fe2;
+            x1 = x1 + b_one + 150 + 50 + Fe2+(F_n_AlongOneHalf-1)*Fa2+Fe2;
 
             double x1orign = x1;
             // Column one's top flange, t_one thick, running from the joint back 50 past the plate
             // end. Mirroring about the mid-height y1 - t_one - h_one/2 gives the bottom flange.
-            double[] pt6 = {x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2-50,y1,0,
+            double[] pt6 = {x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2-50,y1,0,
                             x1,y1,0,
                             x1, y1-t_one,0,
-                            x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2-50, y1-t_one,0};
+                            x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2-50, y1-t_one,0};
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt6);
 
@@ -1940,12 +1940,12 @@ DrawIBeamAlong(double x1, double y1,
 
             // Jumps to the far end of column two: the 10 gap, plus the same plate half-length and
             // 50.
-            x1 = x1 + 10+Fe2 +(F_n_AcrossOneHalf-1)*Fa2+Fe2+50;
+            x1 = x1 + 10+Fe2 +(F_n_AlongOneHalf-1)*Fa2+Fe2+50;
             // Column two's flange. Its inner face sits at y1 - t_one, like column one's. Its outer
             // face is dif_tw lower, the step the flange filler fills.
             double[] pt9 = { x1, y1-dif_tw, 0,
-                             x1-50-Fe2- (F_n_AcrossOneHalf - 1) * Fa2-Fe2,y1-dif_tw,0,
-                             x1-50 - Fe2- (F_n_AcrossOneHalf - 1) * Fa2 - Fe2,y1-dif_tw-t,0,
+                             x1-50-Fe2- (F_n_AlongOneHalf - 1) * Fa2-Fe2,y1-dif_tw,0,
+                             x1-50 - Fe2- (F_n_AlongOneHalf - 1) * Fa2 - Fe2,y1-dif_tw-t,0,
                               x1,y1-dif_tw-t,0};
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt9);
@@ -1963,12 +1963,12 @@ DrawIBeamAlong(double x1, double y1,
             // The break line at column one's far end: a vertical line from 20 above the flange to
             // 20 below the section, with a 20-wide zigzag at mid-height. It is mirrored about x1 +
             // 5 to column two's far end.
-            double[] pt10 = {x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2-50,y1+20,0,
-                             x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2-50,y1-t_one-h_one/2+20,0,
-                             x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2-50-20,y1-t_one-h_one/2,0,
-                             x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2-50+20,y1-t_one-h_one/2,0,
-                             x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2-50,y1-t_one-h_one/2-20,0,
-                             x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2-50,y1-t_one-h_one-t_one-20,0
+            double[] pt10 = {x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2-50,y1+20,0,
+                             x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2-50,y1-t_one-h_one/2+20,0,
+                             x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2-50-20,y1-t_one-h_one/2,0,
+                             x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2-50+20,y1-t_one-h_one/2,0,
+                             x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2-50,y1-t_one-h_one/2-20,0,
+                             x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2-50,y1-t_one-h_one-t_one-20,0
                         };
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt10);
@@ -2021,7 +2021,7 @@ DrawIBeamAlong(double x1, double y1,
             double FlangeHeadWd = Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[4];
             double FlangeLength = Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5];
 
-            float F_n_AcrossOneHalf = (float)SCCIBolted.FBoltN_Accross;
+            float F_n_AlongOneHalf = (float)SCCIBolted.FBoltN_Along;
             float W_n_AlongOneHalf = (float)SCCIBolted.WBoltN_Along;
             float W_n_AcrossOneHalf = (float)SCCIBolted.WBoltN_Accross;
 
@@ -2034,7 +2034,7 @@ DrawIBeamAlong(double x1, double y1,
             double y1orign = y1;
 
             // x1 becomes the joint line, as in DrawIBeamAlong.
-            x1 = x1 + b_one + 150 + 50 + Fe2 + (F_n_AcrossOneHalf - 1) * Fa2 + Fe2;
+            x1 = x1 + b_one + 150 + 50 + Fe2 + (F_n_AlongOneHalf - 1) * Fa2 + Fe2;
             y1 = y1 - t_one-(h_one-h1)/2;
 
             // The web plate half runs from x1 + 5 back to x1 - (2*We2 + (m-1)*Wa2), is h1 tall,
@@ -2059,8 +2059,8 @@ DrawIBeamAlong(double x1, double y1,
             // stays open. Four copies are made, as in the cross-section.
             double[] pt7 = { x1, y1, 0,
                              x1, y1-t2, 0,
-                             x1- Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2,y1-t2,0,
-                             x1- Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2,y1,0};
+                             x1- Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2,y1-t2,0,
+                             x1- Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2,y1,0};
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt7);
 
@@ -2083,8 +2083,8 @@ DrawIBeamAlong(double x1, double y1,
             // The outer plate on top of column one's flange, t1 thick, drawn to x1 + 5 so that its
             // mirror image joins it.
             double[] pt77 = { x1 + 5, y1 + t1, 0,
-                              x1- Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2, y1 + t1, 0,
-                              x1- Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2, y1, 0 };
+                              x1- Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2, y1 + t1, 0,
+                              x1- Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2, y1, 0 };
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt77);
 
@@ -2106,8 +2106,8 @@ DrawIBeamAlong(double x1, double y1,
             // flange top supplies its lower edge beyond the gap, and pt9 closes that edge across
             // the gap.
             double[] pt8 = {x1, y1, 0,
-                            x1 + 10 + Fe2+ (F_n_AcrossOneHalf - 1) * Fa2 + Fe2, y1 , 0,
-                            x1 + 10 + Fe2+ (F_n_AcrossOneHalf - 1) * Fa2 + Fe2, y1-dif_tw, 0 };
+                            x1 + 10 + Fe2+ (F_n_AlongOneHalf - 1) * Fa2 + Fe2, y1 , 0,
+                            x1 + 10 + Fe2+ (F_n_AlongOneHalf - 1) * Fa2 + Fe2, y1-dif_tw, 0 };
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt8);
 
@@ -2171,7 +2171,7 @@ DrawIBeamAlong(double x1, double y1,
             double FlangeHeadWd = Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[4];
             double FlangeLength = Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5];
 
-            float F_n_AcrossOneHalf = (float)SCCIBolted.FBoltN_Accross;
+            float F_n_AlongOneHalf = (float)SCCIBolted.FBoltN_Along;
             float W_n_AlongOneHalf = (float)SCCIBolted.WBoltN_Along;
             float W_n_AcrossOneHalf = (float)SCCIBolted.WBoltN_Accross;
 
@@ -2181,17 +2181,17 @@ DrawIBeamAlong(double x1, double y1,
             AutoCAD.AcadLayers layers = AcadDoc.Layers;
             AcadDoc.ActiveLayer = layers.Item(LayerIndex); ;
 
-            x1 = x1 + b_one + 150 + 50 + Fe2 + (F_n_AcrossOneHalf - 1) * Fa2 + Fe2;
+            x1 = x1 + b_one + 150 + 50 + Fe2 + (F_n_AlongOneHalf - 1) * Fa2 + Fe2;
 
             double y1orign = y1;
 
             // y1 becomes the inner plate's underside, where the lower block hangs. The upper
             // blocks start at y1 + t2 + t_one + t1, the outer plate's top.
             y1 = y1 - (1 * t_one + t2);
-            for (int i = 1; i <= F_n_AcrossOneHalf; i++)
+            for (int i = 1; i <= F_n_AlongOneHalf; i++)
             {
                 // Bolt i sits at x1 - Fe2 - (i-1)*Fa2, counting away from the joint. The loop
-                // count is F_n_AcrossOneHalf.
+                // count is F_n_AlongOneHalf.
                 double[] pt7 = {x1-Fe2-(i-1)*Fa2+FlangeDia/2,y1,0,
                             x1-Fe2-(i-1)*Fa2+FlangeDia/2, y1-FlangeHeadTk,0,
                             x1-Fe2-(i-1)*Fa2-FlangeDia/2, y1-FlangeHeadTk,0,
@@ -2421,7 +2421,7 @@ DrawIBeamAlong(double x1, double y1,
             double WebHeadWd = Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[4];
             double WebLength = Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[5];
 
-            float F_n_AcrossOneHalf = (float)SCCIBolted.FBoltN_Accross;
+            float F_n_AlongOneHalf = (float)SCCIBolted.FBoltN_Along;
             float W_n_AlongOneHalf = (float)SCCIBolted.WBoltN_Along;
             float W_n_AcrossOneHalf = (float)SCCIBolted.WBoltN_Accross;
 
@@ -2432,7 +2432,7 @@ DrawIBeamAlong(double x1, double y1,
             AutoCAD.AcadLayers layers = AcadDoc.Layers;
             AcadDoc.ActiveLayer = layers.Item(LayerIndex); ;
 
-            x1 = x1 + b_one + 150 + 50+ Fe2 + (F_n_AcrossOneHalf - 1) * Fa2 + Fe2;
+            x1 = x1 + b_one + 150 + 50+ Fe2 + (F_n_AlongOneHalf - 1) * Fa2 + Fe2;
 
             double y1orign = y1;
 
@@ -2535,7 +2535,7 @@ DrawIBeamAlong(double x1, double y1,
             double FlangeHeadWd = Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[4];
             double FlangeLength = Bolt.GetBoltProp(SCCIBolted.FlangeBoltDia)[5];
 
-            float F_n_AcrossOneHalf = (float)SCCIBolted.FBoltN_Accross;
+            float F_n_AlongOneHalf = (float)SCCIBolted.FBoltN_Along;
             float W_n_AlongOneHalf = (float)SCCIBolted.WBoltN_Along;
             float W_n_AcrossOneHalf = (float)SCCIBolted.WBoltN_Accross;
 
@@ -2548,7 +2548,7 @@ DrawIBeamAlong(double x1, double y1,
 
             double y1orign = y1;
 
-            x1 = x1 + b_one + 150 + 50 + Fe2 + (F_n_AcrossOneHalf - 1) * Fa2 + Fe2;
+            x1 = x1 + b_one + 150 + 50 + Fe2 + (F_n_AlongOneHalf - 1) * Fa2 + Fe2;
             double x1orign = x1;
 
             // The upper chain starts 17 above the flange bolt tips, which are t1 + FlangeNutTk +
@@ -2568,8 +2568,8 @@ DrawIBeamAlong(double x1, double y1,
 
             // Ticks at the joint and at the far plate end, with the chain line between them, all
             // mirrored to the right half.
-            double[] pt5 = { x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2, y1+2, 0,
-                             x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2, y1-2, 0 };
+            double[] pt5 = { x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2, y1+2, 0,
+                             x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2, y1-2, 0 };
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt5);
 
@@ -2580,7 +2580,7 @@ DrawIBeamAlong(double x1, double y1,
                            );
 
             double[] pt6 = { x1, y1, 0,
-                             x1-Fe2-(F_n_AcrossOneHalf-1)*Fa2-Fe2, y1, 0 };
+                             x1-Fe2-(F_n_AlongOneHalf-1)*Fa2-Fe2, y1, 0 };
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt6);
 
@@ -2591,7 +2591,7 @@ DrawIBeamAlong(double x1, double y1,
                            );
 
             // One tick per bolt position, mirrored to the right half.
-            for (int i = 1; i <= F_n_AcrossOneHalf; i++)
+            for (int i = 1; i <= F_n_AlongOneHalf; i++)
             {
                 double[] pt7 = { x1-Fe2-(i-1)*Fa2,y1+2,0,
                              x1-Fe2-(i-1)*Fa2,y1-2,0 };
@@ -2609,7 +2609,7 @@ DrawIBeamAlong(double x1, double y1,
 
             // Left-half labels: Fe2 at the joint end (i == 1) and at the far end (i == n), and Fa2
             // centred between bolt i-1 and bolt i. With n=1 both Fe2 labels are placed.
-            for (int i = 1; i <= F_n_AcrossOneHalf; i++)
+            for (int i = 1; i <= F_n_AlongOneHalf; i++)
             {
                 if(i==1)
                 text=AcadDoc.ModelSpace
@@ -2618,7 +2618,7 @@ DrawIBeamAlong(double x1, double y1,
                       new double[] {x1 - Fe2 / 2, y1 + 10, 0},
                       17);
 
-                if (i == F_n_AcrossOneHalf)
+                if (i == F_n_AlongOneHalf)
                     text = AcadDoc.ModelSpace
                           .AddText(
                           Fe2.ToString(),
@@ -2636,7 +2636,7 @@ DrawIBeamAlong(double x1, double y1,
 
             // The right-half labels are added directly at the mirrored positions rather than
             // mirrored, since x1 + 10 is the image of x1 about x1 + 5.
-            for (int i = 1; i <= F_n_AcrossOneHalf; i++)
+            for (int i = 1; i <= F_n_AlongOneHalf; i++)
             {
                 if (i == 1)
                     text = AcadDoc.ModelSpace
@@ -2645,7 +2645,7 @@ DrawIBeamAlong(double x1, double y1,
                           new double[] { x1+10+Fe2 / 2, y1 + 10, 0 },
                           17);
 
-                if (i == F_n_AcrossOneHalf)
+                if (i == F_n_AlongOneHalf)
                     text = AcadDoc.ModelSpace
                           .AddText(
                           Fe2.ToString(),
@@ -2665,23 +2665,23 @@ DrawIBeamAlong(double x1, double y1,
             // and the gap.
             y1 = y1 + 40;
 
-            double[] pt8 = {x1 - Fe2 - (F_n_AcrossOneHalf - 1) * Fa2 - Fe2,y1 + 2,0,
-                            x1 - Fe2 - (F_n_AcrossOneHalf - 1) * Fa2 - Fe2,y1 - 2,0
+            double[] pt8 = {x1 - Fe2 - (F_n_AlongOneHalf - 1) * Fa2 - Fe2,y1 + 2,0,
+                            x1 - Fe2 - (F_n_AlongOneHalf - 1) * Fa2 - Fe2,y1 - 2,0
             };
 
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt8);
 
 
-            double[] pt9 = { x1+10+Fe2+ (F_n_AcrossOneHalf - 1) * Fa2 + Fe2,y1 + 2,0,
-                            x1+10+Fe2+ (F_n_AcrossOneHalf - 1) * Fa2 + Fe2,y1 - 2,0
+            double[] pt9 = { x1+10+Fe2+ (F_n_AlongOneHalf - 1) * Fa2 + Fe2,y1 + 2,0,
+                            x1+10+Fe2+ (F_n_AlongOneHalf - 1) * Fa2 + Fe2,y1 - 2,0
             };
 
             plineOne = AcadDoc.ModelSpace
                 .AddPolyline(pt9);
 
-            double[] pt10 = {x1 - Fe2 - (F_n_AcrossOneHalf - 1) * Fa2 - Fe2,y1,0,
-                            x1 +10 +Fe2+ (F_n_AcrossOneHalf - 1) * Fa2 + Fe2, y1,0
+            double[] pt10 = {x1 - Fe2 - (F_n_AlongOneHalf - 1) * Fa2 - Fe2,y1,0,
+                            x1 +10 +Fe2+ (F_n_AlongOneHalf - 1) * Fa2 + Fe2, y1,0
             };
 
             plineOne = AcadDoc.ModelSpace
@@ -2689,7 +2689,7 @@ DrawIBeamAlong(double x1, double y1,
 
             // Overall flange plate length is twice the half length plus the 10 gap. With Fe2=40,
             // Fa2=70 and n=3 that is 2*220 + 10 = 450.
-            double TotalLength = 2 * (Fe2 + (F_n_AcrossOneHalf - 1) * Fa2 + Fe2) + 10;
+            double TotalLength = 2 * (Fe2 + (F_n_AlongOneHalf - 1) * Fa2 + Fe2) + 10;
 
             text = AcadDoc.ModelSpace
                   .AddText(

@@ -93,4 +93,26 @@ public class ExportTests
         Assert.Equal(bolted, layers["3"].Any(entity => entity is AcadCircle));
         Assert.Contains(layers["4"], entity => entity is AcadText);
     }
+
+    [Fact]
+    public void ColumnCadElevationFollowsTheFlangeBoltsAlongNotAcross()
+    {
+        Window.Click("SpliceCConIBoltetBtn");
+        string along = Window.Get<TextBox>("SCC_IB_FBoltNAlong_TxtBox").Text;
+        string across = Window.Get<TextBox>("SCC_IB_FBoltNAcross_TxtBox").Text;
+        List<string> Labels() => CadDocument()["4"].OfType<AcadText>().Select(text => text.TextString).ToList();
+        var six = Labels();
+        Window.Type("SCC_IB_FBoltNAlong_TxtBox", "3");
+        var three = Labels();
+        Window.Type("SCC_IB_FBoltNAcross_TxtBox", "6");
+        var threeWider = Labels();
+        Window.Type("SCC_IB_FBoltNAcross_TxtBox", across);
+        Window.Type("SCC_IB_FBoltNAlong_TxtBox", along);
+        // The overall length 2 * (Fe2 + (n - 1) * Fa2 + Fe2) + 10, with Fe2 = 45 and Fa2 = 60.
+        Assert.Contains("790", six);
+        Assert.Contains("430", three);
+        Assert.DoesNotContain("790", three);
+        Assert.Contains("430", threeWider);
+        Assert.DoesNotContain("790", threeWider);
+    }
 }
