@@ -99,93 +99,12 @@ namespace ConnectionDesign
 
         /// <summary>
         /// Draws the web bolts through the two web plates of the cross-section, one bolt per row,
-        /// WBoltNy rows at pitch Wa1 starting We1 below the top of the web plate. The head sits on
-        /// the left plate, and the washer, nut and bolt end on the right plate, built from the web
-        /// bolt size the way DrawFlangeBolt builds the flange bolts.
+        /// WBoltNy rows at pitch Wa1 starting We1 below the top of the web plate, as the column
+        /// splice draws its own.
         /// </summary>
         private void DrawWebBolt(PaintEventArgs e, float Sc, float x1, float y1)
         {
-            g = e.Graphics;
-
-            g.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias;
-            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-
-            Pen p = new Pen(Color.FromArgb(76, 203, 76), 1);
-
-            float b = (float)SBCIBolted.b * Sc;
-            float t = (float)SBCIBolted.t * Sc;
-            float h = (float)SBCIBolted.h * Sc;
-            float s = (float)SBCIBolted.s * Sc;
-
-            float s1 = (float)SBCIBolted.s1 * Sc;
-            float h1 = (float)SBCIBolted.h1 * Sc;
-
-            float We1 = (float)SBCIBolted.We1 * Sc;
-            float Wa1 = (float)SBCIBolted.Wa1 * Sc;
-
-            // The same six bolt sizes as DrawFlangeBolt, taken for the web bolt: head width and
-            // height, washer width and height, and the width and length of the bolt end.
-            float boltSize = (float)Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[0] * Sc;
-            float boltSize1 = (float)Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[1] * Sc;
-
-            float boltSize_2 = (float)Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[2] * Sc;
-            float boltSize1_2 = (float)Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[3] * Sc;
-
-            float boltSize_3 = (float)Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[4] * Sc;
-            float boltSize1_3 = (float)Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[5] * Sc;
-
-            int WBoltNy = SBCIBolted.WBoltNy;
-
-            // xl and xr are the outer faces of the left and right web plates, and y1 becomes the
-            // top of the web plates, which are centred in the clear web depth.
-            float xl = x1 + b * 0.5f - s * 0.5f - s1;
-            float xr = x1 + b * 0.5f + s * 0.5f + s1;
-            y1 = y1 + t + (h - h1) * 0.5f;
-
-            for (int i = 0; i < WBoltNy; i++)
-            {
-                float y = y1 + We1 + i * Wa1;
-
-                //***** head *****
-                PointF p1 = new PointF(xl, y - 0.5f * boltSize);
-                PointF p2 = new PointF(xl - boltSize1, y - 0.5f * boltSize);
-                PointF p3 = new PointF(xl - boltSize1, y + 0.5f * boltSize);
-                PointF p4 = new PointF(xl, y + 0.5f * boltSize);
-                g.DrawLines(p, new PointF[] { p1, p2, p3, p4 });
-                p1 = new PointF(xl, y - 0.25f * boltSize);
-                p2 = new PointF(xl - boltSize1, y - 0.25f * boltSize);
-                g.DrawLines(p, new PointF[] { p1, p2 });
-                p1 = new PointF(xl, y + 0.25f * boltSize);
-                p2 = new PointF(xl - boltSize1, y + 0.25f * boltSize);
-                g.DrawLines(p, new PointF[] { p1, p2 });
-
-                //***** washer *****
-                p1 = new PointF(xr, y - 0.5f * boltSize_2);
-                p2 = new PointF(xr + boltSize1_2, y - 0.5f * boltSize_2);
-                p3 = new PointF(xr + boltSize1_2, y + 0.5f * boltSize_2);
-                p4 = new PointF(xr, y + 0.5f * boltSize_2);
-                g.DrawLines(p, new PointF[] { p1, p2, p3, p4 });
-
-                //***** nut *****
-                p1 = new PointF(xr + boltSize1_2, y - 0.5f * boltSize_3);
-                p2 = new PointF(xr + boltSize1_2 + boltSize1_3, y - 0.5f * boltSize_3);
-                p3 = new PointF(xr + boltSize1_2 + boltSize1_3, y + 0.5f * boltSize_3);
-                p4 = new PointF(xr + boltSize1_2, y + 0.5f * boltSize_3);
-                g.DrawLines(p, new PointF[] { p1, p2, p3, p4 });
-                p1 = new PointF(xr + boltSize1_2, y - 0.25f * boltSize_3);
-                p2 = new PointF(xr + boltSize1_2 + boltSize1_3, y - 0.25f * boltSize_3);
-                g.DrawLines(p, new PointF[] { p1, p2 });
-                p1 = new PointF(xr + boltSize1_2, y + 0.25f * boltSize_3);
-                p2 = new PointF(xr + boltSize1_2 + boltSize1_3, y + 0.25f * boltSize_3);
-                g.DrawLines(p, new PointF[] { p1, p2 });
-
-                //***** bolt end *****
-                p1 = new PointF(xr + boltSize1_2 + boltSize1_3, y - 0.25f * boltSize_3);
-                p2 = new PointF(xr + boltSize1_2 + boltSize1_3 + 3 * Sc, y - 0.25f * boltSize_3);
-                p3 = new PointF(xr + boltSize1_2 + boltSize1_3 + 3 * Sc, y + 0.25f * boltSize_3);
-                p4 = new PointF(xr + boltSize1_2 + boltSize1_3, y + 0.25f * boltSize_3);
-                g.DrawLines(p, new PointF[] { p1, p2, p3, p4 });
-            }
+            DrawInApp_SCC_IBolted.DrawBoltOnWeb(e.Graphics, Sc, x1, y1, (float)SBCIBolted.b * Sc, (float)SBCIBolted.t * Sc, (float)SBCIBolted.h * Sc, (float)SBCIBolted.s * Sc, (float)SBCIBolted.s1 * Sc, (float)SBCIBolted.h1 * Sc, (float)SBCIBolted.We1 * Sc, (float)SBCIBolted.Wa1 * Sc, SBCIBolted.WBoltNy, SBCIBolted.WebBoltDia);
         }
 
         /// <summary>
@@ -195,66 +114,7 @@ namespace ConnectionDesign
         /// </summary>
         private void DrawWebBoltDim(PaintEventArgs e, float Sc, float x1, float y1)
         {
-            g = e.Graphics;
-
-            g.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias;
-            g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
-
-            Pen p = new Pen(Color.FromArgb(180, 180, 180), 2);
-
-            float b = (float)SBCIBolted.b * Sc;
-            float t = (float)SBCIBolted.t * Sc;
-            float h = (float)SBCIBolted.h * Sc;
-            float h1 = (float)SBCIBolted.h1 * Sc;
-
-            float We1 = (float)SBCIBolted.We1 * Sc;
-            float Wa1 = (float)SBCIBolted.Wa1 * Sc;
-
-            int WBoltNy = SBCIBolted.WBoltNy;
-
-            x1 = x1 + b + 10 * Sc;
-            y1 = y1 + t + (h - h1) * 0.5f;
-
-            //***** ticks *****
-            PointF p1 = new PointF(x1 - 5 * Sc, y1);
-            PointF p2 = new PointF(x1 + 5 * Sc, y1);
-            g.DrawLines(p, new PointF[] { p1, p2 });
-            //***** ticks *****
-            p1 = new PointF(x1 - 5 * Sc, y1 + h1);
-            p2 = new PointF(x1 + 5 * Sc, y1 + h1);
-            g.DrawLines(p, new PointF[] { p1, p2 });
-
-            System.Drawing.Font drawFont = new System.Drawing.Font("Arial", 12 * Sc);
-            System.Drawing.Brush drawBrush = new SolidBrush(Color.FromArgb(180, 180, 180));
-
-            p1 = new PointF(x1 + 5 * Sc, y1 + We1 * 0.5f - 6 * Sc);
-            g.DrawString((SBCIBolted.We1).ToString(), drawFont, drawBrush, p1);
-
-            // The lower We1 label sits half an edge distance above the plate's bottom, which is
-            // the last row only when h1 = 2*We1 + (WBoltNy - 1)*Wa1.
-            p1 = new PointF(x1 + 5 * Sc, y1 + h1 - We1 * 0.5f - 6 * Sc);
-            g.DrawString((SBCIBolted.We1).ToString(), drawFont, drawBrush, p1);
-
-            for (int i = 0; i < WBoltNy; i++)
-            {
-                //***** ticks *****
-                p1 = new PointF(x1 - 5 * Sc, y1 + We1 + i * Wa1);
-                p2 = new PointF(x1 + 5 * Sc, y1 + We1 + i * Wa1);
-                g.DrawLines(p, new PointF[] { p1, p2 });
-
-                // No pitch follows the last row, so it gets no label.
-                if (i != WBoltNy - 1)
-                {
-                    p1 = new PointF(x1 + 5 * Sc, y1 + We1 + i * Wa1 + Wa1 * 0.5f - 6 * Sc);
-                    g.DrawString((Math.Round(SBCIBolted.Wa1)).ToString(), drawFont, drawBrush, p1);
-                }
-            }
-
-            p = new Pen(Color.FromArgb(180, 180, 180), 1);
-            //vertical line
-            p1 = new PointF(x1, y1);
-            p2 = new PointF(x1, y1 + h1);
-            g.DrawLines(p, new PointF[] { p1, p2 });
+            DrawInApp_SCC_IBolted.DrawVerDimOnWebBolt(e.Graphics, Sc, x1, y1, (float)SBCIBolted.b * Sc, (float)SBCIBolted.t * Sc, (float)SBCIBolted.h * Sc, (float)SBCIBolted.h1 * Sc, 10, (float)SBCIBolted.We1 * Sc, (float)SBCIBolted.Wa1 * Sc, SBCIBolted.WBoltNy, SBCIBolted.We1, SBCIBolted.Wa1);
         }
 
         /// <summary>

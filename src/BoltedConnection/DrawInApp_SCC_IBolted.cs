@@ -273,26 +273,26 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         private static void DrawBoltOnWeb(Graphics g, float Sc, float x1, float y1, SCConIBolted SCCIBolted, float b, float t, float h)
         {
+            DrawBoltOnWeb(g, Sc, x1, y1, b, t, h, (float)SCCIBolted.s_one * Sc, (float)SCCIBolted.s1 * Sc, (float)SCCIBolted.h1 * Sc, (float)SCCIBolted.We1 * Sc, (float)SCCIBolted.Wa1 * Sc, (float)SCCIBolted.WBoltN_Accross, SCCIBolted.WebBoltDia);
+        }
+
+        /// <summary>
+        /// Draws W_n_Accross web bolts, at pitch Wa1 from We1 below the top of web plates s1 thick
+        /// and h1 tall on both faces of a web s thick, in a section b wide with flanges t thick and
+        /// a web h tall. The bolted beam splice's cross-section draws its web bolts with it too.
+        /// </summary>
+        internal static void DrawBoltOnWeb(Graphics g, float Sc, float x1, float y1, float b, float t, float h, float s, float s1, float h1, float We1, float Wa1, float W_n_Accross, BoltDia WebBoltDia)
+        {
             g.SmoothingMode = SmoothingMode.AntiAlias;
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(76, 203, 76), 1);
 
-            float s = (float)SCCIBolted.s_one * Sc;
-
-            float s1 = (float)SCCIBolted.s1 * Sc;
-            float h1 = (float)SCCIBolted.h1 * Sc;
-
-            float We1 = (float)SCCIBolted.We1 * Sc;
-            float Wa1 = (float)SCCIBolted.Wa1 * Sc;
-
-            float WebDia = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[0] * Sc;
-            float WebHeadTk = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[1] * Sc;
-            float WebWd = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[2] * Sc;
-            float WebNutTk = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[3] * Sc;
-            float WebHeadWd = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[4] * Sc;
-            float WebLength = (float)Bolt.GetBoltProp(SCCIBolted.WebBoltDia)[5] * Sc;
-
-            float W_n_Accross = (float)SCCIBolted.WBoltN_Accross;
+            float WebDia = (float)Bolt.GetBoltProp(WebBoltDia)[0] * Sc;
+            float WebHeadTk = (float)Bolt.GetBoltProp(WebBoltDia)[1] * Sc;
+            float WebWd = (float)Bolt.GetBoltProp(WebBoltDia)[2] * Sc;
+            float WebNutTk = (float)Bolt.GetBoltProp(WebBoltDia)[3] * Sc;
+            float WebHeadWd = (float)Bolt.GetBoltProp(WebBoltDia)[4] * Sc;
+            float WebLength = (float)Bolt.GetBoltProp(WebBoltDia)[5] * Sc;
 
             // The outer faces of the left and right web plates, and the top of the web plates.
             float xl = x1 + b * 0.5f - s * 0.5f - s1;
@@ -806,23 +806,21 @@ namespace ConnectionDesign.BoltedConnection
         /// </summary>
         public static void DrawVerDimOnWebBoltISectionOne(PaintEventArgs e, float Sc, float x1, float y1, SCConIBolted SCCIBolted, Graphics g)
         {
-            g = e.Graphics;
+            DrawVerDimOnWebBolt(e.Graphics, Sc, x1, y1, (float)SCCIBolted.b_one * Sc, (float)SCCIBolted.t_one * Sc, (float)SCCIBolted.h_one * Sc, (float)SCCIBolted.h1 * Sc, 20, (float)SCCIBolted.We1 * Sc, (float)SCCIBolted.Wa1 * Sc, (float)SCCIBolted.WBoltN_Accross, SCCIBolted.We1, SCCIBolted.Wa1);
+        }
+
+        /// <summary>
+        /// Draws the We1, Wa1, ..., We1 chain of W_n_Accross web bolt rows, gap units right of a
+        /// section b wide with flanges t thick and a web h tall, along a web plate h1 tall centred
+        /// in the web. The bolted beam splice's cross-section draws its chain with it too.
+        /// </summary>
+        internal static void DrawVerDimOnWebBolt(Graphics g, float Sc, float x1, float y1, float b, float t, float h, float h1, float gap, float We1, float Wa1, float W_n_Accross, double We1Label, double Wa1Label)
+        {
             g.SmoothingMode = SmoothingMode.AntiAlias;
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             System.Drawing.Pen pen_8 = new System.Drawing.Pen(System.Drawing.Color.FromArgb(180, 180, 180), 2);
 
-            float b = (float)SCCIBolted.b_one * Sc;
-            float t = (float)SCCIBolted.t_one * Sc;
-            float h = (float)SCCIBolted.h_one * Sc;
-
-            float h1 = (float)SCCIBolted.h1 * Sc;
-
-            float We1 = (float)SCCIBolted.We1 * Sc;
-            float Wa1 = (float)SCCIBolted.Wa1 * Sc;
-
-            float W_n_Accross = (float)SCCIBolted.WBoltN_Accross;
-
-            x1 = x1 + b + 20 * Sc;
+            x1 = x1 + b + gap * Sc;
             y1 = y1 + t + (h - h1) * 0.5f;
 
             PointF point1 = new PointF(x1 - 5 * Sc, y1);
@@ -837,12 +835,12 @@ namespace ConnectionDesign.BoltedConnection
             System.Drawing.Brush solidBrush = new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(180, 180, 180));
 
             point1 = new PointF(x1 + 5 * Sc, y1 + We1 * 0.5f - 6 * Sc);
-            g.DrawString(SCCIBolted.We1.ToString(), drawFont, solidBrush, point1);
+            g.DrawString(We1Label.ToString(), drawFont, solidBrush, point1);
 
             // The lower We1 label is half an edge distance above the plate's bottom, which is the
             // last row only when h1 = 2*We1 + (rows - 1)*Wa1, as Wa1 is worked out.
             point1 = new PointF(x1 + 5 * Sc, y1 + h1 - We1 * 0.5f - 6 * Sc);
-            g.DrawString(SCCIBolted.We1.ToString(), drawFont, solidBrush, point1);
+            g.DrawString(We1Label.ToString(), drawFont, solidBrush, point1);
 
             for (int i = 1; i <= W_n_Accross; i++)
             {
@@ -853,7 +851,7 @@ namespace ConnectionDesign.BoltedConnection
                 if (i != W_n_Accross)
                 {
                     point1 = new PointF(x1 + 5 * Sc, y1 + We1 + (i - 1) * Wa1 + Wa1 * 0.5f - 6 * Sc);
-                    g.DrawString(Math.Round(SCCIBolted.Wa1).ToString(), drawFont, solidBrush, point1);
+                    g.DrawString(Math.Round(Wa1Label).ToString(), drawFont, solidBrush, point1);
                 }
             }
 
