@@ -741,7 +741,7 @@ DrawBoltOnFlangeBeamCadOne(
             // Adds one tick and one Fa1 label per gap in the left half, each mirrored to the right
             // half. The test i < n/2 runs once for 4 across and twice for 6, matching the gaps
             // between one half's columns.
-            x1 = x1orign + Fe1;
+            x1 = x1orign + Fe1 - (b1 - b) / 2;
             for (int i = 1; i < F_n_AcrossOneHalf / 2f; i++)
             {
                 double[] pt28 = {x1+Fa1,y1+17,0,
