@@ -362,8 +362,8 @@ namespace ConnectionDesign
             line = this.AcadDoc.ModelSpace.AddPolyline(array4_y);
 
             // Overall length is both rows plus the gap. For example, Fe2 = 50, Fa2 = 80 and FBoltN
-            // = 3 give 50 + 160 + 50 + 10 = 270.
-            double extr = Fe2 + (FBoltN - 1) * Fa2 + Fe2 + 10;
+            // = 3 give 2 * (50 + 160 + 50) + 10 = 530.
+            double extr = 2 * (Fe2 + (FBoltN - 1) * Fa2 + Fe2) + 10;
             text = this.AcadDoc.ModelSpace.AddText(extr.ToString(), new double[3] { x1 + 5, y1 + 10, 0.0 }, 17.0);
         }
 
