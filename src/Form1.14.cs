@@ -252,7 +252,7 @@ namespace ConnectionDesign
             // Weld strengths are in kg. Fue is in kg/cm², and the weld size and length are
             // converted from mm to cm by 0.1. The factor 0.707 converts leg size to throat.
             double rn1 = 0.6 * WeldedConnection.Electrod.GetElecFu(SBCIWelded.Elec) * 0.707 * SBCIWelded.WeldPlateOnFlange * 0.1 * 2 * SBCIWelded.Lf / 2 * 0.1;
-            double rn2 = 0.6 * WeldedConnection.Electrod.GetElecFu(SBCIWelded.Elec) * 0.707 * SBCIWelded.WeldPlateOnFlange * 0.1 * 2 * SBCIWelded.b * 0.1;
+            double rn2 = 0.6 * WeldedConnection.Electrod.GetElecFu(SBCIWelded.Elec) * 0.707 * SBCIWelded.WeldPlateOnFlange * 0.1 * SBCIWelded.b * 0.1;
 
             double rnc1 = rn1 + rn2;
             // Two combinations of the longitudinal and transverse welds are formed, and the larger
@@ -275,7 +275,7 @@ namespace ConnectionDesign
 
             s = "A_wel=0.707a_w l_(weld-fl)=" + R(0.707 * SBCIWelded.WeldPlateOnFlange * 0.1 * 2 * SBCIWelded.Lf / 2 * 0.1) + " cm^2  ,A_wet=0.707a_w l_(weld-ft)=" + R(0.707 * SBCIWelded.WeldPlateOnFlange * 0.1 * SBCIWelded.b * 0.1) + " cm^2";
             CreateMath(s);
-            s = "l_(weld-fl)=2L_(p-Flange)=" + R(2 * SBCIWelded.Lf / 2 * 0.1) + " cm  ,l_(weld-ft)=2b=" + R(SBCIWelded.b * 0.1) + " cm";
+            s = "l_(weld-fl)=2L_(p-Flange)=" + R(2 * SBCIWelded.Lf / 2 * 0.1) + " cm  ,l_(weld-ft)=b=" + R(SBCIWelded.b * 0.1) + " cm";
             CreateMath(s);
 
             // The weld capacity in kg is changed to T by 0.001 so it can be compared with t.
@@ -402,8 +402,8 @@ namespace ConnectionDesign
 
             // ixp1 and iyp1 are in mm⁴. The factor 1e-12 in tu converts them to m⁴, which gives tu
             // in T/m². The factor 0.1 then changes that to kg/cm².
-            double ixp1 = 2 * (Math.Pow(SBCIWelded.h1, 3) * SBCIWelded.s1 / 12 + 2 * (Math.Pow(SBCIWelded.h1 * 0.5, 2) * SBCIWelded.Lw * 0.5 * 0.707 * SBCIWelded.WeldPlateOnWeb));
-            double iyp1 = 2 * (Math.Pow(SBCIWelded.Lw * 0.5 - x * 1000, 2) * SBCIWelded.h1 * 0.707 * SBCIWelded.WeldPlateOnWeb + Math.Pow(x * 1000 * 0.5, 2) * x * 1000 * 0.707 * SBCIWelded.WeldPlateOnWeb + Math.Pow(SBCIWelded.Lw / 4 - x * 1000 / 2, 2) * (SBCIWelded.Lw / 2 - x * 1000) * 0.707 * SBCIWelded.WeldPlateOnWeb);
+            double ixp1 = 2 * (Math.Pow(SBCIWelded.h1, 3) * 0.707 * SBCIWelded.WeldPlateOnWeb / 12 + 2 * (Math.Pow(SBCIWelded.h1 * 0.5, 2) * SBCIWelded.Lw * 0.5 * 0.707 * SBCIWelded.WeldPlateOnWeb));
+            double iyp1 = 2 * (Math.Pow(SBCIWelded.Lw * 0.5 - x * 1000, 2) * SBCIWelded.h1 * 0.707 * SBCIWelded.WeldPlateOnWeb + 2 * (Math.Pow(x * 1000 * 0.5, 2) * x * 1000 * 0.707 * SBCIWelded.WeldPlateOnWeb + Math.Pow(SBCIWelded.Lw / 4 - x * 1000 / 2, 2) * (SBCIWelded.Lw / 2 - x * 1000) * 0.707 * SBCIWelded.WeldPlateOnWeb));
             double jxp1 = ixp1 + iyp1;
             double tu = R(R(mw + vu * x) * c / (jxp1 * 0.000000000001));
 
@@ -413,7 +413,7 @@ namespace ConnectionDesign
             CreateMath(s);
             s = "I_x=2((h_w^3 a_w)/12+2(h_w/2)^2  L_(p-Web)/2 a_w)=" + R(ixp1 * 0.0001) + " mm^4";
             CreateMath(s);
-            s = "I_y=2((L_(p-Web)/2-x_c )^2 h_w a_w+(x_c/2)^2 x_c a_w+((L_(p-Web)/2-x_c)/2)^2 (L_(p-Web)/2-x_c ) a_w)=" + R(iyp1 * 0.0001) + " mm^4";
+            s = "I_y=2((L_(p-Web)/2-x_c )^2 h_w a_w+2((x_c/2)^2 x_c a_w+((L_(p-Web)/2-x_c)/2)^2 (L_(p-Web)/2-x_c ) a_w))=" + R(iyp1 * 0.0001) + " mm^4";
             CreateMath(s);
             s = $"vx=τSinθ=" + R(tu * 0.1 * sinTeta) + "  ,vy=τCosθ=" + R(tu * 0.1 * cosTeta);
             CreateMath(s);
