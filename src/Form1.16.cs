@@ -11,7 +11,7 @@ namespace ConnectionDesign
     {
 
         /// <summary>
-        /// Handles edits to the across-web bolt count. Empty text falls back to 4; negative,
+        /// Handles edits to the across-web bolt count. Empty text falls back to 4; zero, negative,
         /// unparsable or 1 is rejected with a message and reset to 4. Writing Text inside this
         /// handler raises TextChanged again, so the handler re-enters with the default value before
         /// the outer call finishes.
@@ -28,7 +28,7 @@ namespace ConnectionDesign
             }
             if (Double.TryParse(SCC_IB_WBoltNAcross_TxtBox.Text, out double result1))
             {
-                if (result1 < 0)
+                if (result1 <= 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SCC_IB_WBoltNAcross_TxtBox.Text = "4";
