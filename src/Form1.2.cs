@@ -514,8 +514,10 @@ namespace ConnectionDesign
             SBCIBolted.h1 = d;
 
             // This uses the same pitch rule as Wa1 in the column splice, with WBoltNy as the bolt
-            // count. For example, h1 = 270, We1 = 35 and WBoltNy = 4 give ≈ 66.67.
-            SBC_IB_Wa1_TxtBox.Text = ((SBCIBolted.h1 - 2 * SBCIBolted.We1) / (SBCIBolted.WBoltNy - 1)).ToString();
+            // count. For example, h1 = 270, We1 = 35 and WBoltNy = 4 give ≈ 66.67. With fewer than
+            // two rows Wa1 is left as is.
+            if (SBCIBolted.WBoltNy > 1)
+                SBC_IB_Wa1_TxtBox.Text = ((SBCIBolted.h1 - 2 * SBCIBolted.We1) / (SBCIBolted.WBoltNy - 1)).ToString();
 
             DrawPanel.Invalidate();
 

@@ -195,9 +195,9 @@ namespace ConnectionDesign
             SBCIBolted.We1 = deleted;
             // Wa1 spreads the web depth left after both edge distances evenly over the gaps
             // between WBoltNy rows, e.g. h1 = 300, We1 = 30, WBoltNy = 4 gives (300 - 60) / 3 =
-            // 80. With one row the divisor is zero and the double division yields infinity or NaN
-            // instead of throwing.
-            SBC_IB_Wa1_TxtBox.Text = ((SBCIBolted.h1 - (2 * SBCIBolted.We1)) / (SBCIBolted.WBoltNy - 1)).ToString();
+            // 80. With fewer than two rows there is no gap between rows, so Wa1 is left as is.
+            if (SBCIBolted.WBoltNy > 1)
+                SBC_IB_Wa1_TxtBox.Text = ((SBCIBolted.h1 - (2 * SBCIBolted.We1)) / (SBCIBolted.WBoltNy - 1)).ToString();
 
             // Re-drawing
             DrawPanel.Invalidate();
@@ -368,7 +368,8 @@ namespace ConnectionDesign
             // Same derivation as in the We1 handler; both must stay identical so Wa1 follows
             // whichever of We1 or WBoltNy changed last. WBoltNy is an int, but the rest of the
             // expression is double, so the result keeps its fraction.
-            SBC_IB_Wa1_TxtBox.Text = ((SBCIBolted.h1 - (2 * SBCIBolted.We1)) / (SBCIBolted.WBoltNy - 1)).ToString();
+            if (SBCIBolted.WBoltNy > 1)
+                SBC_IB_Wa1_TxtBox.Text = ((SBCIBolted.h1 - (2 * SBCIBolted.We1)) / (SBCIBolted.WBoltNy - 1)).ToString();
 
             // Re-drawing
             DrawPanel.Invalidate();
