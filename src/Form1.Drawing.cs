@@ -152,8 +152,8 @@ namespace ConnectionDesign
             p9 = new PointF(x1 + 5 * Sc + Fe2 + (FBoltN - 1) * Fa2 + Fe2, y1);
             g.DrawLines(yellowpen, new[] { p8, p9 });
             //====Dim1
-            //Fe2 + widthbolt*nBolt + Fe2
-            Wlimit = Fe2 + (FBoltN - 1) * Fa2 + Fe2 + 10 * Sc;
+            //2 * (Fe2 + widthbolt*nBolt + Fe2) + gap
+            Wlimit = 2 * (Fe2 + (FBoltN - 1) * Fa2 + Fe2) + 10 * Sc;
             p5 = new PointF(x1, y1 - 20 * Sc);
             g.DrawString((Wlimit / Sc).ToString(), Arial, DimBrush, p5);
             //***********************************************************************************************
