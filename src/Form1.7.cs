@@ -258,11 +258,10 @@ namespace ConnectionDesign
         private void SavePanel1AsPng(Panel panel, string filePath)
         {
             int NewH = (int)(100 + (2 * SBCIBolted.t + SBCIBolted.h * 1.5 + 30) * Sc);
-            // Height is fixed at 200 px whatever the panel height, so taller content is cut off.
-            using (System.Drawing.Bitmap bitmap = new System.Drawing.Bitmap(panel.Width, 200))
+            using (System.Drawing.Bitmap bitmap = new System.Drawing.Bitmap(panel.Width, NewH))
             {
                 // Copy the panel content into the bitmap
-                panel.DrawToBitmap(bitmap, new System.Drawing.Rectangle(10, 10, bitmap.Width, bitmap.Height));
+                panel.DrawToBitmap(bitmap, new System.Drawing.Rectangle(0, 0, bitmap.Width, bitmap.Height));
 
                 // Save the bitmap as PNG
                 bitmap.Save(filePath, System.Drawing.Imaging.ImageFormat.Png);

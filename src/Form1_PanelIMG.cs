@@ -63,11 +63,11 @@ public partial class Form1 : Form
     {
         int height = (int)(100 + (2 * SBCIWelded.t + SBCIWelded.h * 1.5 + 30) * Sc);
 
-        // The bitmap is always 200 px high whatever the section, and the computed height above is
-        // not used for it; the capture starts at (10, 10) inside the panel.
-        using (Bitmap bitmap = new Bitmap(panel.Width, 200))
+        // The bitmap takes the computed height above, and the capture starts at (0, 0) inside
+        // the panel.
+        using (Bitmap bitmap = new Bitmap(panel.Width, height))
         {
-            panel.DrawToBitmap(bitmap, new Rectangle(10, 10, bitmap.Width, bitmap.Height));
+            panel.DrawToBitmap(bitmap, new Rectangle(0, 0, bitmap.Width, bitmap.Height));
             bitmap.Save(filePath, System.Drawing.Imaging.ImageFormat.Png);
         }
     }
