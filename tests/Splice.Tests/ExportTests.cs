@@ -95,6 +95,15 @@ public class ExportTests
     }
 
     [Fact]
+    public void BoltedBeamCadOverallLengthSpansBothBoltGroups()
+    {
+        Window.Click("SpliceBConBoltedBtn");
+        var labels = CadDocument()["4"].OfType<AcadText>().Select(text => text.TextString);
+        // 2 * (50 + 4 * 60 + 50) + 10, over the elevation and on each of the two plate details.
+        Assert.Equal(3, labels.Count(label => label == "690"));
+    }
+
+    [Fact]
     public void ColumnCadElevationFollowsTheFlangeBoltsAlongNotAcross()
     {
         Window.Click("SpliceCConIBoltetBtn");

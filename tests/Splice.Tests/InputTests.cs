@@ -40,6 +40,29 @@ public class InputTests
     }
 
     [Fact]
+    public void WebBoltCountsThatLeaveNoPitchKeepThePitchSound()
+    {
+        Window.Click("SpliceCConIBoltetBtn");
+        int refused = Window.Dismissed(() => Window.Type("SCC_IB_WBoltNAcross_TxtBox", "0"));
+        string across = Window.Get<TextBox>("SCC_IB_WBoltNAcross_TxtBox").Text;
+        double columnPitch = Window.Get<SCConIBolted>("SCCIBolted").Wa1;
+        Window.Type("SCC_IB_WBoltNAcross_TxtBox", "4");
+
+        Window.Click("SpliceBConBoltedBtn");
+        string pitch = Window.Get<TextBox>("SBC_IB_Wa1_TxtBox").Text;
+        Window.Type("SBC_IB_WBoltNy_TxtBox", "1");
+        Window.Type("SBC_IB_We1_TxtBox", "40");
+        string onePitch = Window.Get<TextBox>("SBC_IB_Wa1_TxtBox").Text;
+        Window.Type("SBC_IB_We1_TxtBox", "30");
+        Window.Type("SBC_IB_WBoltNy_TxtBox", "4");
+
+        Assert.Equal(1, refused);
+        Assert.Equal("4", across);
+        Assert.True(columnPitch > 0);
+        Assert.Equal(pitch, onePitch);
+    }
+
+    [Fact]
     public void ClearingRyRestoresItsDefaultWithoutComplaint()
     {
         Window.Click("SpliceBConWelded");

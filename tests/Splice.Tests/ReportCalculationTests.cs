@@ -131,6 +131,18 @@ public class WeldedBeamReportTests : ReportCase
         Window.Click("SpliceBConWelded");
         Assert.Contains("[picture: " + Path.Combine(Path.GetTempPath(), "WeldWeb.png") + "]", Report());
     }
+
+    [Fact]
+    public void WeldChecksCountTheWeldsAsDrawn()
+    {
+        Window.Click("SpliceBConWelded");
+        string document = Report();
+        // One end weld across the flange (b = 150) per flange plate: 0.6 * 4200 * 0.707 * 0.7 * 15.
+        Assert.EndsWith("=18707.2 kg", Line(document, "R_nwt="));
+        // Each web plate's end weld at the weld throat, and both of its long welds.
+        Assert.EndsWith("=6701.8 mm^4", Line(document, "I_x="));
+        Assert.EndsWith("=1653.1 mm^4", Line(document, "I_y="));
+    }
 }
 
 public class BoltedColumnReportTests : ReportCase
