@@ -39,9 +39,9 @@ namespace ConnectionDesign
             }
 
             // Only a value below zero is rejected; zero passes and reaches the model as is.
-            if (double.TryParse(SBC_IB_Fe1_TxtBox.Text, out double deleted1))
+            if (double.TryParse(SBC_IB_Fe1_TxtBox.Text, out double result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_Fe1_TxtBox.Text = "45";
@@ -56,12 +56,12 @@ namespace ConnectionDesign
             // Parses again because the checks above may have replaced the text with the default.
             // By this point the text always parses, so the out value is never the zero TryParse
             // gives on failure.
-            double.TryParse(SBC_IB_Fe1_TxtBox.Text, out double deleted);
-            SBCIBolted.Fe1 = deleted;
+            double.TryParse(SBC_IB_Fe1_TxtBox.Text, out double Result);
+            SBCIBolted.Fe1 = Result;
             // Fa1 is derived, not typed: flange plate width minus both edge distances, e.g. b1 =
             // 200 with Fe1 = 45 gives 200 - 90 = 110. Writing it here raises Fa1's own
             // TextChanged, so the value passes that handler's checks before it reaches the model.
-            SBC_IB_Fa1_TxtBox.Text =  (SBCIBolted.b1 - (2 * deleted)).ToString();
+            SBC_IB_Fa1_TxtBox.Text =  (SBCIBolted.b1 - (2 * Result)).ToString();
 
             // Re-drawing
             DrawPanel.Invalidate();
@@ -80,9 +80,9 @@ namespace ConnectionDesign
                     SBC_IB_Fe2_TxtBox.Text = "50";
             }
 
-            if (double.TryParse(SBC_IB_Fe2_TxtBox.Text, out double deleted1))
+            if (double.TryParse(SBC_IB_Fe2_TxtBox.Text, out double result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_Fe2_TxtBox.Text = "50";
@@ -94,8 +94,8 @@ namespace ConnectionDesign
                 SBC_IB_Fe2_TxtBox.Text = "50";
             }
 
-            double.TryParse(SBC_IB_Fe2_TxtBox.Text, out double deleted);
-            SBCIBolted.Fe2 = deleted;
+            double.TryParse(SBC_IB_Fe2_TxtBox.Text, out double Result);
+            SBCIBolted.Fe2 = Result;
 
             // Re-drawing
             DrawPanel.Invalidate();
@@ -111,9 +111,9 @@ namespace ConnectionDesign
                     SBC_IB_Fa1_TxtBox.Text = "90";
             }
 
-            if (double.TryParse(SBC_IB_Fa1_TxtBox.Text, out double deleted1))
+            if (double.TryParse(SBC_IB_Fa1_TxtBox.Text, out double result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_Fa1_TxtBox.Text = "90";
@@ -125,8 +125,8 @@ namespace ConnectionDesign
                 SBC_IB_Fa1_TxtBox.Text = "90";
             }
 
-            double.TryParse(SBC_IB_Fa1_TxtBox.Text, out double deleted);
-            SBCIBolted.Fa1 = deleted;
+            double.TryParse(SBC_IB_Fa1_TxtBox.Text, out double Result);
+            SBCIBolted.Fa1 = Result;
 
             // Re-drawing
             DrawPanel.Invalidate();
@@ -142,9 +142,9 @@ namespace ConnectionDesign
                     SBC_IB_Fa2_TxtBox.Text = "60";
             }
 
-            if (double.TryParse(SBC_IB_Fa2_TxtBox.Text, out double deleted1))
+            if (double.TryParse(SBC_IB_Fa2_TxtBox.Text, out double result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_Fa2_TxtBox.Text = "60";
@@ -158,8 +158,8 @@ namespace ConnectionDesign
                 SBC_IB_Fa2_TxtBox.Text = "30";
             }
 
-            double.TryParse(SBC_IB_Fa2_TxtBox.Text, out double deleted);
-            SBCIBolted.Fa2 = deleted;
+            double.TryParse(SBC_IB_Fa2_TxtBox.Text, out double Result);
+            SBCIBolted.Fa2 = Result;
 
             // Re-drawing
             DrawPanel.Invalidate();
@@ -175,9 +175,9 @@ namespace ConnectionDesign
                     SBC_IB_We1_TxtBox.Text = "30";
             }
 
-            if (double.TryParse(SBC_IB_We1_TxtBox.Text, out double deleted1))
+            if (double.TryParse(SBC_IB_We1_TxtBox.Text, out double result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_We1_TxtBox.Text = "30";
@@ -191,8 +191,8 @@ namespace ConnectionDesign
                 SBC_IB_We1_TxtBox.Text = "60";
             }
 
-            double.TryParse(SBC_IB_We1_TxtBox.Text, out double deleted);
-            SBCIBolted.We1 = deleted;
+            double.TryParse(SBC_IB_We1_TxtBox.Text, out double Result);
+            SBCIBolted.We1 = Result;
             // Wa1 spreads the web depth left after both edge distances evenly over the gaps
             // between WBoltNy rows, e.g. h1 = 300, We1 = 30, WBoltNy = 4 gives (300 - 60) / 3 =
             // 80. With fewer than two rows there is no gap between rows, so Wa1 is left as is.
@@ -213,9 +213,9 @@ namespace ConnectionDesign
                     SBC_IB_We2_TxtBox.Text = "50";
             }
 
-            if (double.TryParse(SBC_IB_We2_TxtBox.Text, out double deleted1))
+            if (double.TryParse(SBC_IB_We2_TxtBox.Text, out double result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_We2_TxtBox.Text = "50";
@@ -227,8 +227,8 @@ namespace ConnectionDesign
                 SBC_IB_We2_TxtBox.Text = "50";
             }
 
-            double.TryParse(SBC_IB_We2_TxtBox.Text, out double deleted);
-            SBCIBolted.We2 = deleted;
+            double.TryParse(SBC_IB_We2_TxtBox.Text, out double Result);
+            SBCIBolted.We2 = Result;
 
             // Re-drawing
             DrawPanel.Invalidate();
@@ -257,9 +257,9 @@ namespace ConnectionDesign
                     SBC_IB_Wa2_TxtBox.Text = "60";
             }
 
-            if (double.TryParse(SBC_IB_Wa2_TxtBox.Text, out double deleted1))
+            if (double.TryParse(SBC_IB_Wa2_TxtBox.Text, out double result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_Wa2_TxtBox.Text = "60";
@@ -271,8 +271,8 @@ namespace ConnectionDesign
                 SBC_IB_Wa2_TxtBox.Text = "60";
             }
 
-            double.TryParse(SBC_IB_Wa2_TxtBox.Text, out double deleted);
-            SBCIBolted.Wa2 = deleted;
+            double.TryParse(SBC_IB_Wa2_TxtBox.Text, out double Result);
+            SBCIBolted.Wa2 = Result;
 
             // Re-drawing
             DrawPanel.Invalidate();
@@ -289,9 +289,9 @@ namespace ConnectionDesign
 
             // Bolt counts parse as int, so a decimal entry such as 2.5 fails and is reset to the
             // default. Zero is still accepted.
-            if (int.TryParse(SBC_IB_FBoltN_TxtBox.Text, out int deleted1))
+            if (int.TryParse(SBC_IB_FBoltN_TxtBox.Text, out int result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_FBoltN_TxtBox.Text = "4";
@@ -303,8 +303,8 @@ namespace ConnectionDesign
                 SBC_IB_FBoltN_TxtBox.Text = "4";
             }
 
-            int.TryParse(SBC_IB_FBoltN_TxtBox.Text, out int deleted);
-            SBCIBolted.FBoltN = deleted;
+            int.TryParse(SBC_IB_FBoltN_TxtBox.Text, out int Result);
+            SBCIBolted.FBoltN = Result;
 
             // Re-drawing
             DrawPanel.Invalidate();
@@ -319,9 +319,9 @@ namespace ConnectionDesign
                     SBC_IB_WBoltNx_TxtBox.Text = "3";
             }
 
-            if (int.TryParse(SBC_IB_WBoltNx_TxtBox.Text, out int deleted1))
+            if (int.TryParse(SBC_IB_WBoltNx_TxtBox.Text, out int result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_WBoltNx_TxtBox.Text = "3";
@@ -333,8 +333,8 @@ namespace ConnectionDesign
                 SBC_IB_WBoltNx_TxtBox.Text = "3";
             }
 
-            int.TryParse(SBC_IB_WBoltNx_TxtBox.Text, out int deleted);
-            SBCIBolted.WBoltNx = deleted;
+            int.TryParse(SBC_IB_WBoltNx_TxtBox.Text, out int Result);
+            SBCIBolted.WBoltNx = Result;
 
             // Re-drawing
             DrawPanel.Invalidate();
@@ -349,9 +349,9 @@ namespace ConnectionDesign
                     SBC_IB_WBoltNy_TxtBox.Text = "4";
             }
 
-            if (int.TryParse(SBC_IB_WBoltNy_TxtBox.Text, out int deleted1))
+            if (int.TryParse(SBC_IB_WBoltNy_TxtBox.Text, out int result1))
             {
-                if (deleted1 < 0)
+                if (result1 < 0)
                 {
                     MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
                     SBC_IB_WBoltNy_TxtBox.Text = "4";
@@ -363,8 +363,8 @@ namespace ConnectionDesign
                 SBC_IB_WBoltNy_TxtBox.Text = "4";
             }
 
-            int.TryParse(SBC_IB_WBoltNy_TxtBox.Text, out int deleted);
-            SBCIBolted.WBoltNy = deleted;
+            int.TryParse(SBC_IB_WBoltNy_TxtBox.Text, out int Result);
+            SBCIBolted.WBoltNy = Result;
             // Same derivation as in the We1 handler; both must stay identical so Wa1 follows
             // whichever of We1 or WBoltNy changed last. WBoltNy is an int, but the rest of the
             // expression is double, so the result keeps its fraction.
