@@ -644,8 +644,8 @@ namespace ConnectionDesign
             double.TryParse(SBC_IB_b2f_TxtBox.Text, out b2f);
             double FBoltFu = 0;
             double.TryParse(SBC_IB_BoltFu_TxtBox.Text, out FBoltFu);
-            BoltDia FBoltDia = GetBoltDia(SBC_IB_WBoltDia_ComboBox.SelectedIndex);
-            BoltDia WBoltDia = GetBoltDia(SBC_IB_FBoltDia_ComboBox.SelectedIndex);
+            BoltDia WBoltDia = GetBoltDia(SBC_IB_WBoltDia_ComboBox.SelectedIndex);
+            BoltDia FBoltDia = GetBoltDia(SBC_IB_FBoltDia_ComboBox.SelectedIndex);
             BoltTb BoltTb = GetBoltTb(SBC_IB_BoltTb_ComboBox.SelectedIndex);
 
             double Fe1 = 0;
@@ -687,7 +687,7 @@ namespace ConnectionDesign
             // The constructor takes 25 values in this fixed positional order, so a swap between
             // two doubles would not be caught by the compiler. Length, La, W and the axial load Pu
             // are assigned afterwards.
-            SBCIBolted = new SBConIBolted(tf, bf, tw, hw, tfp, bfp, twp, hwp, t2f, b2f, FBoltFu, FBoltDia, WBoltDia,
+            SBCIBolted = new SBConIBolted(tf, bf, tw, hw, tfp, bfp, twp, hwp, t2f, b2f, FBoltFu, WBoltDia, FBoltDia,
                 BoltTb, Fe1, Fe2, Fa1, Fa2, We1, We2, Wa1, Wa2, FBoltN, WBoltNx, WBoltNy);
             SBCIBolted.L = L;
             SBCIBolted.La = La;
