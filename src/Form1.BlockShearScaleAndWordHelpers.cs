@@ -16,15 +16,15 @@ namespace ConnectionDesign
         private void DrawBlochShearFlange(float Sc,float x1, float y1, string ImagePath)
         {
             float b = (float)SBCIBolted.b * Sc;
-            float e = (float)SBCIBolted.t * Sc;
+            float t = (float)SBCIBolted.t * Sc;
             float h = (float)SBCIBolted.h * Sc;
-            float j = (float)SBCIBolted.s * Sc;
-            float l = (float)SBCIBolted.b1 * Sc;
-            float s = (float)SBCIBolted.t1 * Sc;
-            float t = (float)SBCIBolted.s1 * Sc;
-            float w = (float)SBCIBolted.h1 * Sc;
-            float Ts = (float)SBCIBolted.t2 * Sc;
-            float Rb = (float)SBCIBolted.b2 * Sc;
+            float s = (float)SBCIBolted.s * Sc;
+            float b1 = (float)SBCIBolted.b1 * Sc;
+            float t1 = (float)SBCIBolted.t1 * Sc;
+            float s1 = (float)SBCIBolted.s1 * Sc;
+            float h1 = (float)SBCIBolted.h1 * Sc;
+            float t2 = (float)SBCIBolted.t2 * Sc;
+            float b2 = (float)SBCIBolted.b2 * Sc;
             float Fe1 = (float)SBCIBolted.Fe1 * Sc;
             float Fe2 = (float)SBCIBolted.Fe2 * Sc;
             float Fa1 = (float)SBCIBolted.Fa1 * Sc;
@@ -34,15 +34,15 @@ namespace ConnectionDesign
             float Wa1 = (float)SBCIBolted.Wa1 * Sc;
             float Wa2 = (float)SBCIBolted.Wa2 * Sc;
             float FltDia = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0] * Sc;
-            float t_e = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1] * Sc;
-            float s_b = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2] * Sc;
-            float r_b = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3] * Sc;
-            float A_b = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4] * Sc;
-            float A_e = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5] * Sc;
+            float FlangeBoltHoleDia = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1] * Sc;
+            float WashDia = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2] * Sc;
+            float WashThi = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3] * Sc;
+            float NutDia = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4] * Sc;
+            float NutHei = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5] * Sc;
 
             int nColF = SBCIBolted.FBoltN;
-            int nRowW = SBCIBolted.WBoltNx;
-            int nColW = SBCIBolted.WBoltNy;
+            int nColW = SBCIBolted.WBoltNx;
+            int nRowW = SBCIBolted.WBoltNy;
 
             // The bitmap is twice the plate length, Fe2 + (nColF - 1) * Fa2 + Fe2 as drawn, plus a
             // 50 * Sc margin on each side.
@@ -71,12 +71,12 @@ namespace ConnectionDesign
             PointF P4 = new PointF(x1, y1 + b);
             g1.DrawLines(pn1, new PointF[] { P1, P2, P3, P4, P1 });
 
-            P1 = new PointF(x1, y1 + 0.5f * b - 0.5f * j);
-            P2 = new PointF(x1 + Fe2 + (nColF - 1) * Fa2 + Fe2, y1 + 0.5f * b - 0.5f * j);
+            P1 = new PointF(x1, y1 + 0.5f * b - 0.5f * s);
+            P2 = new PointF(x1 + Fe2 + (nColF - 1) * Fa2 + Fe2, y1 + 0.5f * b - 0.5f * s);
             g1.DrawLines(pn2, new PointF[] { P1, P2 });
 
-            P1 = new PointF(x1, y1 + 0.5f * b + 0.5f * j);
-            P2 = new PointF(x1 + Fe2 + (nColF - 1) * Fa2 + Fe2, y1 + 0.5f * b + 0.5f * j);
+            P1 = new PointF(x1, y1 + 0.5f * b + 0.5f * s);
+            P2 = new PointF(x1 + Fe2 + (nColF - 1) * Fa2 + Fe2, y1 + 0.5f * b + 0.5f * s);
             g1.DrawLines(pn2, new PointF[] { P1, P2 });
 
             // With nColF = 0 the loop draws no holes, but the width and the outline still use
@@ -84,10 +84,10 @@ namespace ConnectionDesign
             for (int i = 0; i <= nColF - 1; i++)
             {
                 // Each hole is drawn 2 * Sc wider than the bolt diameter, centred on its bolt
-                // position; the two rows sit Fa1 apart, starting Fe1 - 0.5 * (l - b) below the
+                // position; the two rows sit Fa1 apart, starting Fe1 - 0.5 * (b1 - b) below the
                 // plate's top edge.
-                g1.DrawEllipse(pn1, x1 + Fe2 + i * Fa2 - 0.5f * (FltDia + 2f * Sc), y1 + (Fe1 - 0.5f * (l - b)) - 0.5f * (FltDia + 2f * Sc), FltDia + 2f * Sc, FltDia + 2f * Sc);
-                g1.DrawEllipse(pn1, x1 + Fe2 + i * Fa2 - 0.5f * (FltDia + 2f * Sc), y1 + (Fe1 - 0.5f * (l - b)) + Fa1 - 0.5f * (FltDia + 2f * Sc), FltDia + 2f * Sc, FltDia + 2f * Sc);
+                g1.DrawEllipse(pn1, x1 + Fe2 + i * Fa2 - 0.5f * (FltDia + 2f * Sc), y1 + (Fe1 - 0.5f * (b1 - b)) - 0.5f * (FltDia + 2f * Sc), FltDia + 2f * Sc, FltDia + 2f * Sc);
+                g1.DrawEllipse(pn1, x1 + Fe2 + i * Fa2 - 0.5f * (FltDia + 2f * Sc), y1 + (Fe1 - 0.5f * (b1 - b)) + Fa1 - 0.5f * (FltDia + 2f * Sc), FltDia + 2f * Sc, FltDia + 2f * Sc);
             }
 
             // pn2 is replaced here, so the tear-out path is drawn solid yellow while the earlier
@@ -95,8 +95,8 @@ namespace ConnectionDesign
             pn2 = new Pen(Color.Yellow, 1f);
             // The tear-out path runs along the first bolt row to the last column, then straight up
             // to the plate edge: the shear length followed by the tension length.
-            P1 = new PointF(x1, y1 + Fe1 - 0.5f * (l - b));
-            P2 = new PointF(x1 + Fe2 + (nColF - 1) * Fa2, y1 + Fe1 - 0.5f * (l - b));
+            P1 = new PointF(x1, y1 + Fe1 - 0.5f * (b1 - b));
+            P2 = new PointF(x1 + Fe2 + (nColF - 1) * Fa2, y1 + Fe1 - 0.5f * (b1 - b));
             P3 = new PointF(x1 + Fe2 + (nColF - 1) * Fa2, y1);
             g1.DrawLines(pn2, new PointF[] { P1, P2, P3 });
 
@@ -115,15 +115,15 @@ namespace ConnectionDesign
         private void DrawBlochWebP(float Sc, float x1, float y1, string ImagePath)
         {
             float b = (float)SBCIBolted.b * Sc;
-            float e = (float)SBCIBolted.t * Sc;
+            float t = (float)SBCIBolted.t * Sc;
             float h = (float)SBCIBolted.h * Sc;
-            float j = (float)SBCIBolted.s * Sc;
-            float l = (float)SBCIBolted.b1 * Sc;
-            float s = (float)SBCIBolted.t1 * Sc;
-            float t = (float)SBCIBolted.s1 * Sc;
-            float w = (float)SBCIBolted.h1 * Sc;
-            float Ts = (float)SBCIBolted.t2 * Sc;
-            float Rb = (float)SBCIBolted.b2 * Sc;
+            float s = (float)SBCIBolted.s * Sc;
+            float b1 = (float)SBCIBolted.b1 * Sc;
+            float t1 = (float)SBCIBolted.t1 * Sc;
+            float s1 = (float)SBCIBolted.s1 * Sc;
+            float h1 = (float)SBCIBolted.h1 * Sc;
+            float t2 = (float)SBCIBolted.t2 * Sc;
+            float b2 = (float)SBCIBolted.b2 * Sc;
             float Fe1 = (float)SBCIBolted.Fe1 * Sc;
             float Fe2 = (float)SBCIBolted.Fe2 * Sc;
             float Fa1 = (float)SBCIBolted.Fa1 * Sc;
@@ -133,22 +133,22 @@ namespace ConnectionDesign
             float Wa1 = (float)SBCIBolted.Wa1 * Sc;
             float Wa2 = (float)SBCIBolted.Wa2 * Sc;
 
-            float w1 = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[0] * Sc;
-            float t_e1 = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[1] * Sc;
-            float s_b1 = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[2] * Sc;
-            float r_b1 = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[3] * Sc;
-            float A_b1 = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[4] * Sc;
-            float A_e1 = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[5] * Sc;
+            float WebDia = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[0] * Sc;
+            float WebBoltHoleDia = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[1] * Sc;
+            float WashDia = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[2] * Sc;
+            float WashThi = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[3] * Sc;
+            float NutDia = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[4] * Sc;
+            float NutHei = (float)ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[5] * Sc;
 
             int nColF = SBCIBolted.FBoltN;
-            int nRowW = SBCIBolted.WBoltNx;
-            int nColW = SBCIBolted.WBoltNy;
+            int nColW = SBCIBolted.WBoltNx;
+            int nRowW = SBCIBolted.WBoltNy;
 
-            // Width is twice the web plate length plus margins; the plate length is We2 + (nRowW -
-            // 1) * Wa2 + We2 across nRowW columns of bolts.
-            int NewW = 2 * Convert.ToInt32(50 * Sc + We2 + (nRowW - 1) * Wa2 + We2 + 50 * Sc);
+            // Width is twice the web plate length plus margins; the plate length is We2 + (nColW -
+            // 1) * Wa2 + We2 across nColW columns of bolts.
+            int NewW = 2 * Convert.ToInt32(50 * Sc + We2 + (nColW - 1) * Wa2 + We2 + 50 * Sc);
             // h1 is used as the web plate height; y1 is the padding above and below it.
-            int NewH = Convert.ToInt32(y1 + w + y1);
+            int NewH = Convert.ToInt32(y1 + h1 + y1);
             Bitmap bitmap1 = new Bitmap(NewW, NewH);
             g1 = Graphics.FromImage(bitmap1);
             g1.Clear(Color.White);
@@ -160,23 +160,23 @@ namespace ConnectionDesign
             Brush FntBrush1 = new SolidBrush(Color.FromArgb(180, 180, 180));
             Pen pn2 = new Pen(Color.YellowGreen, 1f);
             pn2.DashStyle = DashStyle.Dash;
-            x1 = 0.5f * NewW - ((We2 + (nRowW - 1) * Wa2 + We2) * 0.5f);
+            x1 = 0.5f * NewW - ((We2 + (nColW - 1) * Wa2 + We2) * 0.5f);
 
             PointF P1 = new PointF(x1, y1);
-            PointF P2 = new PointF(x1 + We2 + (nRowW - 1) * Wa2 + We2, y1);
-            PointF P3 = new PointF(x1 + We2 + (nRowW - 1) * Wa2 + We2, y1 + w);
-            PointF P4 = new PointF(x1, y1 + w);
+            PointF P2 = new PointF(x1 + We2 + (nColW - 1) * Wa2 + We2, y1);
+            PointF P3 = new PointF(x1 + We2 + (nColW - 1) * Wa2 + We2, y1 + h1);
+            PointF P4 = new PointF(x1, y1 + h1);
             g1.DrawLines(pn1, new PointF[] { P1, P2, P3, P4, P1 });
 
-            // nColW counts bolt rows down the plate, spaced Wa1 from an edge distance We1. nRowW
+            // nRowW counts bolt rows down the plate, spaced Wa1 from an edge distance We1. nColW
             // counts columns across, spaced Wa2 from We2.
-            for (int j1 = 1; j1 <= nColW; j1++)
+            for (int j1 = 1; j1 <= nRowW; j1++)
             {
-                for (int i = 1; i <= nRowW; i++)
+                for (int i = 1; i <= nColW; i++)
                 {
                     // Web holes are drawn at exactly the bolt diameter, with no clearance added as
                     // there is for the flange.
-                    g1.DrawEllipse(pn1, x1 + We2 + (i - 1) * Wa2 - 0.5f * w1, y1 + We1 + (j1 - 1) * Wa1 - 0.5f * w1, w1, w1);
+                    g1.DrawEllipse(pn1, x1 + We2 + (i - 1) * Wa2 - 0.5f * WebDia, y1 + We1 + (j1 - 1) * Wa1 - 0.5f * WebDia, WebDia, WebDia);
                 }
             }
 
@@ -184,11 +184,11 @@ namespace ConnectionDesign
             // edge.
             P1 = new PointF(x1 + We2, y1);
             P2 = new PointF(x1 + We2, y1 + We1);
-            P3 = new PointF(x1 + We2 + (nRowW - 1) * Wa2 + We2, y1 + We1);
+            P3 = new PointF(x1 + We2 + (nColW - 1) * Wa2 + We2, y1 + We1);
             g1.DrawLines(pn2, new PointF[] { P1, P2, P3 });
 
-            // With nRowW = 1 this label sits half a pitch to the left of the first column.
-            P1 = new PointF(x1 + We2 + (nRowW - 2) * Wa2 + 0.5f * Wa2, y1 + We1 + 7f * Sc);
+            // With nColW = 1 this label sits half a pitch to the left of the first column.
+            P1 = new PointF(x1 + We2 + (nColW - 2) * Wa2 + 0.5f * Wa2, y1 + We1 + 7f * Sc);
             g1.DrawString("Anv", font1, FntBrush1, P1);
             P1 = new PointF(x1 + We2, y1 - 20f * Sc);
             g1.DrawString("Ant", font1, FntBrush1, P1);

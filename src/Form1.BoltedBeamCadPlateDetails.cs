@@ -13,17 +13,17 @@ namespace ConnectionDesign
         private void DrawP1Dim(double x1, double y1, int LayerIndex)
         {
             double b = SBCIBolted.b;
-            double e = SBCIBolted.t;
+            double t = SBCIBolted.t;
             double h = SBCIBolted.h;
-            double j = SBCIBolted.s;
+            double s = SBCIBolted.s;
 
-            double l = SBCIBolted.b1;
-            double s = SBCIBolted.t1;
-            double t = SBCIBolted.s1;
-            double w = SBCIBolted.h1;
+            double b1 = SBCIBolted.b1;
+            double t1 = SBCIBolted.t1;
+            double s1 = SBCIBolted.s1;
+            double h1 = SBCIBolted.h1;
 
-            double at = SBCIBolted.t2;
-            double bw = SBCIBolted.b2;
+            double t2 = SBCIBolted.t2;
+            double b2 = SBCIBolted.b2;
 
             double Fe1 = SBCIBolted.Fe1;
             double Fe2 = SBCIBolted.Fe2;
@@ -34,12 +34,12 @@ namespace ConnectionDesign
             double Wa1 = SBCIBolted.Wa1;
             double Wa2 = SBCIBolted.Wa2;
 
-            double Fp = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0];
-            double Fc = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
-            double Fl = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2];
-            double Fs = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
-            double Fk = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4];
-            double Fm = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5];
+            double FlangeBoltDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0];
+            double FlangeBoltHoleDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
+            double WashDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2];
+            double WashThi = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
+            double NutDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4];
+            double NutHei = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5];
 
             int Fn = SBCIBolted.FBoltN;
             int Wnx = SBCIBolted.WBoltNx;
@@ -56,7 +56,7 @@ namespace ConnectionDesign
             // Places the flange dimension row 17 units above the top edge of the plate outlines,
             // which start at this same offset without the +17. DrawP1Dim and DrawP2Dim use the
             // same expression, so changing it in one place moves that row away from its plate.
-            y1 = y1 - e - h - e - s - Fs - Fm - 3 - 17 - (100 - 60) - 150 + 17;
+            y1 = y1 - t - h - t - t1 - WashThi - NutHei - 3 - 17 - (100 - 60) - 150 + 17;
             //Flange
             double[] pts = { x1, y1 + 2, 0, x1, y1 - 2, 0 };
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
@@ -110,7 +110,7 @@ namespace ConnectionDesign
             text = AcadDoc.ModelSpace.AddText(Convert.ToString(Fd), new double[] { x1 + Fe2 + (Fn - 1) * Fa2 + Fe2 + 5, y1 + 10, 0 }, 17);
             // This resets y1 to the plate's top edge without the +17, so the vertical dimensions
             // start level with the outline.
-            y1 = y11 - e - h - e - s - Fs - Fm - 3 - 17 - (100 - 60) - 150;
+            y1 = y11 - t - h - t - t1 - WashThi - NutHei - 3 - 17 - (100 - 60) - 150;
             // The vertical dimension column is placed 17 left of the plate edge. The overall
             // column is placed a further 40 out.
             x1 = x1 - 17;
@@ -141,15 +141,15 @@ namespace ConnectionDesign
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
             pts = new double[] { x1, y1, 0, x1, y1 - Fe1 - Fa1 - Fe1, 0 };
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
-            // The overall label shows b1 (l) and is centred using l, but the line above spans
+            // The overall label shows b1 and is centred using b1, but the line above spans
             // 2*Fe1+Fa1. The two agree only when b1 equals that sum.
-            text = AcadDoc.ModelSpace.AddText(Convert.ToString(l), new double[] { x1 - 0 - 17, y1 - l / 2 - 17, 0 }, 17);
-            text.Rotate(new double[] { x1 - 0 - 17, y1 - l / 2 - 17, 0 }, (90 / 180.0) * Math.PI);
+            text = AcadDoc.ModelSpace.AddText(Convert.ToString(b1), new double[] { x1 - 0 - 17, y1 - b1 / 2 - 17, 0 }, 17);
+            text.Rotate(new double[] { x1 - 0 - 17, y1 - b1 / 2 - 17, 0 }, (90 / 180.0) * Math.PI);
             // The plate title is drawn 85 below the bottom of the vertical span with an underline
             // 25 further down, the same distance as the title height. SetWidth gives the underline
             // a constant width of 5 on its first segment.
-            text = AcadDoc.ModelSpace.AddText("P1", new double[] { x11, y1 - l - 85, 0 }, 25);
-            pts = new double[] { x11, y1 - l - 85 - 25, 0, x11 + 100, y1 - l - 85 - 25, 0 };
+            text = AcadDoc.ModelSpace.AddText("P1", new double[] { x11, y1 - b1 - 85, 0 }, 25);
+            pts = new double[] { x11, y1 - b1 - 85 - 25, 0, x11 + 100, y1 - b1 - 85 - 25, 0 };
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
             pline.SetWidth(0, 5, 5);
         } //Draw P1 Dimensions to drawing
@@ -161,17 +161,17 @@ namespace ConnectionDesign
         private void DrawP2(double x1, double y1, int LayerIndex)
         {
             double b = SBCIBolted.b;
-            double e = SBCIBolted.t;
+            double t = SBCIBolted.t;
             double h = SBCIBolted.h;
-            double j = SBCIBolted.s;
+            double s = SBCIBolted.s;
 
-            double l = SBCIBolted.b1;
-            double s = SBCIBolted.t1;
-            double t = SBCIBolted.s1;
-            double w = SBCIBolted.h1;
+            double b1 = SBCIBolted.b1;
+            double t1 = SBCIBolted.t1;
+            double s1 = SBCIBolted.s1;
+            double h1 = SBCIBolted.h1;
 
-            double at = SBCIBolted.t2;
-            double bw = SBCIBolted.b2;
+            double t2 = SBCIBolted.t2;
+            double b2 = SBCIBolted.b2;
 
             double Fe1 = SBCIBolted.Fe1;
             double Fe2 = SBCIBolted.Fe2;
@@ -182,12 +182,12 @@ namespace ConnectionDesign
             double Wa1 = SBCIBolted.Wa1;
             double Wa2 = SBCIBolted.Wa2;
 
-            double Fp = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0];
-            double Fc = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
-            double Fl = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2];
-            double Fs = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
-            double Fk = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4];
-            double Fm = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5];
+            double FlangeBoltDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0];
+            double FlangeBoltHoleDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
+            double WashDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2];
+            double WashThi = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
+            double NutDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4];
+            double NutHei = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5];
 
             int Fn = SBCIBolted.FBoltN;
             int Wnx = SBCIBolted.WBoltNx;
@@ -201,20 +201,20 @@ namespace ConnectionDesign
             AcadDoc.ActiveLayer = layers.Item(LayerIndex);
             double y11 = y1;
             double x11 = x1;
-            y1 = y1 - e - h - e - s - Fs - Fm - 3 - 17 - (100 - 60) - 150;
+            y1 = y1 - t - h - t - t1 - WashThi - NutHei - 3 - 17 - (100 - 60) - 150;
             // The shift is one full P1 outline width ((half*2)+10) plus a 150 gap. DrawP2Dim
             // applies the same shift so its dimensions stay over this outline.
             x1 = x1 + (Fe2 + (Fn - 1) * Fa2 + Fe2) * 2 + 10 + 150;
-            // The closed rectangle has width 2*half+10 and height b2 (bw). The last point repeats
+            // The closed rectangle has width 2*half+10 and height b2. The last point repeats
             // the first point to close the outline.
-            double[] pts = { x1, y1, 0, x1 + (Fe2 + (Fn - 1) * Fa2 + Fe2) * 2 + 10, y1, 0, x1 + (Fe2 + (Fn - 1) * Fa2 + Fe2) * 2 + 10, y1 - bw, 0, x1, y1 - bw, 0, x1, y1, 0 };
+            double[] pts = { x1, y1, 0, x1 + (Fe2 + (Fn - 1) * Fa2 + Fe2) * 2 + 10, y1, 0, x1 + (Fe2 + (Fn - 1) * Fa2 + Fe2) * 2 + 10, y1 - b2, 0, x1, y1 - b2, 0, x1, y1, 0 };
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
             for (int i = 1; i <= Fn; i++)
             {
                 // The hole row sits Fe1 - (b1 - b)/2 below the top edge. This converts an edge
                 // distance measured on the b1-wide plate to this plate's edge. For example,
                 // Fe1=50, b1=300 and b=250 give 25.
-                pts = new double[] { x1 + Fe2 + (i - 1) * Fa2, y1 - (Fe1 - (l - b) / 2), 0 };
+                pts = new double[] { x1 + Fe2 + (i - 1) * Fa2, y1 - (Fe1 - (b1 - b) / 2), 0 };
                 circle = AcadDoc.ModelSpace.AddCircle(pts, FHoleDia / 2);
                 // Mirroring across the same axis as P1 copies each hole onto the second
                 // half-plate, so 2*Fn holes result.
@@ -225,17 +225,17 @@ namespace ConnectionDesign
         private void DrawP2Dim(double x1, double y1, int LayerIndex)
         {
             double b = SBCIBolted.b;
-            double e = SBCIBolted.t;
+            double t = SBCIBolted.t;
             double h = SBCIBolted.h;
-            double j = SBCIBolted.s;
+            double s = SBCIBolted.s;
 
-            double l = SBCIBolted.b1;
-            double s = SBCIBolted.t1;
-            double t = SBCIBolted.s1;
-            double w = SBCIBolted.h1;
+            double b1 = SBCIBolted.b1;
+            double t1 = SBCIBolted.t1;
+            double s1 = SBCIBolted.s1;
+            double h1 = SBCIBolted.h1;
 
-            double at = SBCIBolted.t2;
-            double bw = SBCIBolted.b2;
+            double t2 = SBCIBolted.t2;
+            double b2 = SBCIBolted.b2;
 
             double Fe1 = SBCIBolted.Fe1;
             double Fe2 = SBCIBolted.Fe2;
@@ -246,12 +246,12 @@ namespace ConnectionDesign
             double Wa1 = SBCIBolted.Wa1;
             double Wa2 = SBCIBolted.Wa2;
 
-            double Fp = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0];
-            double Fc = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
-            double Fl = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2];
-            double Fs = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
-            double Fk = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4];
-            double Fm = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5];
+            double FlangeBoltDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0];
+            double FlangeBoltHoleDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
+            double WashDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2];
+            double WashThi = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
+            double NutDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4];
+            double NutHei = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5];
 
             int Fn = SBCIBolted.FBoltN;
             int Wnx = SBCIBolted.WBoltNx;
@@ -265,7 +265,7 @@ namespace ConnectionDesign
             AcadDoc.ActiveLayer = layers.Item(LayerIndex);
             double y11 = y1;
             double x11 = x1;
-            y1 = y1 - e - h - e - s - Fs - Fm - 3 - 17 - (100 - 60) - 150 + 17;
+            y1 = y1 - t - h - t - t1 - WashThi - NutHei - 3 - 17 - (100 - 60) - 150 + 17;
             x1 = x1 + (Fe2 + (Fn - 1) * Fa2 + Fe2) * 2 + 10 + 150;
             //Flange
             double[] pts = { x1, y1 + 2, 0, x1, y1 - 2, 0 };
@@ -302,31 +302,31 @@ namespace ConnectionDesign
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
             double Fd = (Fe2 + (Fn - 1) * Fa2 + Fe2 + 5) * 2;
             text = AcadDoc.ModelSpace.AddText(Convert.ToString(Fd), new double[] { x1 + Fe2 + (Fn - 1) * Fa2 + Fe2 + 5, y1 + 10, 0 }, 17);
-            y1 = y11 - e - h - e - s - Fs - Fm - 3 - 17 - (100 - 60) - 150;
+            y1 = y11 - t - h - t - t1 - WashThi - NutHei - 3 - 17 - (100 - 60) - 150;
             x1 = x1 - 17;
             // The vertical ticks mark the top edge, the hole row at distance a, and the bottom at
-            // bw. This matches the single hole row drawn by DrawP2.
+            // b2. This matches the single hole row drawn by DrawP2.
             pts = new double[] { x1 - 2, y1, 0, x1 + 2, y1, 0 };
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
-            pts = new double[] { x1 - 2, y1 - (Fe1 - (l - b) / 2), 0, x1 + 2, y1 - (Fe1 - (l - b) / 2), 0 };
+            pts = new double[] { x1 - 2, y1 - (Fe1 - (b1 - b) / 2), 0, x1 + 2, y1 - (Fe1 - (b1 - b) / 2), 0 };
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
-            pts = new double[] { x1 - 2, y1 - bw, 0, x1 + 2, y1 - bw, 0 };
+            pts = new double[] { x1 - 2, y1 - b2, 0, x1 + 2, y1 - b2, 0 };
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
-            pts = new double[] { x1, y1, 0, x1, y1 - bw, 0 };
+            pts = new double[] { x1, y1, 0, x1, y1 - b2, 0 };
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
             // a must match the hole offset used in DrawP2. If b1 is large relative to Fe1, a
             // becomes zero or negative and the label no longer fits the hole position.
-            double a = Fe1 - (l - b) / 2;
+            double a = Fe1 - (b1 - b) / 2;
             text = AcadDoc.ModelSpace.AddText(Convert.ToString(a), new double[] { x1 - 0 - 10, y1 - a / 2, 0 }, 17);
             text.Rotate(new double[] { x1 - 0 - 10, y1 - a / 2, 0 }, (90 / 180.0) * Math.PI);
-            // The remainder bw - a is labelled, so the two labels sum to b2. The extra -17 moves
+            // The remainder b2 - a is labelled, so the two labels sum to b2. The extra -17 moves
             // the text down because rotated text extends upward from its insertion point.
-            text = AcadDoc.ModelSpace.AddText(Convert.ToString(bw - a), new double[] { x1 - 0 - 10, y1 - bw + (bw - a) / 2 - 17, 0 }, 17);
-            text.Rotate(new double[] { x1 - 0 - 10, y1 - bw + (bw - a) / 2 - 17, 0 }, (90 / 180.0) * Math.PI);
+            text = AcadDoc.ModelSpace.AddText(Convert.ToString(b2 - a), new double[] { x1 - 0 - 10, y1 - b2 + (b2 - a) / 2 - 17, 0 }, 17);
+            text.Rotate(new double[] { x1 - 0 - 10, y1 - b2 + (b2 - a) / 2 - 17, 0 }, (90 / 180.0) * Math.PI);
             // Unlike P1, the title is placed relative to the shifted x1 (+17 back to the plate
             // edge) rather than to the caller's x.
-            text = AcadDoc.ModelSpace.AddText("P2", new double[] { x1 + 17, y1 - bw - 85, 0 }, 25);
-            pts = new double[] { x1 + 17, y1 - bw - 85 - 25, 0, x1 + 17 + 100, y1 - bw - 85 - 25, 0 };
+            text = AcadDoc.ModelSpace.AddText("P2", new double[] { x1 + 17, y1 - b2 - 85, 0 }, 25);
+            pts = new double[] { x1 + 17, y1 - b2 - 85 - 25, 0, x1 + 17 + 100, y1 - b2 - 85 - 25, 0 };
             pline = AcadDoc.ModelSpace.AddPolyline(pts);
             pline.SetWidth(0, 5, 5);
         } //Draw P2 Dimensions to drawing
@@ -339,17 +339,17 @@ namespace ConnectionDesign
         private void DrawP3(double x1, double y1, int LayerIndex)
         {
             double b = SBCIBolted.b;
-            double e = SBCIBolted.t;
+            double t = SBCIBolted.t;
             double h = SBCIBolted.h;
-            double j = SBCIBolted.s;
+            double s = SBCIBolted.s;
 
-            double l = SBCIBolted.b1;
-            double s = SBCIBolted.t1;
-            double t = SBCIBolted.s1;
-            double w = SBCIBolted.h1;
+            double b1 = SBCIBolted.b1;
+            double t1 = SBCIBolted.t1;
+            double s1 = SBCIBolted.s1;
+            double h1 = SBCIBolted.h1;
 
-            double at = SBCIBolted.t2;
-            double bw = SBCIBolted.b2;
+            double t2 = SBCIBolted.t2;
+            double b2 = SBCIBolted.b2;
 
             double Fe1 = SBCIBolted.Fe1;
             double Fe2 = SBCIBolted.Fe2;
@@ -360,12 +360,12 @@ namespace ConnectionDesign
             double Wa1 = SBCIBolted.Wa1;
             double Wa2 = SBCIBolted.Wa2;
 
-            double Fp = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0];
-            double Fc = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
-            double Fl = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2];
-            double Fs = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
-            double Fk = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4];
-            double Fm = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5];
+            double FlangeBoltDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[0];
+            double FlangeBoltHoleDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
+            double WashDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[2];
+            double WashThi = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
+            double NutDia = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[4];
+            double NutHei = Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[5];
 
             int Fn = SBCIBolted.FBoltN;
             int Wnx = SBCIBolted.WBoltNx;
@@ -381,7 +381,7 @@ namespace ConnectionDesign
             AcadDoc.ActiveLayer = layers.Item(LayerIndex);
             double y11 = y1;
             double x11 = x1;
-            y1 = y1 - e - h - e - s - Fs - Fm - 3 - 17 - (100 - 60) - 150;
+            y1 = y1 - t - h - t - t1 - WashThi - NutHei - 3 - 17 - (100 - 60) - 150;
             x1 = x1 + ((Fe2 + (Fn - 1) * Fa2 + Fe2) * 2 + 10 + 150) * 2;
             // The width is two half-plates of We2 + (Wnx-1)*Wa2 + We2 plus the 10 gap. The height
             // is We1 + (Wny-1)*Wa1 + We1; for example, We1=40, Wny=4 and Wa1=70 give 290.
