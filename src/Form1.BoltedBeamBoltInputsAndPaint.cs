@@ -666,37 +666,37 @@ namespace ConnectionDesign
             pw.Width = 1;
 
             // Both flanges use thickness t; the section is drawn as doubly symmetric.
-            float BS = (float)SBCIBolted.b * Sc;
-            float t1 = (float)SBCIBolted.t* Sc;
-            float sN = (float)SBCIBolted.s * Sc;
-            float hN = (float)SBCIBolted.h * Sc;
+            float b = (float)SBCIBolted.b * Sc;
+            float t = (float)SBCIBolted.t* Sc;
+            float s = (float)SBCIBolted.s * Sc;
+            float h = (float)SBCIBolted.h * Sc;
 
             // Top Flange
             PointF LOY1 = new PointF(x1, y1);
-            PointF LOY2 = new PointF(x1 + BS, y1);
-            PointF LOY3 = new PointF(x1 + BS, y1 + t1 );
-            PointF LOY4 = new PointF(x1, y1 + t1);
+            PointF LOY2 = new PointF(x1 + b, y1);
+            PointF LOY3 = new PointF(x1 + b, y1 + t );
+            PointF LOY4 = new PointF(x1, y1 + t);
 
             g.DrawLines(pw, new PointF[] { LOY1, LOY2, LOY3, LOY4, LOY1 });
 
             // Web
-            LOY1 = new PointF(x1 + BS * 0.5f - 0.5f * sN, y1 + t1);
+            LOY1 = new PointF(x1 + b * 0.5f - 0.5f * s, y1 + t);
             // The web is drawn as two lines with no ends, because the flanges close it at top and
             // bottom.
-            LOY2 = new PointF(x1 + BS * 0.5f - 0.5f * sN, y1 + t1 + hN);
+            LOY2 = new PointF(x1 + b * 0.5f - 0.5f * s, y1 + t + h);
 
             g.DrawLines(pw, new PointF[] { LOY1, LOY2 });
 
-            LOY1 = new PointF(x1 + BS * 0.5f + 0.5f * sN, y1 + t1);
-            LOY2 = new PointF(x1 + BS * 0.5f + 0.5f * sN, y1 + t1 + hN);
+            LOY1 = new PointF(x1 + b * 0.5f + 0.5f * s, y1 + t);
+            LOY2 = new PointF(x1 + b * 0.5f + 0.5f * s, y1 + t + h);
             g.DrawLines(pw, new PointF[] { LOY1, LOY2 });
 
             // Bottom Flange
-            LOY1 = new PointF(x1, y1 + t1 + hN);
-            LOY2 = new PointF(x1 + BS, y1 + t1 + hN);
+            LOY1 = new PointF(x1, y1 + t + h);
+            LOY2 = new PointF(x1 + b, y1 + t + h);
             // The bottom flange starts at t + h below the origin, right where the web lines stop.
-            LOY3 = new PointF(x1 + BS, y1 + t1 + hN + t1);
-            LOY4 = new PointF(x1, y1 + t1 + hN + t1);
+            LOY3 = new PointF(x1 + b, y1 + t + h + t);
+            LOY4 = new PointF(x1, y1 + t + h + t);
 
             g.DrawLines(pw, new PointF[] { LOY1, LOY2, LOY3, LOY4, LOY1 });
 

@@ -174,7 +174,7 @@ namespace ConnectionDesign
             double Wa1 = SBCIBolted.Wa1;
             double Wa2 = SBCIBolted.Wa2;
             //螺栓直径、孔径、垫圈直径、垫圈厚度、螺母外接圆直径、螺母高度
-            double FlangeBoltDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[0];
+            double WebBoltDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[0];
             double FlangeBoltHoleDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[1];
             double WashDia = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.WebBoltDia)[2];
             double WashThi = ConnectionDesign.BoltedConnection.Bolt.GetBoltProp(SBCIBolted.FlangeBoltDia)[3];
@@ -207,15 +207,15 @@ namespace ConnectionDesign
                     // and ±0.16 of the bolt diameter. The last point repeats the first so the
                     // outline is closed. The -5 keeps the bolt grid clear of the splice line.
                     var array3 = new double[27] {
-                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.5 * FlangeBoltDia, y1 - 0.16 * FlangeBoltDia - We1 - (i - 1) * Wa1, 0,
-                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.5 * FlangeBoltDia, y1 + 0.16 * FlangeBoltDia - We1 - (i - 1) * Wa1, 0,
-                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.16 * FlangeBoltDia, y1 + 0.5 * FlangeBoltDia - We1 - (i - 1) * Wa1, 0,
-                        x1 - 5 - We2 - (j - 1) * Wa2 - 0.16 * FlangeBoltDia, y1 + 0.5 * FlangeBoltDia - We1 - (i - 1) * Wa1, 0,
-                        x1 - 5 - We2 - (j - 1) * Wa2 - 0.5 * FlangeBoltDia, y1 + 0.16 * FlangeBoltDia - We1 - (i - 1) * Wa1, 0,
-                        x1 - 5 - We2 - (j - 1) * Wa2 - 0.5 * FlangeBoltDia, y1 - 0.16 * FlangeBoltDia - We1 - (i - 1) * Wa1, 0,
-                        x1 - 5 - We2 - (j - 1) * Wa2 - 0.16 * FlangeBoltDia, y1 - 0.5 * FlangeBoltDia - We1 - (i - 1) * Wa1, 0,
-                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.16 * FlangeBoltDia, y1 - 0.5 * FlangeBoltDia - We1 - (i - 1) * Wa1, 0,
-                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.5 * FlangeBoltDia, y1 - 0.16 * FlangeBoltDia - We1 - (i - 1) * Wa1, 0
+                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.5 * WebBoltDia, y1 - 0.16 * WebBoltDia - We1 - (i - 1) * Wa1, 0,
+                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.5 * WebBoltDia, y1 + 0.16 * WebBoltDia - We1 - (i - 1) * Wa1, 0,
+                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.16 * WebBoltDia, y1 + 0.5 * WebBoltDia - We1 - (i - 1) * Wa1, 0,
+                        x1 - 5 - We2 - (j - 1) * Wa2 - 0.16 * WebBoltDia, y1 + 0.5 * WebBoltDia - We1 - (i - 1) * Wa1, 0,
+                        x1 - 5 - We2 - (j - 1) * Wa2 - 0.5 * WebBoltDia, y1 + 0.16 * WebBoltDia - We1 - (i - 1) * Wa1, 0,
+                        x1 - 5 - We2 - (j - 1) * Wa2 - 0.5 * WebBoltDia, y1 - 0.16 * WebBoltDia - We1 - (i - 1) * Wa1, 0,
+                        x1 - 5 - We2 - (j - 1) * Wa2 - 0.16 * WebBoltDia, y1 - 0.5 * WebBoltDia - We1 - (i - 1) * Wa1, 0,
+                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.16 * WebBoltDia, y1 - 0.5 * WebBoltDia - We1 - (i - 1) * Wa1, 0,
+                        x1 - 5 - We2 - (j - 1) * Wa2 + 0.5 * WebBoltDia, y1 - 0.16 * WebBoltDia - We1 - (i - 1) * Wa1, 0
                         };
 
                     line = this.AcadDoc.ModelSpace.AddPolyline(array3);

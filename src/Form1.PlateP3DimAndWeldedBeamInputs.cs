@@ -321,11 +321,9 @@ namespace ConnectionDesign
                                                   MessageBoxButtons.OK, MessageBoxIcon.Information);
                 SBC_IW_tw_TxtBox.Text = "10";
             }
-            double s1 = 0.0;
-            double.TryParse(SBC_IW_tw_TxtBox.Text, out s1);
-            // The value is stored in SBCIWelded.s, not s1. The local s1 only holds the parsed
-            // value.
-            SBCIWelded.s = s1;
+            double tw = 0.0;
+            double.TryParse(SBC_IW_tw_TxtBox.Text, out tw);
+            SBCIWelded.s = tw;
             DrawPanel.Invalidate();
         }
         private void SBC_IW_hw_TxtBox_TextChanged(object sender, EventArgs e)
@@ -686,9 +684,9 @@ namespace ConnectionDesign
                                                   MessageBoxButtons.OK, MessageBoxIcon.Information);
                 SBC_IW_Fu_TxtBox.Text = "3700";
             }
-            double Fy = 0.0;
-            double.TryParse(SBC_IW_Fu_TxtBox.Text, out Fy);
-            Mat.PlateFu = Fy;
+            double Fu = 0.0;
+            double.TryParse(SBC_IW_Fu_TxtBox.Text, out Fu);
+            Mat.PlateFu = Fu;
         }
         private void SBC_IW_WeldFlange_TxtBox_TextChanged(object sender, EventArgs e)
         {

@@ -1009,11 +1009,10 @@ namespace ConnectionDesign
                 SCC_IB_we2_TxtBox.Text = "35";
             }
 
-            double We1 = 0;
-            Double.TryParse(SCC_IB_we2_TxtBox.Text, out We1);
+            double We2 = 0;
+            Double.TryParse(SCC_IB_we2_TxtBox.Text, out We2);
 
-            // This handler stores its parsed value into We2.
-            SCCIBolted.We2 = We1;
+            SCCIBolted.We2 = We2;
             DrawPanel.Invalidate();
         }
 

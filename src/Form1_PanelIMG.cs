@@ -9,9 +9,9 @@ public partial class Form1 : Form
 {
     void SBC_IW_Ry_TxtBox_TextChanged(object sender, EventArgs e)
     {
-        string Lw = SBC_IW_Ry_TxtBox.Text;
+        string RyText = SBC_IW_Ry_TxtBox.Text;
         // A default of 1.2 is put back while the Ry box is blank.
-        if (string.IsNullOrWhiteSpace(Lw))
+        if (string.IsNullOrWhiteSpace(RyText))
         {
             string sRy = SBC_IW_Ry_TxtBox.Text;
             // Setting Text here raises this handler again; the nested call sees "1.2", parses it
