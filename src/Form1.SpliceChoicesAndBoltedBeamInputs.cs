@@ -171,8 +171,8 @@ namespace ConnectionDesign
             SCC_IB_FlangeBoltDia_ComboBox.SelectedIndex = 2;
             SCC_IB_Tb_ComboBox.SelectedIndex = 0;
 
-            double D = 0;
-            double.TryParse(SCC_IB_ColHeight_TxtBox.Text, out D);
+            double ColumnHeight = 0;
+            double.TryParse(SCC_IB_ColHeight_TxtBox.Text, out ColumnHeight);
 
             double t = 0;
             double.TryParse(SCC_IB_tOne_TxtBox.Text, out t);
@@ -186,17 +186,17 @@ namespace ConnectionDesign
             double h = 0;
             double.TryParse(SCC_IB_hOne_TxtBox.Text, out h);
 
-            double t1 = 0;
-            double.TryParse(SCC_IB_tTwo_TxtBox.Text, out t1);
+            double tTwo = 0;
+            double.TryParse(SCC_IB_tTwo_TxtBox.Text, out tTwo);
 
-            // The second section reuses the first section's width and height, so s1 copies b and
-            // h1 copies h instead of reading their own boxes.
-            double s1 = b;
+            // The second section reuses the first section's width and height, so bTwo copies b and
+            // hTwo copies h instead of reading their own boxes.
+            double bTwo = b;
 
-            double t2 = 0;
-            double.TryParse(SCC_IB_sTwo_TxtBox.Text, out t2);
+            double sTwo = 0;
+            double.TryParse(SCC_IB_sTwo_TxtBox.Text, out sTwo);
 
-            double h1 = h;
+            double hTwo = h;
 
             double tp = 0;
             double.TryParse(SCC_IB_t1_TxtBox.Text, out tp);
@@ -220,17 +220,17 @@ namespace ConnectionDesign
             double BoltFu = 0;
             double.TryParse(SCC_IB_FuBolt_TxtBox.Text, out BoltFu);
 
-            BoltDia d = GetBoltDia(SCC_IB_WebBoltDia_ComboBox.SelectedIndex);
+            BoltDia webBoltDia = GetBoltDia(SCC_IB_WebBoltDia_ComboBox.SelectedIndex);
 
-            BoltDia d2 = GetBoltDia(SCC_IB_FlangeBoltDia_ComboBox.SelectedIndex);
+            BoltDia flangeBoltDia = GetBoltDia(SCC_IB_FlangeBoltDia_ComboBox.SelectedIndex);
 
-            BoltTb NbOb = GetBoltTb(SCC_IB_Tb_ComboBox.SelectedIndex);
+            BoltTb tb = GetBoltTb(SCC_IB_Tb_ComboBox.SelectedIndex);
 
             int nf = 0;
             int.TryParse(SCC_IB_FBoltNAcross_TxtBox.Text, out nf);
 
-            int nyU = 0;
-            int.TryParse(SCC_IB_FBoltNAlong_TxtBox.Text, out nyU);
+            int nfAlong = 0;
+            int.TryParse(SCC_IB_FBoltNAlong_TxtBox.Text, out nfAlong);
 
             int ny = 0;
             int.TryParse(SCC_IB_WBoltNAlong_TxtBox.Text, out ny);
@@ -244,9 +244,9 @@ namespace ConnectionDesign
             double Fe2 = 0;
             double.TryParse(SCC_IB_fe2_TxtBox.Text, out Fe2);
 
-            double Fa11 = 0;
+            double Fa1 = 0;
 
-            // The divisor nf * 0.5 - 1 is zero when nf = 2 and negative below that, so Fa11 stays
+            // The divisor nf * 0.5 - 1 is zero when nf = 2 and negative below that, so Fa1 stays
             // 0 unless there are more than two flange bolts across.
             if (nf > 2)
             {
@@ -254,7 +254,7 @@ namespace ConnectionDesign
                 // plate overhang (bp - b) / 2. The remainder of LFPlate is then shared among the
                 // gaps on one side. For example, b = 200, s = 10, bp = 220, Fe1 = 30 and nf = 4
                 // give LFPlate = 80, an overhang of 10, and (80 - 2 * 20) / 1 = 40.
-                Fa11 = (LFPlate - (Fe1 - (bp - b) / 2) * 2) / (nf * 0.5 - 1);
+                Fa1 = (LFPlate - (Fe1 - (bp - b) / 2) * 2) / (nf * 0.5 - 1);
             }
 
             double Fa2 = 0;
@@ -283,8 +283,8 @@ namespace ConnectionDesign
             double.TryParse(SCC_IB_Pu_TxtBox.Text, out Pu);
 
             SCCIBolted = new BoltedConnection.ColumnToColumn.SCConIBolted(t, b, s, h,
-             t1, s1, t2, h1, bp, tp, hp, sp, LFPlate, tp1, BoltFu, d, d2, NbOb,
-            Fe1, nf, nyU, Fe2, Fa11, Fa2, We1, nx, ny, We2, Wa1, Wa2, D, Mux_1, Muy_1, Pu);
+             tTwo, bTwo, sTwo, hTwo, bp, tp, hp, sp, LFPlate, tp1, BoltFu, webBoltDia, flangeBoltDia, tb,
+            Fe1, nf, nfAlong, Fe2, Fa1, Fa2, We1, nx, ny, We2, Wa1, Wa2, ColumnHeight, Mux_1, Muy_1, Pu);
 
 
             //Material
