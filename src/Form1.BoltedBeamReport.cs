@@ -410,16 +410,16 @@ namespace ConnectionDesign
             Paragraph ps23 = WordDoc.Paragraphs.Add();
             ps23 = CreateParagraph("B Nazanin", 11, ps23, "مسیر برش 1 ");
             // Path 1 of plate 1 has two shear planes along the bolt rows, with N-0.5 holes
-            // deducted per plane. Anv holds the hole diameter, not an area, despite its name.
+            // deducted per plane. db is the hole diameter.
             double Agv = 2 * (SBCIBolted.Fe2 + (SBCIBolted.FBoltN - 1) * SBCIBolted.Fa2) * SBCIBolted.t1;
-            double Anv = 0;
-            double.TryParse(Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia), out Anv);//d_b
-            double Anv2 = Agv - 2 * (SBCIBolted.FBoltN - 0.5) * Anv * SBCIBolted.t1;
+            double db = 0;
+            double.TryParse(Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia), out db);//d_b
+            double Anv = Agv - 2 * (SBCIBolted.FBoltN - 0.5) * db * SBCIBolted.t1;
             // Tension across the gauge Fa1 deducts one full hole, which is two half-holes.
-            double Ant = (SBCIBolted.Fa1 - Anv) * SBCIBolted.t1;
+            double Ant = (SBCIBolted.Fa1 - db) * SBCIBolted.t1;
             double Ubs = R(0.6 * Fy * Agv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
-            double Ubs2 = R(0.6 * Fu * Anv2 * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
-            x = "A_gv=2(f_e2+(N-1)f_a2)t_1=" + Agv + " mm^2   ,N=" + SBCIBolted.FBoltN + "  ,A_nv=A_gv-2(N-0.5)d_b=" + Anv2 + "  mm^2  ,d_b=" + Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia);
+            double Ubs2 = R(0.6 * Fu * Anv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
+            x = "A_gv=2(f_e2+(N-1)f_a2)t_1=" + Agv + " mm^2   ,N=" + SBCIBolted.FBoltN + "  ,A_nv=A_gv-2(N-0.5)d_b=" + Anv + "  mm^2  ,d_b=" + Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia);
             CreateMath( x);
             x = "A_nt=(f_a1-d_b)t_1=" + Ant + " mm^2";
             CreateMath( x);
@@ -440,11 +440,11 @@ namespace ConnectionDesign
             // Path 2 has a single shear plane and tension to the edge Fe1, so only half a hole is
             // deducted. The report label says f_a1 while the code uses Fe1.
             Agv = (SBCIBolted.Fe2 + (SBCIBolted.FBoltN - 1) * SBCIBolted.Fa2) * SBCIBolted.t1;
-            Anv2 = Agv - (SBCIBolted.FBoltN - 0.5) * Anv * SBCIBolted.t1;
-            Ant = (SBCIBolted.Fe1 - 0.5 * Anv) * SBCIBolted.t1;
+            Anv = Agv - (SBCIBolted.FBoltN - 0.5) * db * SBCIBolted.t1;
+            Ant = (SBCIBolted.Fe1 - 0.5 * db) * SBCIBolted.t1;
             Ubs = R(0.6 * Fy * Agv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
-            Ubs2 = R(0.6 * Fu * Anv2 * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
-            x = "A_gv=(f_e2+(N-1)f_a2)t_1=" + Agv + " mm^2   ,N=" + SBCIBolted.FBoltN + "  ,A_nv=A_gv-(N-0.5)d_b t_1=" + Anv2 + "  mm^2  ,d_b=" + Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia);
+            Ubs2 = R(0.6 * Fu * Anv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
+            x = "A_gv=(f_e2+(N-1)f_a2)t_1=" + Agv + " mm^2   ,N=" + SBCIBolted.FBoltN + "  ,A_nv=A_gv-(N-0.5)d_b t_1=" + Anv + "  mm^2  ,d_b=" + Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia);
             CreateMath( x);
             x = "A_nt=(f_a1-d_b/2)t_1=" + Ant + " mm^2";
             CreateMath( x);
@@ -464,13 +464,13 @@ namespace ConnectionDesign
             Paragraph ps26 = WordDoc.Paragraphs.Add();
             ps26 = CreateParagraph("B Nazanin", 12, ps26, "مسیر برشی 1 ");
             Agv = (SBCIBolted.Fe2 + (SBCIBolted.FBoltN - 1) * SBCIBolted.Fa2) * SBCIBolted.t2;
-            Anv2 = Agv - (SBCIBolted.FBoltN - 0.5) * Anv * SBCIBolted.t2;
+            Anv = Agv - (SBCIBolted.FBoltN - 0.5) * db * SBCIBolted.t2;
             // For plate 2 and the flange, the edge distance is reduced by half the width
             // difference (b1-b)/2 so it is measured from the narrower edge.
-            Ant = (SBCIBolted.Fe1 - 0.5 * Anv - (SBCIBolted.b1 - SBCIBolted.b) * 0.5) * SBCIBolted.t2;
+            Ant = (SBCIBolted.Fe1 - 0.5 * db - (SBCIBolted.b1 - SBCIBolted.b) * 0.5) * SBCIBolted.t2;
             Ubs = R(0.6 * Fy * Agv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
-            Ubs2 = R(0.6 * Fu * Anv2 * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
-            x = "A_gv=(f_e2+(N-1)f_a2)t_2=" + Agv + " mm^2   ,N=" + SBCIBolted.FBoltN + "  ,A_nv=A_gv-(N-0.5)d_b t_2=" + Anv2 + "  mm^2  ,d_b=" + Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia);
+            Ubs2 = R(0.6 * Fu * Anv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
+            x = "A_gv=(f_e2+(N-1)f_a2)t_2=" + Agv + " mm^2   ,N=" + SBCIBolted.FBoltN + "  ,A_nv=A_gv-(N-0.5)d_b t_2=" + Anv + "  mm^2  ,d_b=" + Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia);
             CreateMath( x);
             x = "A_nt=(f_a1-d_b/2)t_2=" + Ant + " mm^2";
             CreateMath( x);
@@ -493,11 +493,11 @@ namespace ConnectionDesign
             Paragraph ps29 = WordDoc.Paragraphs.Add();
             ps29 = CreateParagraph("B Nazanin", 11, ps29, "مسیر برشی 1 ");
             Agv = (SBCIBolted.Fe2 + (SBCIBolted.FBoltN - 1) * SBCIBolted.Fa2) * SBCIBolted.t;
-            Anv2 = Agv - (SBCIBolted.FBoltN - 0.5) * Anv * SBCIBolted.t;
-            Ant = (SBCIBolted.Fe1 - 0.5 * Anv - (SBCIBolted.b1 - SBCIBolted.b) * 0.5) * SBCIBolted.t;
+            Anv = Agv - (SBCIBolted.FBoltN - 0.5) * db * SBCIBolted.t;
+            Ant = (SBCIBolted.Fe1 - 0.5 * db - (SBCIBolted.b1 - SBCIBolted.b) * 0.5) * SBCIBolted.t;
             Ubs = R(0.6 * Fy * Agv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
-            Ubs2 = R(0.6 * Fu * Anv2 * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
-            x = "A_gv=(f_e2+(N-1)f_a2)t=" + Agv + " mm^2   ,N=" + SBCIBolted.FBoltN + "  ,A_nv=A_gv-(N-0.5)d_b t=" + Anv2 + "  mm^2  ,d_b=" + Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia);
+            Ubs2 = R(0.6 * Fu * Anv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
+            x = "A_gv=(f_e2+(N-1)f_a2)t=" + Agv + " mm^2   ,N=" + SBCIBolted.FBoltN + "  ,A_nv=A_gv-(N-0.5)d_b t=" + Anv + "  mm^2  ,d_b=" + Bolt.GetHoleDia(SBCIBolted.FlangeBoltDia);
             CreateMath( x);
             x = "A_nt=(f_e1-d_b/2)t=" + Ant + " mm^2";
             CreateMath( x);
@@ -531,8 +531,8 @@ namespace ConnectionDesign
             CreateMath( x + AppMemoRes);
 
             // The net section deducts two holes in one cross-section.
-            Ant = R(Fu * ((SBCIBolted.b1 * SBCIBolted.t1) - 2 * Anv * SBCIBolted.t1) * 0.001 * 0.001);
-            x = "R_n=F_u A_n=" + Ant + " T  ,A_n=A_1-2d_b t_f1=" + ((SBCIBolted.b1 * SBCIBolted.t1) - 2 * Anv * SBCIBolted.t1) + " mm^2";
+            Ant = R(Fu * ((SBCIBolted.b1 * SBCIBolted.t1) - 2 * db * SBCIBolted.t1) * 0.001 * 0.001);
+            x = "R_n=F_u A_n=" + Ant + " T  ,A_n=A_1-2d_b t_f1=" + ((SBCIBolted.b1 * SBCIBolted.t1) - 2 * db * SBCIBolted.t1) + " mm^2";
             if (T1 <= 0.75 * Ant)
                 AppMemoRes = "  ,Check  T_1≤φR_n   App  ,φ=0.75";
             else
@@ -556,8 +556,8 @@ namespace ConnectionDesign
             }
             CreateMath( x + AppMemoRes);
 
-            Ant = R(Fu * ((SBCIBolted.b2 * (2 * SBCIBolted.t2)) - 2 * Anv * SBCIBolted.t2) * 0.001 * 0.001);
-            x = "R_n=F_u A_n=" + Ant + " T  ,A_n=2*A_2-2d_b t_f2=" + (SBCIBolted.b2 * SBCIBolted.t2 * 2 - 2 * Anv * SBCIBolted.t2) + " mm^2";
+            Ant = R(Fu * ((SBCIBolted.b2 * (2 * SBCIBolted.t2)) - 2 * db * SBCIBolted.t2) * 0.001 * 0.001);
+            x = "R_n=F_u A_n=" + Ant + " T  ,A_n=2*A_2-2d_b t_f2=" + (SBCIBolted.b2 * SBCIBolted.t2 * 2 - 2 * db * SBCIBolted.t2) + " mm^2";
             if (T2 <= 0.75 * Ant)
                 AppMemoRes = "  ,Check  T_2≤φR_n   App  ,φ=0.75";
             else
@@ -574,7 +574,7 @@ namespace ConnectionDesign
             // The compression buckling length is the bolt pitch minus half a hole, with r = 0.3t
             // taken as the radius of gyration of a rectangular plate (t/√12 ≈ 0.29t). The squash
             // load is accepted only when l/r <= 25, and otherwise the check is reported as failed.
-            Ant = SBCIBolted.Fa2 - Anv / 2;
+            Ant = SBCIBolted.Fa2 - db / 2;
             double r = 0.3 * SBCIBolted.t1;
             double Agl = R(Fy * SBCIBolted.b1 * SBCIBolted.t1 * 0.001 * 0.001);
             if (Ant / r <= 25)
@@ -742,11 +742,11 @@ namespace ConnectionDesign
             }
             CreateMath( x);
 
-            double Anv3 = 0;
-            double.TryParse(Bolt.GetHoleDia(SBCIBolted.WebBoltDia), out Anv3);//d_b
+            double dbWeb = 0;
+            double.TryParse(Bolt.GetHoleDia(SBCIBolted.WebBoltDia), out dbWeb);//d_b
             // Shear rupture deducts ny holes per plate over two plates.
-            Rv = R(0.6 * Fu * ((SBCIBolted.h1 * SBCIBolted.s1) - ny * SBCIBolted.s1 * Anv3) * 2 * 0.001 * 0.001);
-            x = "R_n=0.6F_u A_n=" + Rv + " T    ,A_n=A_w1-N_y d_b t_f1=" + ((SBCIBolted.h1 * SBCIBolted.s1) - ny * SBCIBolted.s1 * Anv3) * 2 + "  mm^2";
+            Rv = R(0.6 * Fu * ((SBCIBolted.h1 * SBCIBolted.s1) - ny * SBCIBolted.s1 * dbWeb) * 2 * 0.001 * 0.001);
+            x = "R_n=0.6F_u A_n=" + Rv + " T    ,A_n=A_w1-N_y d_b t_f1=" + ((SBCIBolted.h1 * SBCIBolted.s1) - ny * SBCIBolted.s1 * dbWeb) * 2 + "  mm^2";
             CreateMath( x);
             if (Vu <= 0.75 * Rv)
                 x = "Check V_u≤φR_n   App  ,φ=0.75";
@@ -790,15 +790,15 @@ namespace ConnectionDesign
             ps42.Range.ParagraphFormat.Alignment = Microsoft.Office.Interop.Word.WdParagraphAlignment.wdAlignParagraphRight;
             // Web block shear covers two plates (factor 2*s1).
             Agv = 2 * SBCIBolted.s1 * (SBCIBolted.We2 + (nx - 1) * SBCIBolted.Wa2);
-            Ant = 2 * SBCIBolted.s1 * (SBCIBolted.We1 - Anv3 * 0.5);
-            Anv2 = Agv - 2 * (nx - 0.5) * Anv3 * SBCIBolted.s1;
+            Ant = 2 * SBCIBolted.s1 * (SBCIBolted.We1 - dbWeb * 0.5);
+            Anv = Agv - 2 * (nx - 0.5) * dbWeb * SBCIBolted.s1;
             Ubs = R(0.6 * Fy * Agv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
-            Ubs2 = R(0.6 * Fu * Anv2 * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
+            Ubs2 = R(0.6 * Fu * Anv * 0.001 * 0.001 + 0.5 * Fu * Ant * 0.001 * 0.001);
             x = "R_n1=0.6f_y A_gv+U_bs f_u A_nt=" + Ubs + " T   ,U_bs=0.5";
             x2 = "   ,R_n2=0.6f_u A_nv+U_bs f_u A_nt=" + Ubs2 + " T";
             CreateMath(x + x2);
             x = "A_gv=2(w_e2+(N_x-1)W_a2)t_w=" + Agv + " mm^2   ,A_nt=2(w_e1-d_b/2)t_w=" + Ant + " mm^2";
-            x2 = "A_nv=A_gv-2(N_x-0.5)d_b t_w=" + Anv2 + " mm^2  N_x=" + nx + "   ,A_d=π/4 〖d_b〗^2=" + Ad + "  cm^2";
+            x2 = "A_nv=A_gv-2(N_x-0.5)d_b t_w=" + Anv + " mm^2  N_x=" + nx + "   ,A_d=π/4 〖d_b〗^2=" + Ad + "  cm^2";
             CreateMath( x);
             CreateMath( x2);
             // The demand is the farthest-bolt stress times the bolt area, repeated over the nx
