@@ -55,7 +55,7 @@ namespace ConnectionDesign
             // Summed Fy·Z of both columns, in the same T.m units as MrUp, divided by the column
             // height converted from mm to m, gives a shear in T. A zero ColHeight divides by zero
             // and yields Infinity instead of throwing.
-            double TrUp = R((Fy * SCCIBolted.GetZOne() * 1e-6 + Fy * SCCIBolted.GetZTwo() * 1e-6) / (colHeight*0.001));
+            double Vr = R((Fy * SCCIBolted.GetZOne() * 1e-6 + Fy * SCCIBolted.GetZTwo() * 1e-6) / (colHeight*0.001));
             double Mux = 0;
             Double.TryParse(SCC_IB_Mux_TxtBox.Text, out Mux);
             double Pu = 0;
@@ -147,15 +147,15 @@ namespace ConnectionDesign
             CreateParagraph("B Nazanin", 11, p12, "نیروهای طراحی ناشی از حالت حدی نهایی – بند 10-3-3-3-11 ");
             Text = "M_r=R_y Z_min f_y=" + MrUp + " T.m   ,f_y=" + Fy / 10 + "  kg⁄" + "〖cm〗^2";
             CreateMath(Text);
-            Text = "V_r=(∑▒〖R_y Zf_y 〗)/H_c =" + TrUp + " T";
+            Text = "V_r=(∑▒〖R_y Zf_y 〗)/H_c =" + Vr + " T";
             CreateMath(Text);
             double Mu = Math.Max(MrUp, Mux);
             double Pu2 = Pu;
-            double Vu = Math.Max(Muy, TrUp);
+            double Vu = Math.Max(Muy, Vr);
             // The report prints Max recalculated, without R, while Mu and Vu carry the same values
             // into the checks.
             Text = "M_u=Max( M_u1,M_r )=" + Math.Max(MrUp, Mux) + " T.m   ,P_u=" + Pu + " T   ,V_u=Max(V_u1,V_r )="
-              + Math.Max(Muy, TrUp);
+              + Math.Max(Muy, Vr);
             CreateMath(Text);
             CreateHeading(Color.Blue, WdBuiltinStyle.wdStyleHeading2, "B Zar", 12, "نیرو های طراحی ورق بال");
             Paragraph p11s = WordDoc.Paragraphs.Add();
@@ -304,12 +304,9 @@ namespace ConnectionDesign
             CreateMath(Text);
             Paragraph p112s = WordDoc.Paragraphs.Add();
             p112s= CreateParagraph("B Nazanin", 12, p112s, "کنترل مقاومت لهیدگی  در ورق 1" );
-            // RnBP holds the nominal bolt diameter, not a resistance. It is used as d_b in the
-            // bearing formulas and as the hole allowance in l_c.
-            double RnBP = db;
             // d_b and t, both in mm, are converted to m, and multiplied by Fu scaled by 10 this
             // gives tonnes. For example, 2.4·0.020·0.012·37000 gives about 21.3 T.
-            double RlFlange1 = R(2.4 * RnBP * 0.001 * SCCIBolted.t1 * 0.001 * Fu);
+            double RlFlange1 = R(2.4 * db * 0.001 * SCCIBolted.t1 * 0.001 * Fu);
             Text = "R_n=2.4d_b t_f1 F_u=" + RlFlange1 + " T  ,d_b=" + BoltedConnection.Bolt.GetBoltDia(SCCIBolted.FlangeBoltDia);
             CreateMath(Text);
             if (tensionP1 / (SCCIBolted.FBoltN_Along * SCCIBolted.FBoltN_Accross)<=0.75*RlFlange1)
@@ -327,7 +324,7 @@ namespace ConnectionDesign
             CreateMath(Text);
             Paragraph p113s = WordDoc.Paragraphs.Add();
             p113s =CreateParagraph("B Nazanin", 12, p113s, "کنترل مقاومت لهیدگی  در ورق 2");
-            double RlFlange2 = R(2.4 * RnBP * 0.001 * SCCIBolted.t2 * 0.001 * Fu);
+            double RlFlange2 = R(2.4 * db * 0.001 * SCCIBolted.t2 * 0.001 * Fu);
             Text = "R_n=2.4d_b t_f2 F_u=" + RlFlange2 + " T  ,d_b=" + BoltedConnection.Bolt.GetBoltDia(SCCIBolted.FlangeBoltDia);
             CreateMath(Text);
             if(tensionP2/(SCCIBolted.FBoltN_Along *SCCIBolted.FBoltN_Accross)<=0.75*RlFlange2)
@@ -345,7 +342,7 @@ namespace ConnectionDesign
             CreateMath(Text);
             Paragraph p114s = WordDoc.Paragraphs.Add();
             p114s= CreateParagraph("B Nazanin", 12, p114s, "کنترل مقاومت لهیدگی  در بال تیر");
-            double RlBeamFlange = R(2.4 * RnBP * 0.001 * SCCIBolted.t_two * 0.001 * Fu);
+            double RlBeamFlange = R(2.4 * db * 0.001 * SCCIBolted.t_two * 0.001 * Fu);
             Text = "R_n=2.4d_b t_two F_u=" + RlBeamFlange + " T  ,d_b=" + BoltedConnection.Bolt
               .GetBoltDia(SCCIBolted.FlangeBoltDia);
             CreateMath(Text);
@@ -364,8 +361,8 @@ namespace ConnectionDesign
             p37s= CreateParagraph("B Nazanin", 12, p37s, "کنترل مقاومت پارگی در ورق 1");
             // The clear distance l_c is the smaller of the bolt pitch less a full diameter and the
             // end distance less half a diameter.
-            double a1 = SCCIBolted.Fa2 - RnBP;
-            double e1 = SCCIBolted.Fe2 - RnBP / 2;
+            double a1 = SCCIBolted.Fa2 - db;
+            double e1 = SCCIBolted.Fe2 - db / 2;
             double RtFlange1 = R(1.2 * Math.Min(a1, e1) * 0.001 * SCCIBolted.t1 * 0.001 * Fu);
             Text = "R_n=1.2l_c t_1 F_u=" + RtFlange1 + " T  ,d_b=" + BoltedConnection.Bolt.GetBoltDia
             (SCCIBolted.FlangeBoltDia) + "  ,l_c=Min(f_a2-d_b, f_e2-d_b/2)=" + R(Math.Min(a1, e1));
@@ -385,8 +382,8 @@ namespace ConnectionDesign
             CreateMath(Text);
             Paragraph p38s = WordDoc.Paragraphs.Add();
             p38s= CreateParagraph("B Nazanin", 12, p38s, "کنترل مقاومت پارگی در ورق 2");
-            double a2 = SCCIBolted.Fa2 - RnBP;
-            double e2 = SCCIBolted.Fe2 - RnBP / 2;
+            double a2 = SCCIBolted.Fa2 - db;
+            double e2 = SCCIBolted.Fe2 - db / 2;
             double RtFlange2 = R(1.2 * Math.Min(a2, e2) * 0.001 * SCCIBolted.t2 * 0.001 * Fu);
             Text = "R_n=1.2l_c t_2 F_u=" + RtFlange2 + " T  ,d_b=" + BoltedConnection.Bolt.GetBoltDia
             (SCCIBolted.FlangeBoltDia) + "  ,l_c=Min(f_a2-d_b, f_e2-d_b/2)=" + R(Math.Min(a2, e2));
@@ -478,20 +475,20 @@ namespace ConnectionDesign
             // FBoltN_Accross / 2 is half the bolts across the splice, on one side of the web. The
             // net tension length times the flange thickness is the tension area of the two
             // following lines.
-            double f_e1_Beam = (SCCIBolted.Fe1 + (SCCIBolted.FBoltN_Accross / 2 - 1) * SCCIBolted.Fa1 - (SCCIBolted.FBoltN_Accross / 2 - 1 - 0.5) * holeDia) * SCCIBolted.t_one;
-            double AntFlang = R(0.6 * Fy * Agv2 * 0.001 * 0.001 + 0.5 * Fu * f_e1_Beam * 0.001 * 0.001);
-            double RnfBlock = R(0.6 * Fu * AnVFlang * 0.001 * 0.001 + 0.5 * Fu * f_e1_Beam * 0.001 * 0.001);
+            double AntFlange = (SCCIBolted.Fe1 + (SCCIBolted.FBoltN_Accross / 2 - 1) * SCCIBolted.Fa1 - (SCCIBolted.FBoltN_Accross / 2 - 1 - 0.5) * holeDia) * SCCIBolted.t_one;
+            double RnFlange1 = R(0.6 * Fy * Agv2 * 0.001 * 0.001 + 0.5 * Fu * AntFlange * 0.001 * 0.001);
+            double RnfBlock = R(0.6 * Fu * AnVFlang * 0.001 * 0.001 + 0.5 * Fu * AntFlange * 0.001 * 0.001);
             Text =  "A_gv=(f_e2+(N-1)f_a2)t=" + Agv2 + " mm^2   ,N=" + SCCIBolted.FBoltN_Along;
             Text2 = "  ,A_nv=A_gv-(N-0.5)d_b t=" + AnVFlang + "  mm^2  ,d_b="
               + ConnectionDesign.BoltedConnection.Bolt.GetHoleDia(SCCIBolted.FlangeBoltDia);
             CreateMath(Text + Text2);
-            Text = "A_nt=(f_e1+(N-1)f_a1-(N-1-0.5)*d_b)t=" + f_e1_Beam + " mm^2  N=" + SCCIBolted.FBoltN_Accross / 2;
+            Text = "A_nt=(f_e1+(N-1)f_a1-(N-1-0.5)*d_b)t=" + AntFlange + " mm^2  N=" + SCCIBolted.FBoltN_Accross / 2;
             CreateMath(Text);
-            Text = "R_n1=0.6f_y A_gv+U_bs f_u A_nt=" + (AntFlang) + " T   ,R_n2=0.6f_u A_nv+U_bs f_u A_nt=" + (RnfBlock)
+            Text = "R_n1=0.6f_y A_gv+U_bs f_u A_nt=" + (RnFlange1) + " T   ,R_n2=0.6f_u A_nv+U_bs f_u A_nt=" + (RnfBlock)
               + " T  ,φ=0.75  ,U_bs=0.5";
             
             CreateMath(Text);
-            if (tension/2 <= Math.Min(AntFlang, RnfBlock) * 0.75)
+            if (tension/2 <= Math.Min(RnFlange1, RnfBlock) * 0.75)
                 Text = "Check  T/2≤Min(φR_n1,φR_(n2) )  ⟹      App";
             else
             {
@@ -659,36 +656,34 @@ namespace ConnectionDesign
             string Text3 = "   ,T_w=M_w+V_y  b_w/2=" + Tw + " T.m";
             
             CreateMath(Text+Text3);
-            double dbWebFacor = 0;
-            Double.TryParse(ConnectionDesign.BoltedConnection.Bolt.GetBoltDia(SCCIBolted.WebBoltDia), out dbWebFacor);
             // x and y locate the farthest bolt from the centre of the group; r1 is its radius in
             // mm.
             double x = bw / 2 - SCCIBolted.We2;
             double y = SCCIBolted.h1 / 2 - SCCIBolted.We1;
             double r1 = Math.Sqrt(Math.Pow(x, 2) + Math.Pow(y, 2));
-            double Ixw = CalculateIxw(nx, ny, bw, dbWebFacor, SCCIBolted.We2, SCCIBolted.Wa2);
-            double Iyw = CalculateIyw(ny, nx, SCCIBolted.h1, dbWebFacor, SCCIBolted.We1, SCCIBolted.Wa1);
-            // mm⁴ are scaled by 0.1⁴ to give cm⁴. T1 converts Tw in T.m and r in cm into kg/cm² by
+            double Ixw = CalculateIxw(nx, ny, bw, dbWeb, SCCIBolted.We2, SCCIBolted.Wa2);
+            double Iyw = CalculateIyw(ny, nx, SCCIBolted.h1, dbWeb, SCCIBolted.We1, SCCIBolted.Wa1);
+            // mm⁴ are scaled by 0.1⁴ to give cm⁴. tau1 converts Tw in T.m and r in cm into kg/cm² by
             // the factor 100000.
             double J = R((Ixw + Iyw) * Math.Pow(0.1, 4));
-            double T1 = R((Tw * r1 * 0.1) * 100000 / J);
-            Text = "τ_1=(T_w r)/J=" + T1 + "  kg/cm^2" + "   ,  J=I_x+I_y=π/4 〖d_b〗^2 ∑_(i=1)^n▒〖(x_i^2+y_i^2)〗="
+            double tau1 = R((Tw * r1 * 0.1) * 100000 / J);
+            Text = "τ_1=(T_w r)/J=" + tau1 + "  kg/cm^2" + "   ,  J=I_x+I_y=π/4 〖d_b〗^2 ∑_(i=1)^n▒〖(x_i^2+y_i^2)〗="
              + J + " cm^4" + "   ,r=" + R(r1/10) + " cm";
             CreateMath(Text);
             // 0.0314/4 equals π/4 converted from mm² to cm², so with d = 20 mm, Ad = 3.14 cm².
-            double Ad = Math.Round(0.0314 * dbWebFacor * dbWebFacor / 4, 2);
+            double Ad = Math.Round(0.0314 * dbWeb * dbWeb / 4, 2);
             // Theta stays in radians for Cos and Sin. It is only converted to degrees, with 3.14
             // as π, when printed.
             double Theta = R(Math.Atan2(y, x));
-            double T1X = R(T1 * Math.Cos(Theta));
-            double T1Y = R(T1 * Math.Sin(Theta));
-            Text = "θ=" + R(Theta * 180 / 3.14) + "°" + "  ,τ_1x=τ_1  cos\u2061θ=" + T1X + "  kg/cm^2" + "   ," + 
-              "τ_1y=τ_1  sin\u2061θ=" + T1Y + "  kg/cm^2";
+            double tau1x = R(tau1 * Math.Cos(Theta));
+            double tau1y = R(tau1 * Math.Sin(Theta));
+            Text = "θ=" + R(Theta * 180 / 3.14) + "°" + "  ,τ_1x=τ_1  cos\u2061θ=" + tau1x + "  kg/cm^2" + "   ," + 
+              "τ_1y=τ_1  sin\u2061θ=" + tau1y + "  kg/cm^2";
             CreateMath(Text);
             // Vy and Vx in T times 1000 give kg, spread over all nx·ny bolts and added to the
             // torsion components.
-            double Tau1_num = Math.Pow(Vy * 1000 / (nx * ny * Ad) + T1Y, 2);
-            double Tau2_num = Math.Pow(Vx * 1000 / (nx * ny * Ad) + T1X, 2);
+            double Tau1_num = Math.Pow(Vy * 1000 / (nx * ny * Ad) + tau1y, 2);
+            double Tau2_num = Math.Pow(Vx * 1000 / (nx * ny * Ad) + tau1x, 2);
             double Tau_Tot = R(Math.Sqrt(Tau1_num + Tau2_num));
             Text = "⟹    τ=√((V_y/(nA_d )+τ_1y )^2+(τ_1x+V_x/(nA_d ))^2 )=" + Tau_Tot + "  kg/cm^2" + 
               "  ," + "  A_d=π/4 〖d_b〗^2=" + Ad + " cm^2  ,n=" + nx * ny;
@@ -752,13 +747,13 @@ namespace ConnectionDesign
             double Ixw2 = R(2 * SCCIBolted.s1 * Math.Pow(SCCIBolted.h1, 3) / 12 * 0.0001);
             // This is the linear interaction of axial and bending on the web plates. A sum up to 1
             // passes, and a zero capacity makes the sum Infinity.
-            double TurnWeb1 = Pw / (0.9 * RnPlWeb);
-            double TurnWeb2 = Muw / (0.9 * RnZpWeb);
-            if (TurnWeb1 + TurnWeb2 <= 1)
-                Text = "Check    P_w/(φR_n1 )+M_w/〖φR〗_n2≤1  " + R(TurnWeb1 + TurnWeb2) + "≤1 -> App";
+            double axialRatio = Pw / (0.9 * RnPlWeb);
+            double bendingRatio = Muw / (0.9 * RnZpWeb);
+            if (axialRatio + bendingRatio <= 1)
+                Text = "Check    P_w/(φR_n1 )+M_w/〖φR〗_n2≤1  " + R(axialRatio + bendingRatio) + "≤1 -> App";
             else
             {
-                Text = "Check    P_w/(φR_n1 )+M_w/〖φR〗_n2≤1  " + R(TurnWeb1 + TurnWeb2) + "≥1 -> N/A";
+                Text = "Check    P_w/(φR_n1 )+M_w/〖φR〗_n2≤1  " + R(axialRatio + bendingRatio) + "≥1 -> N/A";
                 Report += " کنترل خمش و نیروی محوری سهم جان در ورق وصله جان فیل شد\n";
             }
                
