@@ -239,15 +239,15 @@ namespace ConnectionDesign
         /// <summary>
         /// Design moment about y, with the same acceptance of negative values as Mux.
         /// </summary>
-        void SCC_IB_Muy_TxtBox_TextChanged(object sender, EventArgs e)
+        void SCC_IB_Vu_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_Muy_TxtBox.Text;
+            string X = SCC_IB_Vu_TxtBox.Text;
             if (string.IsNullOrWhiteSpace(X))
             {
-                if (SCC_IB_Muy_TxtBox.Text == "")
-                    SCC_IB_Muy_TxtBox.Text = "15";
+                if (SCC_IB_Vu_TxtBox.Text == "")
+                    SCC_IB_Vu_TxtBox.Text = "15";
             }
-            if (Double.TryParse(SCC_IB_Muy_TxtBox.Text, out double result1))
+            if (Double.TryParse(SCC_IB_Vu_TxtBox.Text, out double result1))
             {
                 if (result1 < 0)
                 {
@@ -257,11 +257,11 @@ namespace ConnectionDesign
             else
             {
                 MessageBox.Show("Please enter a valid number.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information);
-                SCC_IB_Muy_TxtBox.Text = "15";
+                SCC_IB_Vu_TxtBox.Text = "15";
             }
 
-            double.TryParse(SCC_IB_Muy_TxtBox.Text, out double Result);
-            SCCIBolted.Muy = Result;
+            double.TryParse(SCC_IB_Vu_TxtBox.Text, out double Result);
+            SCCIBolted.Vu = Result;
         }
         /// <summary>
         /// Design axial force. Negative values are kept as entered.
@@ -325,7 +325,7 @@ namespace ConnectionDesign
                 // of both ends or cases drives the design regardless of sign. Setting Text fires
                 // the TextChanged handlers above, which store the values on SCCIBolted.
                 SCC_IB_Mux_TxtBox.Text = (Math.Max(Math.Abs(etabsFormForSCC.ResFinal[1]), Math.Abs(etabsFormForSCC.ResFinal[2]))).ToString();
-                SCC_IB_Muy_TxtBox.Text = (Math.Max(Math.Abs(etabsFormForSCC.ResFinal[3]), Math.Abs(etabsFormForSCC.ResFinal[4]))).ToString();
+                SCC_IB_Vu_TxtBox.Text = (Math.Max(Math.Abs(etabsFormForSCC.ResFinal[3]), Math.Abs(etabsFormForSCC.ResFinal[4]))).ToString();
                 // Axial force keeps its sign, unlike the moments.
                 SCC_IB_Pu_TxtBox.Text = etabsFormForSCC.ResFinal[0].ToString();
             }

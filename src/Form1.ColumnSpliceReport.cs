@@ -60,8 +60,8 @@ namespace ConnectionDesign
             Double.TryParse(SCC_IB_Mux_TxtBox.Text, out Mux);
             double Pu = 0;
             Double.TryParse(SCC_IB_Pu_TxtBox.Text, out Pu);
-            double Muy = 0;
-            Double.TryParse(SCC_IB_Muy_TxtBox.Text, out Muy);
+            double Vu1 = 0;
+            Double.TryParse(SCC_IB_Vu_TxtBox.Text, out Vu1);
             Microsoft.Office.Interop.Word.PageSetup wordDocPageSetup = WordDoc.PageSetup;
             wordDocPageSetup.PaperSize = Microsoft.Office.Interop.Word.WdPaperSize.wdPaperA4;
             CreateHeader(1, "طراحی وصله پیچی ستون");
@@ -141,7 +141,7 @@ namespace ConnectionDesign
             Paragraph p112 = WordDoc.Paragraphs.Add();
             CreateParagraph("B Nazanin", 11, p112, "بیشترین نیرو های طراحی ناشی از ترکیب بار متعارف و تشدید یافته – بند 10-3-2-12-2 ");
             Text = "M_u1=" + SCC_IB_Mux_TxtBox.Text + " T.m   ,P_u1=" + SCC_IB_Pu_TxtBox.Text + " T  ,V_u1="
-          + SCC_IB_Muy_TxtBox.Text + " T";
+          + SCC_IB_Vu_TxtBox.Text + " T";
             CreateMath(Text);
             Paragraph p12 = WordDoc.Paragraphs.Add();
             CreateParagraph("B Nazanin", 11, p12, "نیروهای طراحی ناشی از حالت حدی نهایی – بند 10-3-3-3-11 ");
@@ -151,11 +151,11 @@ namespace ConnectionDesign
             CreateMath(Text);
             double Mu = Math.Max(MrUp, Mux);
             double Pu2 = Pu;
-            double Vu = Math.Max(Muy, Vr);
+            double Vu = Math.Max(Vu1, Vr);
             // The report prints Max recalculated, without R, while Mu and Vu carry the same values
             // into the checks.
             Text = "M_u=Max( M_u1,M_r )=" + Math.Max(MrUp, Mux) + " T.m   ,P_u=" + Pu + " T   ,V_u=Max(V_u1,V_r )="
-              + Math.Max(Muy, Vr);
+              + Math.Max(Vu1, Vr);
             CreateMath(Text);
             CreateHeading(Color.Blue, WdBuiltinStyle.wdStyleHeading2, "B Zar", 12, "نیرو های طراحی ورق بال");
             Paragraph p11s = WordDoc.Paragraphs.Add();

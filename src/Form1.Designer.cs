@@ -40,7 +40,7 @@ public partial class Form1 : System.Windows.Forms.Form
 		this.panel1 = new System.Windows.Forms.Panel();
 		this.IBoltedSCCGroupBox = new System.Windows.Forms.GroupBox();
 		this.label159 = new System.Windows.Forms.Label();
-		this.SCC_IB_Muy_TxtBox = new System.Windows.Forms.TextBox();
+		this.SCC_IB_Vu_TxtBox = new System.Windows.Forms.TextBox();
 		this.label160 = new System.Windows.Forms.Label();
 		this.SCC_IB_ForceFromEtabs_Btn = new System.Windows.Forms.Button();
 		this.label157 = new System.Windows.Forms.Label();
@@ -537,7 +537,7 @@ public partial class Form1 : System.Windows.Forms.Form
 		this.panel1.Size = new System.Drawing.Size(350, 600);
 		this.panel1.TabIndex = 4;
 		this.IBoltedSCCGroupBox.Controls.Add(this.label159);
-		this.IBoltedSCCGroupBox.Controls.Add(this.SCC_IB_Muy_TxtBox);
+		this.IBoltedSCCGroupBox.Controls.Add(this.SCC_IB_Vu_TxtBox);
 		this.IBoltedSCCGroupBox.Controls.Add(this.label160);
 		this.IBoltedSCCGroupBox.Controls.Add(this.SCC_IB_ForceFromEtabs_Btn);
 		this.IBoltedSCCGroupBox.Controls.Add(this.label157);
@@ -562,13 +562,13 @@ public partial class Form1 : System.Windows.Forms.Form
 		this.label159.Size = new System.Drawing.Size(39, 12);
 		this.label159.TabIndex = 12;
 		this.label159.Text = "[T/m^2]";
-		this.SCC_IB_Muy_TxtBox.Font = new System.Drawing.Font("Segoe UI", 6.75f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, 0);
-		this.SCC_IB_Muy_TxtBox.Location = new System.Drawing.Point(163, 528);
-		this.SCC_IB_Muy_TxtBox.Name = "SCC_IB_Muy_TxtBox";
-		this.SCC_IB_Muy_TxtBox.Size = new System.Drawing.Size(30, 19);
-		this.SCC_IB_Muy_TxtBox.TabIndex = 11;
-		this.SCC_IB_Muy_TxtBox.Text = "15";
-		this.SCC_IB_Muy_TxtBox.TextChanged += new System.EventHandler(SCC_IB_Muy_TxtBox_TextChanged);
+		this.SCC_IB_Vu_TxtBox.Font = new System.Drawing.Font("Segoe UI", 6.75f, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, 0);
+		this.SCC_IB_Vu_TxtBox.Location = new System.Drawing.Point(163, 528);
+		this.SCC_IB_Vu_TxtBox.Name = "SCC_IB_Vu_TxtBox";
+		this.SCC_IB_Vu_TxtBox.Size = new System.Drawing.Size(30, 19);
+		this.SCC_IB_Vu_TxtBox.TabIndex = 11;
+		this.SCC_IB_Vu_TxtBox.Text = "15";
+		this.SCC_IB_Vu_TxtBox.TextChanged += new System.EventHandler(SCC_IB_Vu_TxtBox_TextChanged);
 		this.label160.AutoSize = true;
 		this.label160.Location = new System.Drawing.Point(127, 529);
 		this.label160.Name = "label160";

@@ -273,8 +273,8 @@ namespace ConnectionDesign
             double Wa2 = 0;
             double.TryParse(SCC_IB_wa2_TxtBox.Text, out Wa2);
 
-            double Muy_1 = 0;
-            double.TryParse(SCC_IB_Muy_TxtBox.Text, out Muy_1);
+            double Vu_1 = 0;
+            double.TryParse(SCC_IB_Vu_TxtBox.Text, out Vu_1);
 
             double Mux_1 = 0;
             double.TryParse(SCC_IB_Mux_TxtBox.Text, out Mux_1);
@@ -284,7 +284,7 @@ namespace ConnectionDesign
 
             SCCIBolted = new BoltedConnection.ColumnToColumn.SCConIBolted(t, b, s, h,
              tTwo, bTwo, sTwo, hTwo, bp, tp, hp, sp, LFPlate, tp1, BoltFu, webBoltDia, flangeBoltDia, tb,
-            Fe1, nf, nfAlong, Fe2, Fa1, Fa2, We1, nx, ny, We2, Wa1, Wa2, ColumnHeight, Mux_1, Muy_1, Pu);
+            Fe1, nf, nfAlong, Fe2, Fa1, Fa2, We1, nx, ny, We2, Wa1, Wa2, ColumnHeight, Mux_1, Vu_1, Pu);
 
 
             //Material

@@ -367,7 +367,7 @@ namespace ConnectionDesign
         private System.Windows.Forms.Label label155;
         private System.Windows.Forms.Button SCC_IB_ForceFromEtabs_Btn;
         private System.Windows.Forms.Label label159;
-        private System.Windows.Forms.TextBox SCC_IB_Muy_TxtBox;
+        private System.Windows.Forms.TextBox SCC_IB_Vu_TxtBox;
         private System.Windows.Forms.Label label160;
         private System.Windows.Forms.Label label161;
         private System.Windows.Forms.Label label162;

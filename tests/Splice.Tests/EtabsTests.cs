@@ -22,7 +22,7 @@ public class EtabsTests
         "C2, E, 0, -70, 9, 0.2, 0, 0.3, 20\n" +
         "C2, E, 3, -68, 9, 0.2, 0, -0.3, -17\n";
 
-    static readonly string[] Boxes = { "SCC_IB_Pu_TxtBox", "SCC_IB_Mux_TxtBox", "SCC_IB_Muy_TxtBox" };
+    static readonly string[] Boxes = { "SCC_IB_Pu_TxtBox", "SCC_IB_Mux_TxtBox", "SCC_IB_Vu_TxtBox" };
 
     static string[] Texts() => Boxes.Select(b => Window.Get<TextBox>(b).Text).ToArray();
 
@@ -89,7 +89,7 @@ public class EtabsTests
             Assert.Equal(new double[] { -40, 11, -13, 6, 7 }, dialog.ResFinal);
             Assert.Equal(new double[] { -40, 13, 7 }, Texts().Select(double.Parse));
             var column = Window.Get<SCConIBolted>("SCCIBolted");
-            Assert.Equal((-40.0, 13.0, 7.0), (column.Pu, column.Mux, column.Muy));
+            Assert.Equal((-40.0, 13.0, 7.0), (column.Pu, column.Mux, column.Vu));
         }
         finally
         {

@@ -53,7 +53,7 @@ namespace ConnectionDesign.BoltedConnection.ColumnToColumn
         public double Wa2 { get; set; }
 
         public double Mux { get; set; }
-        public double Muy { get; set; }
+        public double Vu { get; set; }
         public double Pu { get; set; }
 
         /// <summary>
@@ -64,7 +64,7 @@ namespace ConnectionDesign.BoltedConnection.ColumnToColumn
             double B1, double T1, double H1, double S1, double B2, double T2, double BFu, BoltDia webBoltDia, BoltDia flangeBoltDia, BoltTb tb,
             double fe1, double fBoltN_Accross, double fBoltN_Along, double fe2, double fa1, double fa2,
             double we1, double wBoltN_Accross, double wBoltN_Along, double we2, double wa1, double wa2, double ColumnHeight,
-            double mux, double muy, double pu)
+            double mux, double vu, double pu)
         {
             this.t_one = T_One;
             this.b_one = B_One;
@@ -102,7 +102,7 @@ namespace ConnectionDesign.BoltedConnection.ColumnToColumn
             this.Wa2 = wa2;
             this.ColHeight = ColumnHeight;
             this.Mux = mux;
-            this.Muy = muy;
+            this.Vu = vu;
             this.Pu = pu;
         }
 
