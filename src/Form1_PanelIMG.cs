@@ -81,15 +81,14 @@ public partial class Form1 : Form
     {
         float Lf = (float)SBCIWelded.Lf;
         float b1 = (float)SBCIWelded.b1;
-        // The weld band height is taken from SBCIWelded.b.
-        float h = (float)(SBCIWelded.b);
+        float b = (float)(SBCIWelded.b);
         // 50 px margins on each side of Lf/2. x1 and y1 must leave room for the dimension ticks,
         // which reach 35 px above and to the left and 30 px to the right.
         int ImgWidth = Convert.ToInt32(50 + Lf / 2 + 50);
         int ImgHeight = Convert.ToInt32(50 + b1 + 50);
-        var WebPlate1Img = new Bitmap(ImgWidth, ImgHeight);
+        var TopPlateImg = new Bitmap(ImgWidth, ImgHeight);
         // g1 is a shared field, so after this call it refers to this image's Graphics.
-        g1 = Graphics.FromImage(WebPlate1Img);
+        g1 = Graphics.FromImage(TopPlateImg);
         g1.Clear(Color.White);
         g1.SmoothingMode = SmoothingMode.AntiAlias;
         g1.TextRenderingHint = TextRenderingHint.AntiAlias;
@@ -140,41 +139,41 @@ public partial class Form1 : Form
         g1.DrawString("b1", artIndicationFont, artIndicationBrush, new PointF(x1 + Lf / 2 + 30, y1 + b1 / 2));
 
         Pen myPen7 = new Pen(Color.FromArgb(180, 180, 180), 3);
-        // The band is offset by (b1 - h) / 2 so it sits centred on the plate; for b1 = 200 and b =
+        // The band is offset by (b1 - b) / 2 so it sits centred on the plate; for b1 = 200 and b =
         // 150 it runs from y1 + 25 to y1 + 175. If b > b1 the band extends outside the plate.
-        PointF PointC1A = new PointF(x1, y1 + 0.5f * (b1 - h));
-        PointF PointC2A = new PointF(x1 + Lf / 2, y1 + 0.5f * (b1 - h));
-        PointF PointC3A = new PointF(x1 + Lf / 2, y1 + 0.5f * (b1 - h) + h);
-        PointF PointC4A = new PointF(x1, y1 + 0.5f * (b1 - h) + h);
+        PointF PointC1A = new PointF(x1, y1 + 0.5f * (b1 - b));
+        PointF PointC2A = new PointF(x1 + Lf / 2, y1 + 0.5f * (b1 - b));
+        PointF PointC3A = new PointF(x1 + Lf / 2, y1 + 0.5f * (b1 - b) + b);
+        PointF PointC4A = new PointF(x1, y1 + 0.5f * (b1 - b) + b);
         g1.DrawLines(myPen7, new PointF[] { PointC1A, PointC2A, PointC3A, PointC4A });
         Pen myPen8 = new Pen(Color.FromArgb(180, 180, 180), 1);
         g1.DrawString("Weld", artIndicationFont, artIndicationBrush,
-                                      new PointF(x1 + Lf / 4, y1 + 0.5f * (b1 - h) - 15));
+                                      new PointF(x1 + Lf / 4, y1 + 0.5f * (b1 - b) - 15));
         Pen myPen9 = new Pen(Color.FromArgb(180, 180, 180), 2);
-        PointF PointC1B = new PointF(x1 - 20, y1 + 0.5f * (b1 - h));
-        PointF PointC2B = new PointF(x1 - 30, y1 + 0.5f * (b1 - h));
+        PointF PointC1B = new PointF(x1 - 20, y1 + 0.5f * (b1 - b));
+        PointF PointC2B = new PointF(x1 - 30, y1 + 0.5f * (b1 - b));
         g1.DrawLines(myPen9, new PointF[] { PointC1B, PointC2B });
-        PointF PointC3B = new PointF(x1 - 20, y1 + 0.5f * (b1 - h) + h);
-        PointF PointC4B = new PointF(x1 - 30, y1 + 0.5f * (b1 - h) + h);
+        PointF PointC3B = new PointF(x1 - 20, y1 + 0.5f * (b1 - b) + b);
+        PointF PointC4B = new PointF(x1 - 30, y1 + 0.5f * (b1 - b) + b);
         g1.DrawLines(myPen9, new PointF[] { PointC3B, PointC4B });
         Pen myPen10 = new Pen(Color.FromArgb(180, 180, 180), 1);
-        PointF PointC1C = new PointF(x1 - 25, y1 + 0.5f * (b1 - h));
-        PointF PointC2D = new PointF(x1 - 25, y1 + 0.5f * (b1 - h) + h);
+        PointF PointC1C = new PointF(x1 - 25, y1 + 0.5f * (b1 - b));
+        PointF PointC2D = new PointF(x1 - 25, y1 + 0.5f * (b1 - b) + b);
         g1.DrawLines(myPen10, new PointF[] { PointC1C, PointC2D });
         g1.DrawString("b", artIndicationFont, artIndicationBrush,
-                                          new PointF(x1 - 35, y1 + 0.5f * (b1 - h) + 0.5f * (h)));
+                                          new PointF(x1 - 35, y1 + 0.5f * (b1 - b) + 0.5f * (b)));
 
-        WebPlate1Img.Save(ImagePath, System.Drawing.Imaging.ImageFormat.Png);
+        TopPlateImg.Save(ImagePath, System.Drawing.Imaging.ImageFormat.Png);
     }
     /// <summary>
     /// Draws half the web plate (Lw/2 by h1), dimensions it, marks the centroid distance Xc with
-    /// dashed guides, and saves it as a PNG. h is read but not used here.
+    /// dashed guides, and saves it as a PNG. b is read but not used here.
     /// </summary>
     void DrawWeldOnWebPlate(float Sc, float x1, float y1, string ImagePath)
     {
         float Lw = (float)SBCIWelded.Lw;
         float h1 = (float)SBCIWelded.h1;
-        float h = (float)(SBCIWelded.b);
+        float b = (float)(SBCIWelded.b);
         int ImgWidth = Convert.ToInt32(50 + Lw / 2 + 50);
         // As in the flange sketch, the image size and all coordinates are in model units plus
         // fixed pixel offsets, so large Lw or h1 values give large images.
