@@ -459,13 +459,13 @@ namespace ConnectionDesign
             p1 = new System.Drawing.PointF(x1 + Fe2 + (FBoltN - 1) * Fa2 + 1.5f * Fe2, y1);
             g1.DrawString("ورق 1 حالت 1", F1, Brus, p1);
 
-            // Moves down to the second plate figure, the same offset used for the outline at line
-            // 404 so the path overlays that plate.
+            // Moves down to the second plate figure, by the same offset as its outline above, so
+            // the path overlays that plate.
             y1 = y1 + Fe1 + Fa1 + Fe1 + 50 * Sc;
 
             p1 = new System.Drawing.PointF(x1 + Fe2, y1);
             // Tension leg starts at the plate edge and ends at the bolt line, shifted by 0.5 * (b1
-            // - b) to match the holes drawn at line 414.
+            // - b) to match the holes drawn above.
             p2 = new System.Drawing.PointF(x1 + Fe2, y1 + Fe1 - 0.5f * (b1 - b));
             p3 = new System.Drawing.PointF(x1 + Fe2 + (FBoltN - 1) * Fa2 + Fe2, y1 + Fe1 - 0.5f * (b1 - b));
             g1.DrawLines(P2, new PointF[] { p1, p2, p3 });

@@ -196,7 +196,7 @@ namespace ConnectionDesign
             P1 = new double[] { x1, y1, 0, x1, y1 - We1 - (ny - 1) * Wa1 - We1, 0 };
             pLine = AcadDoc.ModelSpace.AddPolyline(P1);
 
-            // q is assigned here but is not read anywhere in the shown code.
+            // q is assigned here but never read.
             double q = h1;
 
             // This label shows h1, placed at h1 / 2 below the top, not the sum of the web

@@ -47,8 +47,8 @@ namespace ConnectionDesign
 
                 //AutoCad
                 DrawInCad_SBC_IWelded.DrawIBeamCad(BasePointX, BasePointY, FlangeWidth, FlangeThickness, WebDepth, WebThickness, 1, AcadDoc);
-                // The trailing integers passed to the draw calls (1, 2 and 4) are kept as given.
-                // The section, the plates and the dimensions each get their own value.
+                // The trailing integers passed to the draw calls (1, 2 and 4) are the layers: the
+                // section, the plates and the dimensions each get their own.
                 DrawInCad_SBC_IWelded.DrawPlateOnBeamCad(BasePointX, BasePointY, FlangeWidth_Pl, FlangeThickness_Pl, WebDepth_Pl, WebThickness_Pl, FlangeWidth, FlangeThickness, WebDepth, WebThickness, 2, AcadDoc);
                 // Dimensions are drawn after the section and plates they measure.
                 DrawInCad_SBC_IWelded.DrawDimCad(BasePointX, BasePointY, FlangeWidth_Pl, FlangeThickness_Pl, WebDepth_Pl, WebThickness_Pl, FlangeWidth, FlangeThickness, WebDepth, WebThickness, 4, AcadDoc);
