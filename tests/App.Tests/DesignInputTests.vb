@@ -1,5 +1,5 @@
 ''' <summary>
-''' Inputs of the main window whose handlers were not joined: each change re-runs the design.
+''' Inputs of the main window whose change re-runs the design.
 ''' </summary>
 Public Class DesignInputTests
     ''' <summary>The seismic dialog that a switch opens for the default (seismic) design is cancelled.</summary>

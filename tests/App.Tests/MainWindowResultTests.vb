@@ -1,8 +1,9 @@
 ''' <summary>
-''' The plain slips that gave wrong results, one case each, driven through the main window where
-''' the program joins them. Each case puts back what it changes.
+''' What the main window shows for one input each: layouts, section types, the error list, the
+''' report, the angle list, the continuity plate check and the section dialog. Each case puts back
+''' what it changes.
 ''' </summary>
-Public Class SlipTests
+Public Class MainWindowResultTests
 
     ''' <summary>
     ''' Clicks a main-window button that opens a modal dialog of type T, runs act on the dialog
