@@ -126,11 +126,11 @@ Public Class clsFConnector
         err(0) = Not clsSharedParam.WeldLimit(LSection.tw, tfCol, DC, DC_Min, DC_Max, True)
         If L1 > BCol Then err(1) = True
         Dim err10 As Boolean
-        Dim tmptfCol As Double
+        Dim twBeamTotal As Double
         If BeamType = Sectype.I Then
-            tmptfCol = twBeam
+            twBeamTotal = twBeam
         Else
-            tmptfCol = twBeam * 2
+            twBeamTotal = twBeam * 2
         End If
         If frmMain.Connection.DsignType = eDesignType.ASD Then
             If BeamType = Sectype.I Then
@@ -235,11 +235,11 @@ Public Class clsFConnector
 
         If L1 > BCol Then err_vert(2) = -1
         Dim err10_Vert As Boolean
-        Dim tmptfCol As Double
+        Dim twBeamTotal As Double
         If BeamType = Sectype.I Then
-            tmptfCol = twBeam
+            twBeamTotal = twBeam
         Else
-            tmptfCol = twBeam * 2
+            twBeamTotal = twBeam * 2
         End If
         If frmMain.Connection.DsignType = eDesignType.ASD Then
             If BeamType = Sectype.I Then
@@ -309,7 +309,7 @@ Public Class clsFConnector
         End If
         ' t1 must be at least the beam web thickness (twice that for non-I sections), and it must
         ' not exceed t2.
-        If tmptfCol > t1 Or t1 > t2 Then
+        If twBeamTotal > t1 Or t1 > t2 Then
             err_vert(8) = -1
         End If
         LwTop = 2 * BetaTop * DC
@@ -360,11 +360,11 @@ Public Class clsFConnector
 
         If L1 > BCol Then err_Tri(2) = -1
         Dim err10_Tri As Boolean
-        Dim tmptfCol As Double
+        Dim twBeamTotal As Double
         If BeamType = Sectype.I Then
-            tmptfCol = twBeam
+            twBeamTotal = twBeam
         Else
-            tmptfCol = twBeam * 2
+            twBeamTotal = twBeam * 2
         End If
         If frmMain.Connection.DsignType = eDesignType.ASD Then
             If BeamType = Sectype.I Then
@@ -428,7 +428,7 @@ Public Class clsFConnector
         If Ratio2_Tri > 1 Then
             err_Tri(7) = -1
         End If
-        If tmptfCol > t1 Or t1 > t2 Then
+        If twBeamTotal > t1 Or t1 > t2 Then
             err_Tri(8) = -1
         End If
         LwTop = 2 * BetaTop * DC

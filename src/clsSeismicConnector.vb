@@ -44,7 +44,7 @@ Public Class clsSeismicConnector
     Public PhiWeld As Double
     Public ftWeld_EndPl As Double
     Public Fweld_e As Double
-    Public ftEٍٍٍٍWeld_EndPl As Double
+    Public ftEWeld_EndPl As Double
     Public RatioAVG_EndPl As Double
     Public RAtioAVGPercent_EndPl As Double
     Public tfBeam As Double
@@ -257,8 +257,8 @@ Public Class clsSeismicConnector
         If MyTemp_e < MyTemp_emin Then Me.err(10) = True
         If MyTemp_e > Me.EndPlates.t Then Me.err(10) = True
 
-        Me.ftEٍٍٍٍWeld_EndPl = Me.Fweld_e * Me.EndPlates.B * MyTemp_e
-        Me.Ratio3_EndPl = Me.Tm / Me.ftEٍٍٍٍWeld_EndPl
+        Me.ftEWeld_EndPl = Me.Fweld_e * Me.EndPlates.B * MyTemp_e
+        Me.Ratio3_EndPl = Me.Tm / Me.ftEWeld_EndPl
         If Me.Ratio3_EndPl > 1 Then Me.NeedToStiffness = True
 
 

@@ -22,7 +22,7 @@ Public Class clsSharedParam
 
     ''' <summary>
     ''' Index range 0 to 98 gives 99 slots, which must stay equal to SectionNumber. Adding a profile
-    ''' means raising both the array bound and SectionNumber, because frmSection only searches up to
+    ''' means raising both the array bound and SectionNumber, because Section only searches up to
     ''' SectionNumber - 1.
     ''' </summary>
     Public Shared Sections(98) As SSection
@@ -88,7 +88,7 @@ Public Class clsSharedParam
     ''' <summary>
     ''' Looks up a beam, double-beam, channel or box profile by exact, case-sensitive name.
     ''' </summary>
-    Shared ReadOnly Property frmSection(ByVal Name As String) As SSection
+    Shared ReadOnly Property Section(ByVal Name As String) As SSection
         Get
             Dim i As Integer
             For i = 0 To SectionNumber - 1

@@ -136,9 +136,9 @@ Public Class clsWConnector
         End If
 
 
-        Dim kx As Boolean
+        Dim weldPropOk As Boolean
 
-        kx = clsSharedParam.BoxWeldProp(Plate.B - e0, Plate.L, Plate.L, 0, 0, 0, Xbar_A, dd, Aw_A, AAw, IIx, J_A)
+        weldPropOk = clsSharedParam.BoxWeldProp(Plate.B - e0, Plate.L, Plate.L, 0, 0, 0, Xbar_A, dd, Aw_A, AAw, IIx, J_A)
         e1 = Xbar_A + (Plate.B + e0) / 2
         T = VTemp * e1
         fvX_A = (T * (Plate.L / 2)) / J_A
@@ -160,7 +160,7 @@ Public Class clsWConnector
             err(4) = True
         End If
 
-        kx = clsSharedParam.BoxWeldProp(0, Plate.L, 0, 0, 0, 0, dd, Ybar_B, Aw_B, Ix_B, AAw, IIx)
+        weldPropOk = clsSharedParam.BoxWeldProp(0, Plate.L, 0, 0, 0, 0, dd, Ybar_B, Aw_B, Ix_B, AAw, IIx)
         ' Weld B takes the full V and moment V*e0 even for a double connection, while weld A takes
         ' the halved VTemp.
         M = V * e0
@@ -195,7 +195,7 @@ Public Class clsWConnector
     End Sub
     Private Sub DesignAngle()
 
-        Dim tf As Double
+        Dim unused As Double
         Dim VVTemp As Double
         Dim LLength As Double = Plate.L
 
@@ -241,10 +241,10 @@ Public Class clsWConnector
         LwBot = BetaBot * DB
         LwTop = BetaTop * DB
 
-        Dim kx As Boolean
+        Dim weldPropOk As Boolean
 
-        ' tf only receives outputs that are never read afterwards.
-        kx = clsSharedParam.BoxWeldProp(LSection.H - e0, LLength, LLength, 0, 0, 0, Xbar_A, tf, Aw_A, tf, tf, J_A)
+        ' unused only receives outputs that are never read afterwards.
+        weldPropOk = clsSharedParam.BoxWeldProp(LSection.H - e0, LLength, LLength, 0, 0, 0, Xbar_A, unused, Aw_A, unused, unused, J_A)
         e1 = Xbar_A + (Lsection.H + e0) / 2
         T = VVTemp * e1
         fvX_A = (T * (LLength / 2)) / J_A
@@ -277,9 +277,9 @@ Public Class clsWConnector
         ' The shorter of the two weld lengths goes first, and the last argument is shorter minus
         ' longer, so it is zero or negative.
         If LwBot <= LwTop Then
-            kx = clsSharedParam.BoxWeldProp(LwBot, LLength, 0, 0, 0, LwBot - LwTop, tf, Ybar_B, Aw_B, Ix_B, tf, tf)
+            weldPropOk = clsSharedParam.BoxWeldProp(LwBot, LLength, 0, 0, 0, LwBot - LwTop, unused, Ybar_B, Aw_B, Ix_B, unused, unused)
         Else
-            kx = clsSharedParam.BoxWeldProp(LwTop, LLength, 0, 0, 0, LwTop - LwBot, tf, Ybar_B, Aw_B, Ix_B, tf, tf)
+            weldPropOk = clsSharedParam.BoxWeldProp(LwTop, LLength, 0, 0, 0, LwTop - LwBot, unused, Ybar_B, Aw_B, Ix_B, unused, unused)
         End If
 
 

@@ -3,7 +3,7 @@ Public Class frmErrList
 
     Dim ErrList(65) As String
     Dim ErrListBool(65) As Boolean
-    Dim DesignMode(65) As String
+    Dim DesignTypes(65) As String
 
     Private Sub FillDataGrid()
         ' Clearing first keeps Rows(i) aligned with array index i.
@@ -26,7 +26,7 @@ Public Class frmErrList
 
             End If
             Me.DataGridView1.Rows(i).Cells(0).Value = (i + 1).ToString
-            Me.DataGridView1.Rows(i).Cells(1).Value = DesignMode(i)
+            Me.DataGridView1.Rows(i).Cells(1).Value = DesignTypes(i)
             Me.DataGridView1.Rows(i).Cells(2).Value = ErrList(i)
         Next
         Me.Update()
@@ -46,7 +46,7 @@ Public Class frmErrList
         InitializeComponent()
         ErrListBool = MyErrList
         ErrList = MyErListstr
-        DesignMode = MyDesignType
+        DesignTypes = MyDesignType
 
     End Sub
 

@@ -109,8 +109,8 @@ Partial Public Class frmMain
 
         ' SetConnection reads BeamSection and ColumnSection fields, so these must be assigned
         ' before it runs.
-        Connection.BeamSection = clsSharedParam.frmSection("IPE400")
-        Connection.ColumnSection = clsSharedParam.frmSection("IPB300")
+        Connection.BeamSection = clsSharedParam.Section("IPE400")
+        Connection.ColumnSection = clsSharedParam.Section("IPB300")
 
         cmbWL.Text = "L120X10"
         cmbFL.Text = "L120X10"

@@ -200,7 +200,7 @@ Partial Public Class frmMain
     ''' call.
     ''' </summary>
     Private Sub PrepareDXF()
-        Dim Temp As Integer
+        Dim lineIndex As Integer
         Using sr As New StreamReader(TempDXFPath)
             While sr.EndOfStream <> True
                 ' This first pass only collects the raw lines. The second pass below reads the
@@ -209,37 +209,37 @@ Partial Public Class frmMain
             End While
         End Using
 
-        ' Temp starts at 0 and advances once per line read, so linesDXF(Temp) stays aligned with
-        ' the file only if linesDXF was empty before this call.
+        ' lineIndex starts at 0 and advances once per line read, so linesDXF(lineIndex) stays
+        ' aligned with the file only if linesDXF was empty before this call.
         reader = File.OpenText(TempDXFPath)
         While reader.Peek <> -1
             line = reader.ReadLine
             ' A match needs the whole line to equal the placeholder, so a tag with extra spaces or
             ' other text on its line is left as it is. Each line equals at most one tag, so at
             ' most one replacement applies.
-            If line = "DC_Beem" Then linesDXF(Temp) = RES.BeamName
-            If line = "DC_Column" Then linesDXF(Temp) = RES.ColumnName
+            If line = "DC_Beem" Then linesDXF(lineIndex) = RES.BeamName
+            If line = "DC_Column" Then linesDXF(lineIndex) = RES.ColumnName
             ' The values are joined with "X". For example, W_L1 = 100, W_L2 = 80 and W_t1 = 8 give
             ' "100X80X8". CStr follows the current culture's decimal separator.
-            If line = "DC_L1XL2Xt1" Then linesDXF(Temp) = CStr(RES.W_L1) & "X" & CStr(RES.W_L2) & "X" & CStr(RES.W_t1)
-            If line = "DC_Angle1XL1" Then linesDXF(Temp) = RES.W_L_Name & "X" & CStr(RES.W_L1)
-            If line = "DC_Angle2XL3" Then linesDXF(Temp) = RES.F_Lname & "X" & CStr(RES.F_L3)
-            If line = "DC_NXL3XL4XL5Xt2Xt3" Then linesDXF(Temp) = CStr(RES.F_VS_N) & "X" & CStr(RES.F_L3) & "X" & CStr(RES.F_VS_L4) & "X" & CStr(RES.F_VS_L5) & "X" & CStr(RES.F_VS_t2) & "X" & CStr(RES.F_VS_t3)
-            If line = "DC_L6XL7XL7bXt4" Then linesDXF(Temp) = CStr(RES.EndPl_L6) & "X" & CStr(RES.EndPl_L7) & "X" & CStr(RES.EndPl_L7b) & "X" & CStr(RES.EndPl_t4)
-            If line = "DC_LcXBcXtc" Then linesDXF(Temp) = CStr(RES.Continuty_Lc) & "X" & CStr(RES.Continuty_Bc) & "X" & CStr(RES.Continuty_tc)
-            If line = "DC_LdXBdXtd" Then linesDXF(Temp) = CStr(RES.Doubl_Ld) & "X" & CStr(RES.Doubl_Bd) & "X" & CStr(RES.Doubl_td)
+            If line = "DC_L1XL2Xt1" Then linesDXF(lineIndex) = CStr(RES.W_L1) & "X" & CStr(RES.W_L2) & "X" & CStr(RES.W_t1)
+            If line = "DC_Angle1XL1" Then linesDXF(lineIndex) = RES.W_L_Name & "X" & CStr(RES.W_L1)
+            If line = "DC_Angle2XL3" Then linesDXF(lineIndex) = RES.F_Lname & "X" & CStr(RES.F_L3)
+            If line = "DC_NXL3XL4XL5Xt2Xt3" Then linesDXF(lineIndex) = CStr(RES.F_VS_N) & "X" & CStr(RES.F_L3) & "X" & CStr(RES.F_VS_L4) & "X" & CStr(RES.F_VS_L5) & "X" & CStr(RES.F_VS_t2) & "X" & CStr(RES.F_VS_t3)
+            If line = "DC_L6XL7XL7bXt4" Then linesDXF(lineIndex) = CStr(RES.EndPl_L6) & "X" & CStr(RES.EndPl_L7) & "X" & CStr(RES.EndPl_L7b) & "X" & CStr(RES.EndPl_t4)
+            If line = "DC_LcXBcXtc" Then linesDXF(lineIndex) = CStr(RES.Continuty_Lc) & "X" & CStr(RES.Continuty_Bc) & "X" & CStr(RES.Continuty_tc)
+            If line = "DC_LdXBdXtd" Then linesDXF(lineIndex) = CStr(RES.Doubl_Ld) & "X" & CStr(RES.Doubl_Bd) & "X" & CStr(RES.Doubl_td)
 
-            If line = "DC_A" Then linesDXF(Temp) = CStr(RES.W_DA)
-            If line = "DC_B" Then linesDXF(Temp) = CStr(RES.W_DB)
-            If line = "DC_C" Then linesDXF(Temp) = CStr(RES.F_DC)
-            If line = "DC_D" Then linesDXF(Temp) = CStr(RES.EndPl_DD)
-            If line = "DC_E" Then linesDXF(Temp) = CStr(RES.EndPl_DE)
-            If line = "DC_F" Then linesDXF(Temp) = CStr(RES.EndPl_DF)
-            If line = "DC_G" Then linesDXF(Temp) = CStr(RES.Doubl_DG)
+            If line = "DC_A" Then linesDXF(lineIndex) = CStr(RES.W_DA)
+            If line = "DC_B" Then linesDXF(lineIndex) = CStr(RES.W_DB)
+            If line = "DC_C" Then linesDXF(lineIndex) = CStr(RES.F_DC)
+            If line = "DC_D" Then linesDXF(lineIndex) = CStr(RES.EndPl_DD)
+            If line = "DC_E" Then linesDXF(lineIndex) = CStr(RES.EndPl_DE)
+            If line = "DC_F" Then linesDXF(lineIndex) = CStr(RES.EndPl_DF)
+            If line = "DC_G" Then linesDXF(lineIndex) = CStr(RES.Doubl_DG)
             ' DC_GXLG reuses Doubl_DG and Doubl_Ld, the same values written for DC_G and
             ' DC_LdXBdXtd.
-            If line = "DC_GXLG" Then linesDXF(Temp) = CStr(RES.Doubl_DG) & "X" & CStr(RES.Doubl_Ld)
-            Temp += 1
+            If line = "DC_GXLG" Then linesDXF(lineIndex) = CStr(RES.Doubl_DG) & "X" & CStr(RES.Doubl_Ld)
+            lineIndex += 1
         End While
         reader.Close()
 

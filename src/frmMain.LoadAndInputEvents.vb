@@ -43,9 +43,9 @@ Partial Public Class frmMain
         Connection.DoDesign()
         ' The drawing is built while the second tab is selected. The first tab is then selected
         ' again, so the form opens on it.
-        TabControl1.SelectedTab = TabControl1.TabPages(1)
+        TabControl1.SelectedTab = TabPage2
         RealTimeDXF1()
-        TabControl1.SelectedTab = TabControl1.TabPages(0)
+        TabControl1.SelectedTab = TabPage1
 
         SplashScreen1.Close()
     End Sub

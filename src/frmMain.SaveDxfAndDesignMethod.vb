@@ -318,8 +318,8 @@ Partial Public Class frmMain
             ' write fails part way.
             Using objwriter As New System.IO.StreamWriter(Me.SaveFileDialog1.FileName)
 
-                For Each blabla As String In linesDXF
-                    objwriter.WriteLine(blabla)
+                For Each dxfLine As String In linesDXF
+                    objwriter.WriteLine(dxfLine)
                 Next
 
             End Using

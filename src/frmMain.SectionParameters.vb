@@ -22,37 +22,37 @@ Partial Public Class frmMain
     Private Sub SetSectionBasedParameters(Optional ByVal IsFiersTime As Boolean = False)
         ' These snapshots must be taken before any control is rewritten, since the highlight pass
         ' compares against them.
-        Dim e As String = txte.Text
-        Dim Lpfh As String = txtL1.Text
-        Dim tlfh As String = txtt1.Text
-        Dim Lwbfh As String = txtL2.Text
-        Dim WLfh As String = cmbWL.Text
-        Dim da1fh As String = txtDA.Text
-        Dim db1fh As String = txtDB.Text
-        Dim Lfl As String = txtL3.Text
-        Dim FLfh As String = cmbFL.Text
-        Dim dc1fh As String = txtDC.Text
-        Dim Nst As String = Str(NumNSTF.Value)
-        Dim Lstf As String = txtL4.Text
-        Dim dst1fh As String = txtDD.Text
-        Dim dst3fh As String = txtDE.Text
-        Dim Lc As String = txtLC.Text
-        Dim Bc As String = txtBc.Text
-        Dim tc1fh As String = txttc.Text
-        Dim tc2 As String = txtDF.Text
-        Dim BdFH As String = txtBd.Text
-        Dim tdfh As String = txttd.Text
-        Dim dd1fh As String = txtDG.Text
-        Dim Vc As String = txtV.Text
-        Dim Ltf As String = txtL7.Text
-        Dim LPFL As String = txtL6.Text
-        Dim ttfh As String = txtt4.Text
-        Dim NWT As Integer = Num_W_BetaTop.Value
-        Dim BetaTW_T As String = Num_F_BetaTop.Value
-        Dim NWB As Integer = Num_W_BetaBot.Value
-        Dim IsDoubleWfh As Boolean = ChkIsDoubleW.Checked
-        Dim IsDoubleDFH As Boolean = ChkIsDoubleD.Checked
-        Dim LpFH1 As String = txtLp.Text
+        Dim oldE As String = txte.Text
+        Dim oldL1 As String = txtL1.Text
+        Dim oldT1 As String = txtt1.Text
+        Dim oldL2 As String = txtL2.Text
+        Dim oldWL As String = cmbWL.Text
+        Dim oldDA As String = txtDA.Text
+        Dim oldDB As String = txtDB.Text
+        Dim oldL3 As String = txtL3.Text
+        Dim oldFL As String = cmbFL.Text
+        Dim oldDC As String = txtDC.Text
+        Dim oldNSTF As String = Str(NumNSTF.Value)
+        Dim oldL4 As String = txtL4.Text
+        Dim oldDD As String = txtDD.Text
+        Dim oldDE As String = txtDE.Text
+        Dim oldLC As String = txtLC.Text
+        Dim oldBc As String = txtBc.Text
+        Dim oldTc As String = txttc.Text
+        Dim oldDF As String = txtDF.Text
+        Dim oldBd As String = txtBd.Text
+        Dim oldTd As String = txttd.Text
+        Dim oldDG As String = txtDG.Text
+        Dim oldV As String = txtV.Text
+        Dim oldL7 As String = txtL7.Text
+        Dim oldL6 As String = txtL6.Text
+        Dim oldT4 As String = txtt4.Text
+        Dim oldWBetaTop As Integer = Num_W_BetaTop.Value
+        Dim oldFBetaTop As String = Num_F_BetaTop.Value
+        Dim oldWBetaBot As Integer = Num_W_BetaBot.Value
+        Dim oldIsDoubleW As Boolean = ChkIsDoubleW.Checked
+        Dim oldIsDoubleD As Boolean = ChkIsDoubleD.Checked
+        Dim oldLp As String = txtLp.Text
         Dim H As Double, Vg As Double, Ln As Double
         With Connection
             ChkIsDoubleD.Checked = True
@@ -134,7 +134,7 @@ Partial Public Class frmMain
             Connection.Vg = Ln * Vg / 2
 
 
-            Connection.BeamSection1 = (clsSharedParam.frmSection("IPE400"))
+            Connection.BeamSection1 = (clsSharedParam.Section("IPE400"))
             Connection.IsMidleFrame = False
             ' Val returns 0 for an empty or non-numeric txtFy, which makes M zero and V equal to
             ' Vg + W alone.
@@ -178,74 +178,74 @@ Partial Public Class frmMain
 
         ' On the first call the defaults are filled in without any highlighting.
         If Not IsFiersTime Then
-            If Not IsDoubleDFH = ChkIsDoubleD.Checked Then ChkIsDoubleD.BackColor = Color.Gold
-            If Not NWT = Num_W_BetaTop.Value Then Num_W_BetaTop.BackColor = Color.Gold
-            If Not NWB = Num_W_BetaBot.Value Then Num_W_BetaBot.BackColor = Color.Gold
-            If Not BetaTW_T = Num_F_BetaTop.Value Then Num_F_BetaTop.BackColor = Color.Gold
-            If Not LpFH1 = txtLp.Text Then txtLp.BackColor = Color.Gold
-            If Not e = txte.Text Then txte.BackColor = Color.Gold
-            If Not Lpfh = txtL1.Text Then txtL1.BackColor = Color.Gold
-            If Not tlfh = txtt1.Text Then txtt1.BackColor = Color.Gold
-            If Not Lwbfh = txtL2.Text Then txtL2.BackColor = Color.Gold
-            If Not WLfh = cmbWL.Text Then cmbWL.BackColor = Color.Gold
-            If Not da1fh = txtDA.Text Then txtDA.BackColor = Color.Gold
-            If Not db1fh = txtDB.Text Then txtDB.BackColor = Color.Gold
-            If Not Lfl = txtL3.Text Then txtL3.BackColor = Color.Gold
-            If Not Ltf = txtL7.Text Then txtL7.BackColor = Color.Gold
-            If Not LPFL = txtL6.Text Then txtL6.BackColor = Color.Gold
-            If Not ttfh = txtt4.Text Then txtt4.BackColor = Color.Gold
-            If Not FLfh = cmbFL.Text Then cmbFL.BackColor = Color.Gold
-            If Not Nst = NumNSTF.Value Then NumNSTF.BackColor = Color.Gold
-            If Not Lstf = txtL4.Text Then txtL4.BackColor = Color.Gold
-            If Not dst1fh = txtDD.Text Then txtDD.BackColor = Color.Gold
-            If Not dc1fh = txtDC.Text Then txtDC.BackColor = Color.Gold
-            If Not dst3fh = txtDE.Text Then txtDE.BackColor = Color.Gold
-            If Not Lc = txtLC.Text Then txtLC.BackColor = Color.Gold
-            If Not Bc = txtBc.Text Then txtBc.BackColor = Color.Gold
-            If Not tc1fh = txttc.Text Then txttc.BackColor = Color.Gold
-            If Not tc2 = txtDF.Text Then txtDF.BackColor = Color.Gold
-            If Not BdFH = txtBd.Text Then txtBd.BackColor = Color.Gold
-            If Not tdfh = txttd.Text Then txttd.BackColor = Color.Gold
-            If Not dd1fh = txtDG.Text Then txtDG.BackColor = Color.Gold
-            If Not Vc = txtV.Text Then txtV.BackColor = Color.Gold
-            If Not IsDoubleWfh = ChkIsDoubleW.Checked Then ChkIsDoubleW.BackColor = Color.Gold
+            If Not oldIsDoubleD = ChkIsDoubleD.Checked Then ChkIsDoubleD.BackColor = Color.Gold
+            If Not oldWBetaTop = Num_W_BetaTop.Value Then Num_W_BetaTop.BackColor = Color.Gold
+            If Not oldWBetaBot = Num_W_BetaBot.Value Then Num_W_BetaBot.BackColor = Color.Gold
+            If Not oldFBetaTop = Num_F_BetaTop.Value Then Num_F_BetaTop.BackColor = Color.Gold
+            If Not oldLp = txtLp.Text Then txtLp.BackColor = Color.Gold
+            If Not oldE = txte.Text Then txte.BackColor = Color.Gold
+            If Not oldL1 = txtL1.Text Then txtL1.BackColor = Color.Gold
+            If Not oldT1 = txtt1.Text Then txtt1.BackColor = Color.Gold
+            If Not oldL2 = txtL2.Text Then txtL2.BackColor = Color.Gold
+            If Not oldWL = cmbWL.Text Then cmbWL.BackColor = Color.Gold
+            If Not oldDA = txtDA.Text Then txtDA.BackColor = Color.Gold
+            If Not oldDB = txtDB.Text Then txtDB.BackColor = Color.Gold
+            If Not oldL3 = txtL3.Text Then txtL3.BackColor = Color.Gold
+            If Not oldL7 = txtL7.Text Then txtL7.BackColor = Color.Gold
+            If Not oldL6 = txtL6.Text Then txtL6.BackColor = Color.Gold
+            If Not oldT4 = txtt4.Text Then txtt4.BackColor = Color.Gold
+            If Not oldFL = cmbFL.Text Then cmbFL.BackColor = Color.Gold
+            If Not oldNSTF = NumNSTF.Value Then NumNSTF.BackColor = Color.Gold
+            If Not oldL4 = txtL4.Text Then txtL4.BackColor = Color.Gold
+            If Not oldDD = txtDD.Text Then txtDD.BackColor = Color.Gold
+            If Not oldDC = txtDC.Text Then txtDC.BackColor = Color.Gold
+            If Not oldDE = txtDE.Text Then txtDE.BackColor = Color.Gold
+            If Not oldLC = txtLC.Text Then txtLC.BackColor = Color.Gold
+            If Not oldBc = txtBc.Text Then txtBc.BackColor = Color.Gold
+            If Not oldTc = txttc.Text Then txttc.BackColor = Color.Gold
+            If Not oldDF = txtDF.Text Then txtDF.BackColor = Color.Gold
+            If Not oldBd = txtBd.Text Then txtBd.BackColor = Color.Gold
+            If Not oldTd = txttd.Text Then txttd.BackColor = Color.Gold
+            If Not oldDG = txtDG.Text Then txtDG.BackColor = Color.Gold
+            If Not oldV = txtV.Text Then txtV.BackColor = Color.Gold
+            If Not oldIsDoubleW = ChkIsDoubleW.Checked Then ChkIsDoubleW.BackColor = Color.Gold
             ' Refresh paints the gold before the colours below replace it, so each change shows
             ' briefly. The second pass reuses the same snapshots, so exactly the controls that
             ' turned gold get the final colour.
             Me.Refresh()
             Timer1.Start()
             Me.Refresh()
-            If Not NWT = Num_W_BetaTop.Value Then Num_W_BetaTop.BackColor = Color.White
-            If Not NWB = Num_W_BetaBot.Value Then Num_W_BetaBot.BackColor = Color.White
-            If Not BetaTW_T = Num_F_BetaTop.Value Then Num_F_BetaTop.BackColor = Color.White
-            If Not LpFH1 = txtLp.Text Then txtLp.BackColor = Color.LightYellow
-            If Not e = txte.Text Then txte.BackColor = Color.LightYellow
-            If Not Lpfh = txtL1.Text Then txtL1.BackColor = Color.LightYellow
-            If Not tlfh = txtt1.Text Then txtt1.BackColor = Color.LightYellow
-            If Not Lwbfh = txtL2.Text Then txtL2.BackColor = Color.LightYellow
-            If Not WLfh = cmbWL.Text Then cmbWL.BackColor = Color.White
-            If Not da1fh = txtDA.Text Then txtDA.BackColor = Color.LightYellow
-            If Not db1fh = txtDB.Text Then txtDB.BackColor = Color.LightYellow
-            If Not Lfl = txtL3.Text Then txtL3.BackColor = Color.LightYellow
-            If Not Ltf = txtL7.Text Then txtL7.BackColor = Color.LightYellow
-            If Not LPFL = txtL6.Text Then txtL6.BackColor = Color.LightYellow
-            If Not ttfh = txtt4.Text Then txtt4.BackColor = Color.LightYellow
-            If Not dc1fh = txtDC.Text Then txtDC.BackColor = Color.LightYellow
-            If Not FLfh = cmbFL.Text Then cmbFL.BackColor = Color.White
-            If Not Nst = NumNSTF.Value Then NumNSTF.BackColor = Color.White
-            If Not Lstf = txtL4.Text Then txtL4.BackColor = Color.LightYellow
-            If Not dst1fh = txtDD.Text Then txtDD.BackColor = Color.LightYellow
-            If Not dst3fh = txtDE.Text Then txtDE.BackColor = Color.LightYellow
-            If Not Lc = txtLC.Text Then txtLC.BackColor = Color.LightYellow
-            If Not Bc = txtBc.Text Then txtBc.BackColor = Color.LightYellow
-            If Not tc1fh = txttc.Text Then txttc.BackColor = Color.LightYellow
-            If Not tc2 = txtDF.Text Then txtDF.BackColor = Color.LightYellow
-            If Not BdFH = txtBd.Text Then txtBd.BackColor = Color.LightYellow
-            If Not tdfh = txttd.Text Then txttd.BackColor = Color.LightYellow
-            If Not dd1fh = txtDG.Text Then txtDG.BackColor = Color.LightYellow
-            If Not Vc = txtV.Text Then txtV.BackColor = Color.LightYellow
-            If Not IsDoubleWfh = ChkIsDoubleW.Checked Then ChkIsDoubleW.BackColor = Color.White
-            If Not IsDoubleDFH = ChkIsDoubleD.Checked Then ChkIsDoubleD.BackColor = Color.White
+            If Not oldWBetaTop = Num_W_BetaTop.Value Then Num_W_BetaTop.BackColor = Color.White
+            If Not oldWBetaBot = Num_W_BetaBot.Value Then Num_W_BetaBot.BackColor = Color.White
+            If Not oldFBetaTop = Num_F_BetaTop.Value Then Num_F_BetaTop.BackColor = Color.White
+            If Not oldLp = txtLp.Text Then txtLp.BackColor = Color.LightYellow
+            If Not oldE = txte.Text Then txte.BackColor = Color.LightYellow
+            If Not oldL1 = txtL1.Text Then txtL1.BackColor = Color.LightYellow
+            If Not oldT1 = txtt1.Text Then txtt1.BackColor = Color.LightYellow
+            If Not oldL2 = txtL2.Text Then txtL2.BackColor = Color.LightYellow
+            If Not oldWL = cmbWL.Text Then cmbWL.BackColor = Color.White
+            If Not oldDA = txtDA.Text Then txtDA.BackColor = Color.LightYellow
+            If Not oldDB = txtDB.Text Then txtDB.BackColor = Color.LightYellow
+            If Not oldL3 = txtL3.Text Then txtL3.BackColor = Color.LightYellow
+            If Not oldL7 = txtL7.Text Then txtL7.BackColor = Color.LightYellow
+            If Not oldL6 = txtL6.Text Then txtL6.BackColor = Color.LightYellow
+            If Not oldT4 = txtt4.Text Then txtt4.BackColor = Color.LightYellow
+            If Not oldDC = txtDC.Text Then txtDC.BackColor = Color.LightYellow
+            If Not oldFL = cmbFL.Text Then cmbFL.BackColor = Color.White
+            If Not oldNSTF = NumNSTF.Value Then NumNSTF.BackColor = Color.White
+            If Not oldL4 = txtL4.Text Then txtL4.BackColor = Color.LightYellow
+            If Not oldDD = txtDD.Text Then txtDD.BackColor = Color.LightYellow
+            If Not oldDE = txtDE.Text Then txtDE.BackColor = Color.LightYellow
+            If Not oldLC = txtLC.Text Then txtLC.BackColor = Color.LightYellow
+            If Not oldBc = txtBc.Text Then txtBc.BackColor = Color.LightYellow
+            If Not oldTc = txttc.Text Then txttc.BackColor = Color.LightYellow
+            If Not oldDF = txtDF.Text Then txtDF.BackColor = Color.LightYellow
+            If Not oldBd = txtBd.Text Then txtBd.BackColor = Color.LightYellow
+            If Not oldTd = txttd.Text Then txttd.BackColor = Color.LightYellow
+            If Not oldDG = txtDG.Text Then txtDG.BackColor = Color.LightYellow
+            If Not oldV = txtV.Text Then txtV.BackColor = Color.LightYellow
+            If Not oldIsDoubleW = ChkIsDoubleW.Checked Then ChkIsDoubleW.BackColor = Color.White
+            If Not oldIsDoubleD = ChkIsDoubleD.Checked Then ChkIsDoubleD.BackColor = Color.White
         End If
     End Sub
 

@@ -2,8 +2,8 @@ Namespace ConnectionDesign
 Public Class frmSection
 
   Private Sub FillComboBox()
-    ' Expects Sections to hold at least 99 entries, indexes 0 to 98.
-    For i As Integer = 0 To 98 Step 1
+    ' Expects Sections to hold at least SectionNumber entries.
+    For i As Integer = 0 To clsSharedParam.SectionNumber - 1 Step 1
       ComboBox1.Items.Add(clsSharedParam.Sections(i).Name)
     Next
   End Sub
@@ -88,17 +88,17 @@ Public Class frmSection
   Private Sub SetValues()
     ' Fields are refilled only when the table returns a non-empty Name for the text; otherwise the
     ' edited values stay.
-    If clsSharedParam.frmSection(ComboBox1.Text).Name <> "" Then
-      txtH.Text = clsSharedParam.frmSection(ComboBox1.Text).H
-      txtB.Text = clsSharedParam.frmSection(ComboBox1.Text).B
-      txttf.Text = clsSharedParam.frmSection(ComboBox1.Text).tf
-      txttw.Text = clsSharedParam.frmSection(ComboBox1.Text).tw
-      txtk.Text = clsSharedParam.frmSection(ComboBox1.Text).k
-      txtS.Text = clsSharedParam.frmSection(ComboBox1.Text).s
-      txtW.Text = clsSharedParam.frmSection(ComboBox1.Text).W
+    If clsSharedParam.Section(ComboBox1.Text).Name <> "" Then
+      txtH.Text = clsSharedParam.Section(ComboBox1.Text).H
+      txtB.Text = clsSharedParam.Section(ComboBox1.Text).B
+      txttf.Text = clsSharedParam.Section(ComboBox1.Text).tf
+      txttw.Text = clsSharedParam.Section(ComboBox1.Text).tw
+      txtk.Text = clsSharedParam.Section(ComboBox1.Text).k
+      txtS.Text = clsSharedParam.Section(ComboBox1.Text).s
+      txtW.Text = clsSharedParam.Section(ComboBox1.Text).W
       ' Clear web depth between flanges, for example H=300 and tf=10 gives 280.
-      txtH2tf.Text = clsSharedParam.frmSection(ComboBox1.Text).H - 2 * clsSharedParam.frmSection(ComboBox1.Text).tf
-      txtH2k.Text = clsSharedParam.frmSection(ComboBox1.Text).H - 2 * clsSharedParam.frmSection(ComboBox1.Text).k
+      txtH2tf.Text = clsSharedParam.Section(ComboBox1.Text).H - 2 * clsSharedParam.Section(ComboBox1.Text).tf
+      txtH2k.Text = clsSharedParam.Section(ComboBox1.Text).H - 2 * clsSharedParam.Section(ComboBox1.Text).k
       ' Table sections start with no offset.
       txte.Text = 0
     End If

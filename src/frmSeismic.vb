@@ -90,7 +90,7 @@ Public Class frmSeismic
             .VCol = Val(txtVcol.Text) * 1000
             ' Unlike Val, CDbl throws on text that is not a number.
             .AlphaH = CDbl(cmbAlpha.Text)
-            .BeamSection1 = clsSharedParam.frmSection(BtnBeam.Text)
+            .BeamSection1 = clsSharedParam.Section(BtnBeam.Text)
             .IsDoubleBeam = chkDoubleBeam.Checked
             .IsMidleFrame = chkIsMidle.Checked
             ' Clear span less an AlphaH-scaled beam depth at each end, e.g. 6000 - 2*0.75*400 =
