@@ -272,7 +272,7 @@ namespace ConnectionDesign
         {
             // Section indices are 1-based in Word interop; an index that does not exist throws.
             Microsoft.Office.Interop.Word.Section wordSection = WordDoc.Sections[section];
-            Microsoft.Office.Interop.Word.HeaderFooter header = (Microsoft.Office.Interop.Word.HeaderFooter)wordSection.Headers[Microsoft.Office.Interop.Word.WdHeaderFooterIndex.wdHeaderFooterPrimary];
+            Microsoft.Office.Interop.Word.HeaderFooter header = wordSection.Headers[Microsoft.Office.Interop.Word.WdHeaderFooterIndex.wdHeaderFooterPrimary];
             // Create a table in the header and add text to cells
             wordSection.Headers[Microsoft.Office.Interop.Word.WdHeaderFooterIndex.wdHeaderFooterPrimary].LinkToPrevious = false;
             // The table replaces the whole header range, so calling this twice on a section stacks
@@ -290,7 +290,7 @@ namespace ConnectionDesign
         private void CreateFooter(int section)
         {
             Microsoft.Office.Interop.Word.Section wordSection = WordDoc.Sections[section];
-            Microsoft.Office.Interop.Word.HeaderFooter footer = (Microsoft.Office.Interop.Word.HeaderFooter)wordSection.Footers[Microsoft.Office.Interop.Word.WdHeaderFooterIndex.wdHeaderFooterPrimary];
+            Microsoft.Office.Interop.Word.HeaderFooter footer = wordSection.Footers[Microsoft.Office.Interop.Word.WdHeaderFooterIndex.wdHeaderFooterPrimary];
             // Create a table in the footer and add the page number
             wordSection.Footers[Microsoft.Office.Interop.Word.WdHeaderFooterIndex.wdHeaderFooterPrimary].LinkToPrevious = false;
             Microsoft.Office.Interop.Word.Table table = footer.Range.Tables.Add(footer.Range, 1, 1, System.Type.Missing, System.Type.Missing);

@@ -612,37 +612,37 @@ namespace ConnectionDesign
 
             // The axis icon uses fixed pixel positions near the panel's lower left corner. W and H
             // are read but not used, so the icon does not move when the panel is resized.
-            PointF LOX1 = new PointF((float)20, (float)550);
-            PointF LOX2 = new PointF((float)20, (float)520);
+            PointF LOX1 = new PointF(20, 550);
+            PointF LOX2 = new PointF(20, 520);
 
             g.DrawLines(pwx, new PointF[] { LOX1, LOX2 });
 
-            LOX1 = new PointF((float)20, (float)520);
-            LOX2 = new PointF((float)15, (float)520);
-            PointF LOX3 = new PointF((float)20, (float)513);
-            PointF LOX4 = new PointF((float)25, (float)520);
+            LOX1 = new PointF(20, 520);
+            LOX2 = new PointF(15, 520);
+            PointF LOX3 = new PointF(20, 513);
+            PointF LOX4 = new PointF(25, 520);
 
             // The arrowhead is drawn as a closed outline by ending the point list on its first
             // point again.
             g.DrawLines(pwx, new PointF[] { LOX1, LOX2, LOX3, LOX4, LOX1 });
 
 
-            LOX1 = new PointF((float)20, (float)550);
-            LOX2 = new PointF((float)50, (float)550);
+            LOX1 = new PointF(20, 550);
+            LOX2 = new PointF(50, 550);
 
             g.DrawLines(pwx, new PointF[] { LOX1, LOX2 });
 
-            LOX1 = new PointF((float)50, (float)550);
-            LOX2 = new PointF((float)50, (float)545);
-            LOX3 = new PointF((float)57, (float)550);
-            LOX4 = new PointF((float)50, (float)555);
+            LOX1 = new PointF(50, 550);
+            LOX2 = new PointF(50, 545);
+            LOX3 = new PointF(57, 550);
+            LOX4 = new PointF(50, 555);
 
             g.DrawLines(pwx, new PointF[] { LOX1, LOX2, LOX3, LOX4, LOX1 });
 
-            Font f = new Font("Segoe UI", (float)11);
+            Font f = new Font("Segoe UI", 11);
             Brush bw1 = new SolidBrush(Color.FromArgb(180, 180, 180));
 
-            LOX1 = new PointF(25, (float)502);
+            LOX1 = new PointF(25, 502);
             g.DrawString("X", f, bw1, LOX1);
 
             // The labels are placed at the arrow tips: "X" by the vertical arrow and "Y" by the

@@ -515,7 +515,7 @@ namespace ConnectionDesign
                 int jj3 = 0;
                 while (jj3 <= (N_F_Along - 1))
                 {
-                    g1.DrawEllipse(F_DrawPen, (x1 + Fe2 + (float)(jj3) * Fa2) - bf1 * 0.5f, (y1 + Fe1 + (float)(jj5 - 1) * Fa1) - bf1 * 0.5f, bf1, bf1);
+                    g1.DrawEllipse(F_DrawPen, (x1 + Fe2 + jj3 * Fa2) - bf1 * 0.5f, (y1 + Fe1 + (jj5 - 1) * Fa1) - bf1 * 0.5f, bf1, bf1);
                     jj3++;
                 }
                 jj5++;
@@ -529,7 +529,7 @@ namespace ConnectionDesign
                 int jj31 = 0;
                 while (jj31 <= (N_F_Along - 1))
                 {
-                    g1.DrawEllipse(F_DrawPen, (x1 + Fe2 + (float)(jj31) * Fa2) - bf1 * 0.5f, (y1 - Fe1 - (float)(jj51 - 1) * Fa1) - bf1 * 0.5f, bf1, bf1);
+                    g1.DrawEllipse(F_DrawPen, (x1 + Fe2 + jj31 * Fa2) - bf1 * 0.5f, (y1 - Fe1 - (jj51 - 1) * Fa1) - bf1 * 0.5f, bf1, bf1);
                     jj31++;
                 }
                 jj51++;
@@ -576,7 +576,7 @@ namespace ConnectionDesign
                 int jj34 = 0;
                 while (jj34 <= (N_F_Along - 1))
                 {
-                    g1.DrawEllipse(F_DrawPen, (x1 + Fe2 + (float)(jj34) * Fa2) - bf1 * 0.5f, (y1 + Fe1 + (float)(jj54 - 1) * Fa1) - bf1 * 0.5f, bf1, bf1);
+                    g1.DrawEllipse(F_DrawPen, (x1 + Fe2 + jj34 * Fa2) - bf1 * 0.5f, (y1 + Fe1 + (jj54 - 1) * Fa1) - bf1 * 0.5f, bf1, bf1);
                     jj34++;
                 }
                 jj54++;

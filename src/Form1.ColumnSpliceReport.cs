@@ -781,7 +781,7 @@ namespace ConnectionDesign
             CreateMath(Text2);
             // The highest bolt stress, at the farthest bolt, is applied to every bolt on the
             // block-shear path. This is the assumption the closing paragraph states.
-            if (Tau_Tot * Ad * Convert.ToInt32(nx) * 0.001 <= Math.Min(0.75 * RnW_block1, 0.75 * RnW_block2))
+            if (Tau_Tot * Ad * nx * 0.001 <= Math.Min(0.75 * RnW_block1, 0.75 * RnW_block2))
                 Text = "Check  τA_d*N_Block≤Min(φR_n1,φR_(n2) )" + "    App" + "   φ=0.75   ,N_Block=N_x=" + 
                     nx + "  ,τ=" + Tau_Tot + " kg/cm^2";
             else

@@ -58,7 +58,7 @@ namespace ConnectionDesign
             //*****DIMENSION**********
             //************************
             System.Drawing.PointF p0, p1, p2, p3, p5, p6, p7, p8, p9;
-            System.Drawing.Font Arial = new System.Drawing.Font("Arial", (float)12 * Sc);
+            System.Drawing.Font Arial = new System.Drawing.Font("Arial", 12 * Sc);
             System.Drawing.Brush DimBrush = new System.Drawing.SolidBrush(Color.FromArgb(180, 180, 180));
             //fa2 top
             float Wlimit, H, W;
@@ -279,7 +279,7 @@ namespace ConnectionDesign
             //*****DIMENSION**********
             //************************
             System.Drawing.PointF p0, p1, p2, p3, p4, p5, p6, p7, p8, p9;
-            System.Drawing.Font Arial = new System.Drawing.Font("Arial", (float)13 * Sc);
+            System.Drawing.Font Arial = new System.Drawing.Font("Arial", 13 * Sc);
             System.Drawing.Brush DimBrush = new System.Drawing.SolidBrush(Color.FromArgb(180, 180, 180));
             float Wlimit, H, W;
 

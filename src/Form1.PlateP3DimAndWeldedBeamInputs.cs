@@ -56,7 +56,7 @@ namespace ConnectionDesign
             AcadLayers acadLayers = AcadDoc.Layers;
             // The active layer is set before anything is drawn so that every entity below lands on
             // LayerIndex.
-            AcadDoc.ActiveLayer = acadLayers.Item((object)LayerIndex);
+            AcadDoc.ActiveLayer = acadLayers.Item(LayerIndex);
 
             //start here
             double strty1 = y1;
