@@ -169,7 +169,7 @@ Public Class clsFConnector
         ' The lever arm runs to the critical section of the leg, one angle thickness in from the
         ' heel. The weld moment further down uses the full arm.
         M1_Ang = V * (N / 2 + e0 - LSection.tw)
-        fb_Ang = M1_Ang / (LSection.tw ^ 2 * L1) / 4
+        fb_Ang = M1_Ang / (LSection.tw ^ 2 * L1) * 4
         If frmMain.Connection.DsignType = eDesignType.ASD Then
             ' Example for Fy = 240: ASD allows 143.7, LRFD allows 216.
             Fbbig_Ang = Fy / 1.67
@@ -343,7 +343,7 @@ Public Class clsFConnector
         RatioAVG_vert = (Ratio1_Vert + Ratio2_Vert + Ratio3_vert + Ratio4_vert + Ratio5_vert + Ratio6_Vert) / 6
         RatioAVGPercent_vert = RatioAVG_vert * 100
         DesignIsGood = True
-        For i = 0 To 10
+        For i = 0 To 11
             If err_vert(i) <> 0 Then
                 DesignIsGood = False
                 Exit For

@@ -6,6 +6,6 @@ Public Class StartupTests
         Assert.Equal("IPB300", f.Connection.ColumnSection.Name)
         Assert.Equal("ظرفیت تنش اتصال جان28.7%", f.ToolStripStatusLabel1.Text)
         Assert.Equal("ظرفیت تنش ورق مضاعف271.5%", f.ToolStripStatusLabel5.Text)
-        Assert.Equal("44,59,63,64", f.Connection.ErrorListStr)
+        Assert.Equal("16,44,59,63,64", f.Connection.ErrorListStr)
     End Sub
 End Class

@@ -78,7 +78,7 @@ Public Class WindowJobsTests
                 Return True
             End Function)
         Assert.Empty(unexpected)
-        Assert.Equal("44,59,63,64", f.Connection.ErrorListStr)
+        Assert.Equal("16,44,59,63,64", f.Connection.ErrorListStr)
         Assert.Equal(f.Connection.ErrorListStr, failed)
     End Sub
 End Class
