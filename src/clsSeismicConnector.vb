@@ -476,8 +476,8 @@ Public Class clsSeismicConnector
             Me.FvPanel = 0.4 * 0.6 * Me.Fy * 0.9
         End If
 
-        ' Minimum panel thickness is (dZ+wZ)/900. For example, 560/900 gives 0.62.
-        If Me.tZ < (Me.dZ + Me.wZ) / 900 Then Me.err_Panel(1) = True
+        ' Minimum panel thickness is (dZ+wZ)/90. For example, 560/90 gives 6.2.
+        If Me.tZ < (Me.dZ + Me.wZ) / 90 Then Me.err_Panel(1) = True
 
         Me.VPanel = Me.M1 / Me.dt1 + Me.M2 / Me.dt2 - Me.VCol
 
