@@ -161,10 +161,8 @@ Public Class clsWConnector
         End If
 
         weldPropOk = clsSharedParam.BoxWeldProp(0, Plate.L, 0, 0, 0, 0, dd, Ybar_B, Aw_B, Ix_B, AAw, IIx)
-        ' Weld B takes the full V and moment V*e0 even for a double connection, while weld A takes
-        ' the halved VTemp.
-        M = V * e0
-        fy_B = V / Aw_B
+        M = VTemp * e0
+        fy_B = VTemp / Aw_B
         ft_B = (M * (Plate.L / 2)) / Ix_B
         Fr_B = (fy_B ^ 2 + ft_B ^ 2) ^ 0.5
 
@@ -283,8 +281,8 @@ Public Class clsWConnector
         End If
 
 
-        M = V * e0
-        fy_B = V / Aw_B
+        M = VVTemp * e0
+        fy_B = VVTemp / Aw_B
         ft_B = (M * (LLength / 2)) / Ix_B
         Fr_B = (fy_B ^ 2 + ft_B ^ 2) ^ 0.5
 

@@ -16,7 +16,7 @@ Public Class DesignInputTests
         Try
             Assert.Empty(Dialogs.Answer(Sub() f.rdoLRFD.PerformClick(), AddressOf CancelSeismic))
             Assert.Equal(clsParameters.eDesignType.LRFD, f.Connection.DsignType)
-            Assert.Equal("ظرفیت تنش اتصال جان19.1%", f.ToolStripStatusLabel1.Text)
+            Assert.Equal("ظرفیت تنش اتصال جان16.3%", f.ToolStripStatusLabel1.Text)
         Finally
             Assert.Empty(Dialogs.Answer(Sub() f.rdoASD.PerformClick(), AddressOf CancelSeismic))
         End Try

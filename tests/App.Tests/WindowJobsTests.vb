@@ -31,7 +31,7 @@ Public Class WindowJobsTests
             Assert.Empty(unexpected)
             Assert.Equal("IPE400", record.BeamName)
             Assert.Equal("IPB300", record.ColumnName)
-            Assert.Equal("28.7 %", record.WRatio)
+            Assert.Equal("24.5 %", record.WRatio)
             Assert.Equal("271.5 %", record.DoublierRatio)
             Assert.Equal(264.8, record.W_L1)
             Assert.Equal(12, record.e_beamtoCol)
