@@ -438,9 +438,9 @@ Public Class clsConnection
         ' between 75 and 100 red, and over 100 brown. The same bands are repeated for every ratio
         ' link and status label below.
         If WConnector.RatioAvgPercent < 25 Then frmMain.lnkWRatioAvg.LinkColor = Color.Green
-        If WConnector.RatioAvgPercent > 25 And WConnector.RatioAvgPercent < 50 Then frmMain.lnkWRatioAvg.LinkColor = Color.Orange
-        If WConnector.RatioAvgPercent > 50 And WConnector.RatioAvgPercent < 75 Then frmMain.lnkWRatioAvg.LinkColor = Color.OrangeRed
-        If WConnector.RatioAvgPercent > 75 And WConnector.RatioAvgPercent < 100 Then frmMain.lnkWRatioAvg.LinkColor = Color.Red
+        If WConnector.RatioAvgPercent >= 25 And WConnector.RatioAvgPercent < 50 Then frmMain.lnkWRatioAvg.LinkColor = Color.Orange
+        If WConnector.RatioAvgPercent >= 50 And WConnector.RatioAvgPercent < 75 Then frmMain.lnkWRatioAvg.LinkColor = Color.OrangeRed
+        If WConnector.RatioAvgPercent >= 75 And WConnector.RatioAvgPercent <= 100 Then frmMain.lnkWRatioAvg.LinkColor = Color.Red
         If WConnector.RatioAvgPercent > 100 Then frmMain.lnkWRatioAvg.LinkColor = Color.Brown
 
         ' With rdoIsFstf unchecked, the angle seat ratio is shown. Otherwise the vertical or
@@ -449,18 +449,18 @@ Public Class clsConnection
         If frmMain.rdoIsFstf.Checked = False Then
             frmMain.lnkFRatioAvg.Text = Format(FConnector.RatioAVGPercent_Ang, "###0.0") & "%"
             If FConnector.RatioAVGPercent_Ang < 25 Then frmMain.lnkFRatioAvg.LinkColor = Color.Green
-            If FConnector.RatioAVGPercent_Ang > 25 And FConnector.RatioAVGPercent_Ang < 50 Then frmMain.lnkFRatioAvg.LinkColor = Color.Orange
-            If FConnector.RatioAVGPercent_Ang > 50 And FConnector.RatioAVGPercent_Ang < 75 Then frmMain.lnkFRatioAvg.LinkColor = Color.OrangeRed
-            If FConnector.RatioAVGPercent_Ang > 75 And FConnector.RatioAVGPercent_Ang < 100 Then frmMain.lnkFRatioAvg.LinkColor = Color.Red
+            If FConnector.RatioAVGPercent_Ang >= 25 And FConnector.RatioAVGPercent_Ang < 50 Then frmMain.lnkFRatioAvg.LinkColor = Color.Orange
+            If FConnector.RatioAVGPercent_Ang >= 50 And FConnector.RatioAVGPercent_Ang < 75 Then frmMain.lnkFRatioAvg.LinkColor = Color.OrangeRed
+            If FConnector.RatioAVGPercent_Ang >= 75 And FConnector.RatioAVGPercent_Ang <= 100 Then frmMain.lnkFRatioAvg.LinkColor = Color.Red
             If FConnector.RatioAVGPercent_Ang > 100 Then frmMain.lnkFRatioAvg.LinkColor = Color.Brown
         Else
             If frmMain.rdoIvertSTF.Checked = True Then
 
                 frmMain.lnkFRatioAvg.Text = Format(FConnector.RatioAVGPercent_vert, "###0.0") & "%"
                 If FConnector.RatioAVGPercent_vert < 25 Then frmMain.lnkFRatioAvg.LinkColor = Color.Green
-                If FConnector.RatioAVGPercent_vert > 25 And FConnector.RatioAVGPercent_vert < 50 Then frmMain.lnkFRatioAvg.LinkColor = Color.Orange
-                If FConnector.RatioAVGPercent_vert > 50 And FConnector.RatioAVGPercent_vert < 75 Then frmMain.lnkFRatioAvg.LinkColor = Color.OrangeRed
-                If FConnector.RatioAVGPercent_vert > 75 And FConnector.RatioAVGPercent_vert < 100 Then frmMain.lnkFRatioAvg.LinkColor = Color.Red
+                If FConnector.RatioAVGPercent_vert >= 25 And FConnector.RatioAVGPercent_vert < 50 Then frmMain.lnkFRatioAvg.LinkColor = Color.Orange
+                If FConnector.RatioAVGPercent_vert >= 50 And FConnector.RatioAVGPercent_vert < 75 Then frmMain.lnkFRatioAvg.LinkColor = Color.OrangeRed
+                If FConnector.RatioAVGPercent_vert >= 75 And FConnector.RatioAVGPercent_vert <= 100 Then frmMain.lnkFRatioAvg.LinkColor = Color.Red
                 If FConnector.RatioAVGPercent_vert > 100 Then frmMain.lnkFRatioAvg.LinkColor = Color.Brown
             Else
                 If frmMain.rdoIsTriSTF.Checked = True Then
@@ -468,9 +468,9 @@ Public Class clsConnection
 
                     frmMain.lnkFRatioAvg.Text = Format(FConnector.RatioAVGPercent_Tri, "###0.0") & "%"
                     If FConnector.RatioAVGPercent_Tri < 25 Then frmMain.lnkFRatioAvg.LinkColor = Color.Green
-                    If FConnector.RatioAVGPercent_Tri > 25 And FConnector.RatioAVGPercent_Tri < 50 Then frmMain.lnkFRatioAvg.LinkColor = Color.Orange
-                    If FConnector.RatioAVGPercent_Tri > 50 And FConnector.RatioAVGPercent_Tri < 75 Then frmMain.lnkFRatioAvg.LinkColor = Color.OrangeRed
-                    If FConnector.RatioAVGPercent_Tri > 75 And FConnector.RatioAVGPercent_Tri < 100 Then frmMain.lnkFRatioAvg.LinkColor = Color.Red
+                    If FConnector.RatioAVGPercent_Tri >= 25 And FConnector.RatioAVGPercent_Tri < 50 Then frmMain.lnkFRatioAvg.LinkColor = Color.Orange
+                    If FConnector.RatioAVGPercent_Tri >= 50 And FConnector.RatioAVGPercent_Tri < 75 Then frmMain.lnkFRatioAvg.LinkColor = Color.OrangeRed
+                    If FConnector.RatioAVGPercent_Tri >= 75 And FConnector.RatioAVGPercent_Tri <= 100 Then frmMain.lnkFRatioAvg.LinkColor = Color.Red
                     If FConnector.RatioAVGPercent_Tri > 100 Then frmMain.lnkFRatioAvg.LinkColor = Color.Brown
                 End If
             End If
@@ -480,30 +480,30 @@ Public Class clsConnection
         ' connected.
         frmMain.lnkEndPlRatioAvg.Text = Format(SeismicConnector.RAtioAVGPercent_EndPl, "###0.0") & "%"
         If SeismicConnector.RAtioAVGPercent_EndPl < 25 Then frmMain.lnkEndPlRatioAvg.LinkColor = Color.Green
-        If SeismicConnector.RAtioAVGPercent_EndPl > 25 And SeismicConnector.RAtioAVGPercent_EndPl < 50 Then frmMain.lnkEndPlRatioAvg.LinkColor = Color.Orange
-        If SeismicConnector.RAtioAVGPercent_EndPl > 50 And SeismicConnector.RAtioAVGPercent_EndPl < 75 Then frmMain.lnkEndPlRatioAvg.LinkColor = Color.OrangeRed
-        If SeismicConnector.RAtioAVGPercent_EndPl > 75 And SeismicConnector.RAtioAVGPercent_EndPl < 100 Then frmMain.lnkEndPlRatioAvg.LinkColor = Color.Red
+        If SeismicConnector.RAtioAVGPercent_EndPl >= 25 And SeismicConnector.RAtioAVGPercent_EndPl < 50 Then frmMain.lnkEndPlRatioAvg.LinkColor = Color.Orange
+        If SeismicConnector.RAtioAVGPercent_EndPl >= 50 And SeismicConnector.RAtioAVGPercent_EndPl < 75 Then frmMain.lnkEndPlRatioAvg.LinkColor = Color.OrangeRed
+        If SeismicConnector.RAtioAVGPercent_EndPl >= 75 And SeismicConnector.RAtioAVGPercent_EndPl <= 100 Then frmMain.lnkEndPlRatioAvg.LinkColor = Color.Red
         If SeismicConnector.RAtioAVGPercent_EndPl > 100 Then frmMain.lnkEndPlRatioAvg.LinkColor = Color.Brown
         frmMain.lnkContinutyRatioAvg.Text = Format(SeismicConnector.RatioAVGPercent_St, "###0.0") & "%"
         If SeismicConnector.RatioAVGPercent_St < 25 Then frmMain.lnkContinutyRatioAvg.LinkColor = Color.Green
-        If SeismicConnector.RatioAVGPercent_St > 25 And SeismicConnector.RatioAVGPercent_St < 50 Then frmMain.lnkContinutyRatioAvg.LinkColor = Color.Orange
-        If SeismicConnector.RatioAVGPercent_St > 50 And SeismicConnector.RatioAVGPercent_St < 75 Then frmMain.lnkContinutyRatioAvg.LinkColor = Color.OrangeRed
-        If SeismicConnector.RatioAVGPercent_St > 75 And SeismicConnector.RatioAVGPercent_St < 100 Then frmMain.lnkContinutyRatioAvg.LinkColor = Color.Red
+        If SeismicConnector.RatioAVGPercent_St >= 25 And SeismicConnector.RatioAVGPercent_St < 50 Then frmMain.lnkContinutyRatioAvg.LinkColor = Color.Orange
+        If SeismicConnector.RatioAVGPercent_St >= 50 And SeismicConnector.RatioAVGPercent_St < 75 Then frmMain.lnkContinutyRatioAvg.LinkColor = Color.OrangeRed
+        If SeismicConnector.RatioAVGPercent_St >= 75 And SeismicConnector.RatioAVGPercent_St <= 100 Then frmMain.lnkContinutyRatioAvg.LinkColor = Color.Red
         If SeismicConnector.RatioAVGPercent_St > 100 Then frmMain.lnkContinutyRatioAvg.LinkColor = Color.Brown
         frmMain.lnkDoublerRatioAvg.Text = Format(SeismicConnector.RatioAvgPercent_Panel, "###0.0") & "%"
         If SeismicConnector.RatioAvgPercent_Panel < 25 Then frmMain.lnkDoublerRatioAvg.LinkColor = Color.Green
-        If SeismicConnector.RatioAvgPercent_Panel > 25 And SeismicConnector.RatioAvgPercent_Panel < 50 Then frmMain.lnkDoublerRatioAvg.LinkColor = Color.Orange
-        If SeismicConnector.RatioAvgPercent_Panel > 50 And SeismicConnector.RatioAvgPercent_Panel < 75 Then frmMain.lnkDoublerRatioAvg.LinkColor = Color.OrangeRed
-        If SeismicConnector.RatioAvgPercent_Panel > 75 And SeismicConnector.RatioAvgPercent_Panel < 100 Then frmMain.lnkDoublerRatioAvg.LinkColor = Color.Red
+        If SeismicConnector.RatioAvgPercent_Panel >= 25 And SeismicConnector.RatioAvgPercent_Panel < 50 Then frmMain.lnkDoublerRatioAvg.LinkColor = Color.Orange
+        If SeismicConnector.RatioAvgPercent_Panel >= 50 And SeismicConnector.RatioAvgPercent_Panel < 75 Then frmMain.lnkDoublerRatioAvg.LinkColor = Color.OrangeRed
+        If SeismicConnector.RatioAvgPercent_Panel >= 75 And SeismicConnector.RatioAvgPercent_Panel <= 100 Then frmMain.lnkDoublerRatioAvg.LinkColor = Color.Red
         If SeismicConnector.RatioAvgPercent_Panel > 100 Then frmMain.lnkDoublerRatioAvg.LinkColor = Color.Brown
 
         ' The status bar repeats the link values. The label text is joined directly to the number
         ' with no separator.
         frmMain.ToolStripStatusLabel1.Text = "ظرفیت تنش اتصال جان" & Format(WConnector.RatioAvgPercent, "###0.0") & "%"
         If WConnector.RatioAvgPercent < 25 Then frmMain.ToolStripStatusLabel1.BackColor = Color.Green
-        If WConnector.RatioAvgPercent > 25 And WConnector.RatioAvgPercent < 50 Then frmMain.ToolStripStatusLabel1.BackColor = Color.Orange
-        If WConnector.RatioAvgPercent > 50 And WConnector.RatioAvgPercent < 75 Then frmMain.ToolStripStatusLabel1.BackColor = Color.OrangeRed
-        If WConnector.RatioAvgPercent > 75 And WConnector.RatioAvgPercent < 100 Then frmMain.ToolStripStatusLabel1.BackColor = Color.Red
+        If WConnector.RatioAvgPercent >= 25 And WConnector.RatioAvgPercent < 50 Then frmMain.ToolStripStatusLabel1.BackColor = Color.Orange
+        If WConnector.RatioAvgPercent >= 50 And WConnector.RatioAvgPercent < 75 Then frmMain.ToolStripStatusLabel1.BackColor = Color.OrangeRed
+        If WConnector.RatioAvgPercent >= 75 And WConnector.RatioAvgPercent <= 100 Then frmMain.ToolStripStatusLabel1.BackColor = Color.Red
         If WConnector.RatioAvgPercent > 100 Then frmMain.ToolStripStatusLabel1.BackColor = Color.Brown
 
         ' Uses the same radio button selection as the seat ratio link above, so the status label
@@ -511,18 +511,18 @@ Public Class clsConnection
         If frmMain.rdoIsFstf.Checked = False Then
             frmMain.ToolStripStatusLabel2.Text = "ظرفیت تنش اتصال بال" & Format(FConnector.RatioAVGPercent_Ang, "###0.0") & "%"
             If FConnector.RatioAVGPercent_Ang < 25 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Green
-            If FConnector.RatioAVGPercent_Ang > 25 And FConnector.RatioAVGPercent_Ang < 50 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Orange
-            If FConnector.RatioAVGPercent_Ang > 50 And FConnector.RatioAVGPercent_Ang < 75 Then frmMain.ToolStripStatusLabel2.BackColor = Color.OrangeRed
-            If FConnector.RatioAVGPercent_Ang > 75 And FConnector.RatioAVGPercent_Ang < 100 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Red
+            If FConnector.RatioAVGPercent_Ang >= 25 And FConnector.RatioAVGPercent_Ang < 50 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Orange
+            If FConnector.RatioAVGPercent_Ang >= 50 And FConnector.RatioAVGPercent_Ang < 75 Then frmMain.ToolStripStatusLabel2.BackColor = Color.OrangeRed
+            If FConnector.RatioAVGPercent_Ang >= 75 And FConnector.RatioAVGPercent_Ang <= 100 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Red
             If FConnector.RatioAVGPercent_Ang > 100 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Brown
         Else
             If frmMain.rdoIvertSTF.Checked = True Then
 
                 frmMain.ToolStripStatusLabel2.Text = "ظرفیت تنش اتصال بال" & Format(FConnector.RatioAVGPercent_vert, "###0.0") & "%"
                 If FConnector.RatioAVGPercent_vert < 25 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Green
-                If FConnector.RatioAVGPercent_vert > 25 And FConnector.RatioAVGPercent_vert < 50 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Orange
-                If FConnector.RatioAVGPercent_vert > 50 And FConnector.RatioAVGPercent_vert < 75 Then frmMain.ToolStripStatusLabel2.BackColor = Color.OrangeRed
-                If FConnector.RatioAVGPercent_vert > 75 And FConnector.RatioAVGPercent_vert < 100 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Red
+                If FConnector.RatioAVGPercent_vert >= 25 And FConnector.RatioAVGPercent_vert < 50 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Orange
+                If FConnector.RatioAVGPercent_vert >= 50 And FConnector.RatioAVGPercent_vert < 75 Then frmMain.ToolStripStatusLabel2.BackColor = Color.OrangeRed
+                If FConnector.RatioAVGPercent_vert >= 75 And FConnector.RatioAVGPercent_vert <= 100 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Red
                 If FConnector.RatioAVGPercent_vert > 100 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Brown
             Else
                 If frmMain.rdoIsTriSTF.Checked = True Then
@@ -530,9 +530,9 @@ Public Class clsConnection
                     frmMain.ToolStripStatusLabel2.Text = "ظرفیت تنش اتصال بال" & Format(FConnector.RatioAVGPercent_Tri, "###0.0") & "%"
                     frmMain.ToolStripStatusLabel2.Text = "ظرفیت تنش اتصال بال" & Format(FConnector.RatioAVGPercent_Tri, "###0.0") & "%"
                     If FConnector.RatioAVGPercent_Tri < 25 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Green
-                    If FConnector.RatioAVGPercent_Tri > 25 And FConnector.RatioAVGPercent_Tri < 50 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Orange
-                    If FConnector.RatioAVGPercent_Tri > 50 And FConnector.RatioAVGPercent_Tri < 75 Then frmMain.ToolStripStatusLabel2.BackColor = Color.OrangeRed
-                    If FConnector.RatioAVGPercent_Tri > 75 And FConnector.RatioAVGPercent_Tri < 100 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Red
+                    If FConnector.RatioAVGPercent_Tri >= 25 And FConnector.RatioAVGPercent_Tri < 50 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Orange
+                    If FConnector.RatioAVGPercent_Tri >= 50 And FConnector.RatioAVGPercent_Tri < 75 Then frmMain.ToolStripStatusLabel2.BackColor = Color.OrangeRed
+                    If FConnector.RatioAVGPercent_Tri >= 75 And FConnector.RatioAVGPercent_Tri <= 100 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Red
                     If FConnector.RatioAVGPercent_Tri > 100 Then frmMain.ToolStripStatusLabel2.BackColor = Color.Brown
 
                 End If
@@ -540,21 +540,21 @@ Public Class clsConnection
         End If
         frmMain.ToolStripStatusLabel3.Text = "ظرفیت تنش ورق انتهایی" & Format(SeismicConnector.RAtioAVGPercent_EndPl, "###0.0") & "%"
         If SeismicConnector.RAtioAVGPercent_EndPl < 25 Then frmMain.ToolStripStatusLabel3.BackColor = Color.Green
-        If SeismicConnector.RAtioAVGPercent_EndPl > 25 And SeismicConnector.RAtioAVGPercent_EndPl < 50 Then frmMain.ToolStripStatusLabel3.BackColor = Color.Orange
-        If SeismicConnector.RAtioAVGPercent_EndPl > 50 And SeismicConnector.RAtioAVGPercent_EndPl < 75 Then frmMain.ToolStripStatusLabel3.BackColor = Color.OrangeRed
-        If SeismicConnector.RAtioAVGPercent_EndPl > 75 And SeismicConnector.RAtioAVGPercent_EndPl < 100 Then frmMain.ToolStripStatusLabel3.BackColor = Color.Red
+        If SeismicConnector.RAtioAVGPercent_EndPl >= 25 And SeismicConnector.RAtioAVGPercent_EndPl < 50 Then frmMain.ToolStripStatusLabel3.BackColor = Color.Orange
+        If SeismicConnector.RAtioAVGPercent_EndPl >= 50 And SeismicConnector.RAtioAVGPercent_EndPl < 75 Then frmMain.ToolStripStatusLabel3.BackColor = Color.OrangeRed
+        If SeismicConnector.RAtioAVGPercent_EndPl >= 75 And SeismicConnector.RAtioAVGPercent_EndPl <= 100 Then frmMain.ToolStripStatusLabel3.BackColor = Color.Red
         If SeismicConnector.RAtioAVGPercent_EndPl > 100 Then frmMain.ToolStripStatusLabel3.BackColor = Color.Brown
         frmMain.ToolStripStatusLabel4.Text = "ظرفیت تنش ورق پیوستگی" & Format(SeismicConnector.RatioAVGPercent_St, "###0.0") & "%"
         If SeismicConnector.RatioAVGPercent_St < 25 Then frmMain.ToolStripStatusLabel4.BackColor = Color.Green
-        If SeismicConnector.RatioAVGPercent_St > 25 And SeismicConnector.RatioAVGPercent_St < 50 Then frmMain.ToolStripStatusLabel4.BackColor = Color.Orange
-        If SeismicConnector.RatioAVGPercent_St > 50 And SeismicConnector.RatioAVGPercent_St < 75 Then frmMain.ToolStripStatusLabel4.BackColor = Color.OrangeRed
-        If SeismicConnector.RatioAVGPercent_St > 75 And SeismicConnector.RatioAVGPercent_St < 100 Then frmMain.ToolStripStatusLabel4.BackColor = Color.Red
+        If SeismicConnector.RatioAVGPercent_St >= 25 And SeismicConnector.RatioAVGPercent_St < 50 Then frmMain.ToolStripStatusLabel4.BackColor = Color.Orange
+        If SeismicConnector.RatioAVGPercent_St >= 50 And SeismicConnector.RatioAVGPercent_St < 75 Then frmMain.ToolStripStatusLabel4.BackColor = Color.OrangeRed
+        If SeismicConnector.RatioAVGPercent_St >= 75 And SeismicConnector.RatioAVGPercent_St <= 100 Then frmMain.ToolStripStatusLabel4.BackColor = Color.Red
         If SeismicConnector.RatioAVGPercent_St > 100 Then frmMain.ToolStripStatusLabel4.BackColor = Color.Brown
         frmMain.ToolStripStatusLabel5.Text = "ظرفیت تنش ورق مضاعف" & Format(SeismicConnector.RatioAvgPercent_Panel, "###0.0") & "%"
         If SeismicConnector.RatioAvgPercent_Panel < 25 Then frmMain.ToolStripStatusLabel5.BackColor = Color.Green
-        If SeismicConnector.RatioAvgPercent_Panel > 25 And SeismicConnector.RatioAvgPercent_Panel < 50 Then frmMain.ToolStripStatusLabel5.BackColor = Color.Orange
-        If SeismicConnector.RatioAvgPercent_Panel > 50 And SeismicConnector.RatioAvgPercent_Panel < 75 Then frmMain.ToolStripStatusLabel5.BackColor = Color.OrangeRed
-        If SeismicConnector.RatioAvgPercent_Panel > 75 And SeismicConnector.RatioAvgPercent_Panel < 100 Then frmMain.ToolStripStatusLabel5.BackColor = Color.Red
+        If SeismicConnector.RatioAvgPercent_Panel >= 25 And SeismicConnector.RatioAvgPercent_Panel < 50 Then frmMain.ToolStripStatusLabel5.BackColor = Color.Orange
+        If SeismicConnector.RatioAvgPercent_Panel >= 50 And SeismicConnector.RatioAvgPercent_Panel < 75 Then frmMain.ToolStripStatusLabel5.BackColor = Color.OrangeRed
+        If SeismicConnector.RatioAvgPercent_Panel >= 75 And SeismicConnector.RatioAvgPercent_Panel <= 100 Then frmMain.ToolStripStatusLabel5.BackColor = Color.Red
         If SeismicConnector.RatioAvgPercent_Panel > 100 Then frmMain.ToolStripStatusLabel5.BackColor = Color.Brown
 
 
