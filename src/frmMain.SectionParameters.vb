@@ -88,7 +88,7 @@ Partial Public Class frmMain
             txtDD.Text = 0.85 * .BeamSection.tf
             ' txtDD must be set by the previous line. For B = 180 and DD = 11.9, L7 = 234 + 23.8 =
             ' 257.8.
-            txtL7.Text = 1.3 * .BeamSection.B + 2 * Val(txtDD.Text)
+            txtL7.Text = 1.3 * .BeamSection.B + 2 * CDbl(txtDD.Text)
             txtt4.Text = 1.15 * .BeamSection.tf
             txtDE.Text = 1.15 * .BeamSection.tf
             txtLC.Text = .ColumnSection.H - 2 * .ColumnSection.k
@@ -100,7 +100,7 @@ Partial Public Class frmMain
             End If
             ' txttc and txtDF are derived from txtDE, so txtDE must be written first.
             txttc.Text = 1.25 * CDbl(txtDE.Text)
-            txtDF.Text = 0.7 * Val(txtDE.Text)
+            txtDF.Text = 0.7 * CDbl(txtDE.Text)
             If rdoIsDiagDoubler.Checked Then
                 txtBd.Text = 0.9 * (.ColumnSection.B - 2 * .ColumnSection.tw) / 2
             Else
