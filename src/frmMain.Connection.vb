@@ -90,10 +90,9 @@ Partial Public Class frmMain
             End If
             Connection.V = V
             Connection.M = M
-            ' Unlike the Val calls, CDbl throws if txte is empty or not numeric. That happens
-            ' after the connectors have already been set from the same box, where Val read it as
-            ' 0.
-            Connection.e = CDbl(txte.Text)
+            ' Like the connectors set above from the same box, Val reads an empty or non-numeric
+            ' txte as 0.
+            Connection.e = Val(txte.Text)
             Connection.ImageName = ImageName
             Connection.IsSeismicConnected = ChkIsSeismic.Checked
             Connection.IsWConnected = ChkHaveWCon.Checked
