@@ -175,10 +175,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub txtV_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtV.TextChanged
-        ' The text is converted implicitly using the current culture, then scaled, so "12.5" gives
-        ' V = 12500. Empty or non-numeric text throws InvalidCastException, so clearing the box
-        ' raises an error. This runs on every keystroke.
-        V = txtV.Text * 1000
+        ' The text is parsed using the current culture, then scaled, so "12.5" gives
+        ' V = 12500. Empty or non-numeric text is ignored, so clearing the box
+        ' leaves V as it was. This runs on every keystroke.
+        Dim valueV As Double
+        If Not Double.TryParse(txtV.Text, valueV) Then Return
+        V = valueV * 1000
         ' SetConnection runs before the flag is tested, so DoDesign sees AffterSetConn as
         ' SetConnection leaves it for the new V.
         SetConnection()
@@ -186,8 +188,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub txtM_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtM.TextChanged
-        ' Same conversion as txtV: "40" gives M = 40000, and empty or non-numeric text throws.
-        M = txtM.Text * 1000
+        ' Same conversion as txtV: "40" gives M = 40000, and empty or non-numeric text is ignored.
+        Dim valueM As Double
+        If Not Double.TryParse(txtM.Text, valueM) Then Return
+        M = valueM * 1000
         ' This keeps the same order as txtV: update the connection, then run the design only when
         ' AffterSetConn is True.
         SetConnection()

@@ -112,10 +112,10 @@ Partial Public Class frmMain
             Dim W As Double
             If ChkIsSeismic.Checked Then
                 ' txtM still holds the moment from the previous run here, because it is rewritten
-                ' only after M is computed below. CDbl throws if txtM is empty or non-numeric.
-                W = Connection.BeamSection.W * 235.36 * 2 / CDbl(txtM.Text)
+                ' only after M is computed below.
+                W = Connection.BeamSection.W * 235.36 * 2 / Val(txtM.Text)
             Else
-                W = Connection.BeamSection.s * 0.66 * 235.36 * 2 / CDbl(txtM.Text)
+                W = Connection.BeamSection.s * 0.66 * 235.36 * 2 / Val(txtM.Text)
             End If
             txtV.Text = W / 1000
 
