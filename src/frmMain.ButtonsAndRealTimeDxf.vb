@@ -91,6 +91,7 @@ Partial Public Class frmMain
 
         Dim frmRep As New frmReportView(res)
         frmRep.ShowDialog()
+        frmRep.Dispose()
         ProgressBar1.Hide()
     End Sub
 

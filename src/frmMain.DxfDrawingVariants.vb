@@ -560,6 +560,7 @@ Partial Public Class frmMain
         Dim Results As New clsDesignResults(Me.Connection)
         Dim RepView As New frmReportView(Results)
         RepView.ShowDialog()
+        RepView.Dispose()
         ProgressBar1.Hide()
     End Sub
 

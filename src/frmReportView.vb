@@ -3,6 +3,8 @@ Imports CrystalDecisions.Shared
 
 Namespace ConnectionDesign
 Public Class frmReportView
+    Private mReport As ReportDocument
+
     Private Sub CrystalReportViewer1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CrystalReportViewer1.Load
 
     End Sub
@@ -13,7 +15,7 @@ Public Class frmReportView
         MyBase.New()
         Me.InitializeComponent()
         'Insert the Report
-        Dim cr As ReportDocument
+        Dim cr As ReportDocument = Nothing
         Dim reportname As String
         reportname = ""
         Dim TheArray As New ArrayList
@@ -29,14 +31,27 @@ Public Class frmReportView
             cr.Load(reportname)
             cr.SetDataSource(TheArray)
             CrystalReportViewer1.ReportSource = cr
+            mReport = cr
 
         Catch ex As Exception
+            If cr IsNot Nothing Then
+                cr.Close()
+                cr.Dispose()
+            End If
             MsgBox(ex.Message)
         End Try
     End Sub
 
     Private Sub frmReportView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+    End Sub
+
+    Private Sub frmReportView_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        If mReport IsNot Nothing Then
+            mReport.Close()
+            mReport.Dispose()
+            mReport = Nothing
+        End If
     End Sub
 End Class
 End Namespace

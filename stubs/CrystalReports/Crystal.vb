@@ -6,6 +6,8 @@ Imports System.Text
 
 Namespace CrystalDecisions.CrystalReports.Engine
     Public Class ReportDocument
+        Inherits System.ComponentModel.Component
+
         Public FileName As String
         Public DataSource As IEnumerable
 
@@ -15,6 +17,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         Public Sub SetDataSource(ByVal list As IEnumerable)
             DataSource = list
+        End Sub
+
+        ''' <summary>Lets go of the loaded report and its data.</summary>
+        Public Sub Close()
+            FileName = Nothing
+            DataSource = Nothing
         End Sub
 
         ''' <summary>One block a record, one line a public property: "Name: value".</summary>
