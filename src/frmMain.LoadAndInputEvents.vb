@@ -301,6 +301,7 @@ Partial Public Class frmMain
         Dim BtnStr As String = BtnBeam.Text
         Dim FS As New frmSection(True, False)
         FS.ShowDialog()
+        FS.Dispose()
         MyBase.Refresh()
         ' The assumed parameters are recomputed only when that option is on and the section
         ' changed. Reopening the dialog without a change keeps the values the user typed.
@@ -323,6 +324,7 @@ Partial Public Class frmMain
 
         Dim FS As New frmSection(False, False)
         FS.ShowDialog()
+        FS.Dispose()
         If ChkHaveAssumedPar.Checked = True Then
             If BtnStr <> BtnCol.Text Then
                 SetSectionBasedParameters(False)

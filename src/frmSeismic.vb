@@ -79,7 +79,11 @@ Public Class frmSeismic
     End Sub
 
     Public Sub InOkEvent()
-
+        If Not IsNumeric(cmbAlpha.Text) Then
+            MsgBox("Enter a numeric value for alpha.")
+            cmbAlpha.Focus()
+            Exit Sub
+        End If
 
         With frmMain.Connection
             ' Val reads only the leading number and gives 0 for empty or non-numeric text, so bad
@@ -160,6 +164,7 @@ Public Class frmSeismic
         If MyForm.DialogResult = Windows.Forms.DialogResult.Cancel Then
             BtnBeam.Text = frmMain.Connection.BeamSection1.Name
         End If
+        MyForm.Dispose()
         Me.Refresh()
     End Sub
 
