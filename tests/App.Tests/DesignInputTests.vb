@@ -51,4 +51,34 @@ Public Class DesignInputTests
             f.txte.Text = "12"
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AThinPanelZoneIsFlagged()
+        Dim f As frmMain = MainWindow.Open()
+        Dim start As String = f.txttd.Text
+        Try
+            f.txttd.Text = "5"
+            Assert.Contains("62", f.Connection.ErrorListStr.Split(","c))
+        Finally
+            f.txttd.Text = start
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClearingTheLoadOrEccentricityBoxKeepsTheDesignRunning()
+        Dim f As frmMain = MainWindow.Open()
+        Dim v As Double = f.V, m As Double = f.M, start As String = f.txtM.Text
+        Try
+            f.txtV.Text = ""
+            f.txtM.Text = ""
+            Assert.Equal(v, f.V)
+            Assert.Equal(m, f.M)
+            f.txte.Text = ""
+            Assert.Equal(0, f.Connection.e)
+        Finally
+            f.btnAssumed.PerformClick()
+        End Try
+        Assert.Equal(start, f.txtM.Text)
+        Assert.Equal(12, f.Connection.e)
+    End Sub
 End Class
