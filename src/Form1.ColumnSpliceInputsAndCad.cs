@@ -18,8 +18,7 @@ namespace ConnectionDesign
         /// </summary>
         void SCC_IB_WBoltNAcross_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_WBoltNAcross_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(X))
+            if (string.IsNullOrWhiteSpace(SCC_IB_WBoltNAcross_TxtBox.Text))
             {
                 // Whitespace-only text is not replaced here. It fails TryParse below and gets the
                 // same message and reset as any other invalid entry.
@@ -63,8 +62,7 @@ namespace ConnectionDesign
         /// </summary>
         void SCC_IB_WBoltNAlong_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_WBoltNAlong_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(X))
+            if (string.IsNullOrWhiteSpace(SCC_IB_WBoltNAlong_TxtBox.Text))
             {
                 if (SCC_IB_WBoltNAlong_TxtBox.Text == "")
                     SCC_IB_WBoltNAlong_TxtBox.Text = "4";
@@ -97,8 +95,7 @@ namespace ConnectionDesign
         /// </summary>
         void SCC_IB_Fy_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_Fy_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(X))
+            if (string.IsNullOrWhiteSpace(SCC_IB_Fy_TxtBox.Text))
             {
                 if (SCC_IB_Fy_TxtBox.Text == "")
                     SCC_IB_Fy_TxtBox.Text = "2400";
@@ -126,8 +123,7 @@ namespace ConnectionDesign
         /// </summary>
         void SCC_IB_Fu_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_Fu_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(X))
+            if (string.IsNullOrWhiteSpace(SCC_IB_Fu_TxtBox.Text))
             {
                 if (SCC_IB_Fu_TxtBox.Text == "")
                     SCC_IB_Fu_TxtBox.Text = "3700";
@@ -155,8 +151,7 @@ namespace ConnectionDesign
         /// </summary>
         void SCC_IB_FuBolt_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_FuBolt_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(X))
+            if (string.IsNullOrWhiteSpace(SCC_IB_FuBolt_TxtBox.Text))
             {
                 if (SCC_IB_FuBolt_TxtBox.Text == "")
                     SCC_IB_FuBolt_TxtBox.Text = "800";
@@ -184,8 +179,7 @@ namespace ConnectionDesign
         /// </summary>
         void SCC_IB_Ry_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_Ry_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(X))
+            if (string.IsNullOrWhiteSpace(SCC_IB_Ry_TxtBox.Text))
             {
                 if (SCC_IB_Ry_TxtBox.Text == "")
                     SCC_IB_Ry_TxtBox.Text = "1.2";
@@ -214,8 +208,7 @@ namespace ConnectionDesign
         /// </summary>
         void SCC_IB_Mux_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_Mux_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(X))
+            if (string.IsNullOrWhiteSpace(SCC_IB_Mux_TxtBox.Text))
             {
                 if (SCC_IB_Mux_TxtBox.Text == "")
                     SCC_IB_Mux_TxtBox.Text = "15";
@@ -241,8 +234,7 @@ namespace ConnectionDesign
         /// </summary>
         void SCC_IB_Vu_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_Vu_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(X))
+            if (string.IsNullOrWhiteSpace(SCC_IB_Vu_TxtBox.Text))
             {
                 if (SCC_IB_Vu_TxtBox.Text == "")
                     SCC_IB_Vu_TxtBox.Text = "15";
@@ -268,8 +260,7 @@ namespace ConnectionDesign
         /// </summary>
         void SCC_IB_Pu_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string X = SCC_IB_Pu_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(X))
+            if (string.IsNullOrWhiteSpace(SCC_IB_Pu_TxtBox.Text))
             {
                 if (SCC_IB_Pu_TxtBox.Text == "")
                     SCC_IB_Pu_TxtBox.Text = "15";

@@ -317,8 +317,7 @@ namespace ConnectionDesign
         /// </summary>
         private void SBC_IB_tf_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_tf_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_tf_TxtBox.Text) == true)
             {
                 // Setting Text raises TextChanged again, so the handler runs a second time with
                 // the default before this call continues. A box holding only spaces is not empty,
@@ -344,8 +343,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_bf_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_bf_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_bf_TxtBox.Text) == true)
             {
                 if (SBC_IB_bf_TxtBox.Text == "") { SBC_IB_bf_TxtBox.Text = "150"; }
             }
@@ -371,8 +369,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_tw_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_tw_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_tw_TxtBox.Text) == true)
             {
                 if (SBC_IB_tw_TxtBox.Text == "") { SBC_IB_tw_TxtBox.Text = "10"; }
             }
@@ -398,8 +395,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_hw_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_hw_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_hw_TxtBox.Text) == true)
             {
                 if (SBC_IB_hw_TxtBox.Text == "") { SBC_IB_hw_TxtBox.Text = "10"; }
             }
@@ -421,8 +417,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_tfp_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_tfp_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_tfp_TxtBox.Text) == true)
             {
                 if (SBC_IB_tfp_TxtBox.Text == "") { SBC_IB_tfp_TxtBox.Text = "20"; }
             }
@@ -444,8 +439,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_twp_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_twp_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_twp_TxtBox.Text) == true)
             {
                 if (SBC_IB_twp_TxtBox.Text == "") { SBC_IB_twp_TxtBox.Text = "10"; }
             }
@@ -467,8 +461,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_bfp_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_bfp_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_bfp_TxtBox.Text) == true)
             {
                 if (SBC_IB_bfp_TxtBox.Text == "") { SBC_IB_bfp_TxtBox.Text = "180"; }
             }
@@ -496,8 +489,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_hwp_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_hwp_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_hwp_TxtBox.Text) == true)
             {
                 if (SBC_IB_hwp_TxtBox.Text == "") { SBC_IB_hwp_TxtBox.Text = "270"; }
             }
@@ -525,8 +517,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_t2f_TxtBox_TextChanged_1(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_t2f_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_t2f_TxtBox.Text) == true)
             {
                 if (SBC_IB_t2f_TxtBox.Text == "") { SBC_IB_t2f_TxtBox.Text = "10"; }
             }
@@ -556,8 +547,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_L_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_L_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_L_TxtBox.Text) == true)
             {
                 if (SBC_IB_L_TxtBox.Text == "") { SBC_IB_L_TxtBox.Text = "5000"; }
             }
@@ -581,8 +571,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_La_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_La_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_La_TxtBox.Text) == true)
             {
                 if (SBC_IB_La_TxtBox.Text == "") { SBC_IB_La_TxtBox.Text = "1500"; }
             }
@@ -621,8 +610,7 @@ namespace ConnectionDesign
         /// </summary>
         private void SBC_IB_Pu_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_Pu_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_Pu_TxtBox.Text) == true)
             {
                 if (SBC_IB_Pu_TxtBox.Text == "") { SBC_IB_Pu_TxtBox.Text = "5000"; }
             }
@@ -644,8 +632,7 @@ namespace ConnectionDesign
         /// </summary>
         private void SBC_IB_W_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_W_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_W_TxtBox.Text) == true)
             {
                 if (SBC_IB_W_TxtBox.Text == "") { SBC_IB_W_TxtBox.Text = "1500"; }
             }
@@ -670,8 +657,7 @@ namespace ConnectionDesign
         /// </summary>
         private void RyTxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = RyTxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(RyTxtBox.Text) == true)
             {
                 if (RyTxtBox.Text == "") { RyTxtBox.Text = "1.2"; }
             }
@@ -690,8 +676,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_ProfileFy_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_ProfileFy_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_ProfileFy_TxtBox.Text) == true)
             {
                 if (SBC_IB_ProfileFy_TxtBox.Text == "") { SBC_IB_ProfileFy_TxtBox.Text = "2400"; }
             }
@@ -710,8 +695,7 @@ namespace ConnectionDesign
 
         private void SBC_IB_ProfileFu_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_ProfileFu_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_ProfileFu_TxtBox.Text) == true)
             {
                 if (SBC_IB_ProfileFu_TxtBox.Text == "") { SBC_IB_ProfileFu_TxtBox.Text = "3700"; }
             }
@@ -734,8 +718,7 @@ namespace ConnectionDesign
         /// </summary>
         private void SBC_IB_BoltFu_TxtBox_TextChanged(object sender, EventArgs e)
         {
-            string a1 = SBC_IB_BoltFu_TxtBox.Text;
-            if (string.IsNullOrWhiteSpace(a1) == true)
+            if (string.IsNullOrWhiteSpace(SBC_IB_BoltFu_TxtBox.Text) == true)
             {
                 if (SBC_IB_BoltFu_TxtBox.Text == "") { SBC_IB_BoltFu_TxtBox.Text = "800"; }
             }

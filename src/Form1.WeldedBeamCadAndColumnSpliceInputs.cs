@@ -101,13 +101,12 @@ namespace ConnectionDesign
             // Whitespace-only text passes the empty check without getting a default. It then fails
             // to parse and falls into the error branch, which shows a message and restores the
             // default.
-            string inputText = SCC_IB_ColHeight_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_ColHeight_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_ColHeight_TxtBox.Text == "")
@@ -152,13 +151,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_tOne_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_tOne_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_tOne_TxtBox.Text == "")
@@ -198,13 +196,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_bOne_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
          
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_bOne_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_bOne_TxtBox.Text == "")
@@ -270,13 +267,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_sOne_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_sOne_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_sOne_TxtBox.Text == "")
@@ -321,13 +317,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_hOne_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_hOne_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_hOne_TxtBox.Text == "")
@@ -368,13 +363,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_tTwo_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_tTwo_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_tTwo_TxtBox.Text == "")
@@ -411,13 +405,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_sTwo_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_sTwo_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_sTwo_TxtBox.Text == "")
@@ -455,13 +448,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_t1_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_t1_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_t1_TxtBox.Text == "")
@@ -499,13 +491,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_b1_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_b1_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_b1_TxtBox.Text == "")
@@ -554,13 +545,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_s1_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_s1_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_s1_TxtBox.Text == "")
@@ -597,13 +587,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_h1_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_h1_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_h1_TxtBox.Text == "")
@@ -643,13 +632,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_t2_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_t2_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_t2_TxtBox.Text == "")
@@ -686,13 +674,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_fe1_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_fe1_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_fe1_TxtBox.Text == "")
@@ -732,13 +719,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_fe2_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_fe2_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_fe2_TxtBox.Text == "")
@@ -775,13 +761,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_fa2_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_fa2_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_fa2_TxtBox.Text == "")
@@ -818,13 +803,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_FBoltNAcross_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_FBoltNAcross_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_FBoltNAcross_TxtBox.Text == "")
@@ -886,13 +870,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_FBoltNAlong_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_FBoltNAlong_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_FBoltNAlong_TxtBox.Text == "")
@@ -931,13 +914,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_we1_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_we1_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_we1_TxtBox.Text == "")
@@ -977,13 +959,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_we2_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_we2_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_we2_TxtBox.Text == "")
@@ -1020,13 +1001,12 @@ namespace ConnectionDesign
         {
 
 
-            string inputText = SCC_IB_wa2_TxtBox.Text;
 
 
             // Check if the text is empty or only contains whitespace
 
 
-            if (string.IsNullOrWhiteSpace(inputText))
+            if (string.IsNullOrWhiteSpace(SCC_IB_wa2_TxtBox.Text))
             {
                 // Apply default if it is empty
                 if (SCC_IB_wa2_TxtBox.Text == "")

@@ -9,14 +9,12 @@ public partial class Form1 : Form
 {
     void SBC_IW_Ry_TxtBox_TextChanged(object sender, EventArgs e)
     {
-        string RyText = SBC_IW_Ry_TxtBox.Text;
         // A default of 1.2 is put back while the Ry box is blank.
-        if (string.IsNullOrWhiteSpace(RyText))
+        if (string.IsNullOrWhiteSpace(SBC_IW_Ry_TxtBox.Text))
         {
-            string sRy = SBC_IW_Ry_TxtBox.Text;
             // Setting Text here raises this handler again; the nested call sees "1.2", parses it
             // and stores it, then this call goes on with the same text.
-            if (sRy == "") SBC_IW_Ry_TxtBox.Text = "1.2";
+            if (SBC_IW_Ry_TxtBox.Text == "") SBC_IW_Ry_TxtBox.Text = "1.2";
         }
 
         double Ry = 0;
