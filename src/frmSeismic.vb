@@ -92,7 +92,6 @@ Public Class frmSeismic
             .Ln = Val(txtLn.Text)
             .Vg = Val(txtVg.Text) * 1000
             .VCol = Val(txtVcol.Text) * 1000
-            ' Unlike Val, CDbl throws on text that is not a number.
             .AlphaH = CDbl(cmbAlpha.Text)
             .BeamSection1 = clsSharedParam.Section(BtnBeam.Text)
             .IsDoubleBeam = chkDoubleBeam.Checked
