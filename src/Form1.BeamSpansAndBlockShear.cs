@@ -382,13 +382,14 @@ namespace ConnectionDesign
             int WBoltNx = SBCIBolted.WBoltNx;
             int WBoltNy = SBCIBolted.WBoltNy;
 
-            // Bitmap width holds two plate figures side by side, each one flange plate of Fe2 +
-            // (FBoltN - 1) * Fa2 + Fe2, as drawn along x, plus 50 * Sc of margin on both sides.
-            int x = System.Convert.ToInt32(50 * Sc + Fe2 + (FBoltN - 1) * Fa2 + Fe2 + 50 * Sc) * 2;
-            // Height stacks a top margin, plate width b1, a gap, plate width b2 and a bottom
-            // margin, each margin 50 * Sc. Example: Sc = 1, b1 = 200, b2 = 150 gives 50 + 200 + 50
-            // + 150 + 50 = 500 px.
-            int y = System.Convert.ToInt32(50 * Sc + b1 + 50 * Sc + b2 + 50 * Sc);
+            // Bitmap width holds two plate figures side by side after x1, each one flange plate
+            // of Fe2 + (FBoltN - 1) * Fa2 + Fe2, as drawn along x, followed by the 0.5 * Fe2 +
+            // 150 * Sc that the second figure is moved by, which also leaves room for its label.
+            int x = System.Convert.ToInt32(x1 + (Fe2 + (FBoltN - 1) * Fa2 + Fe2 + 0.5f * Fe2 + 150 * Sc) * 2);
+            // Height stacks a top margin, plate 1 as drawn (Fe1 + Fa1 + Fe1), a gap, plate width
+            // b2 and a bottom margin, each margin 50 * Sc. Example: Sc = 1, Fe1 = 45, Fa1 = 110,
+            // b2 = 150 gives 50 + 200 + 50 + 150 + 50 = 500 px.
+            int y = System.Convert.ToInt32(50 * Sc + Fe1 + Fa1 + Fe1 + 50 * Sc + b2 + 50 * Sc);
 
             // Convert.ToInt32 rounds to the nearest integer; a zero or negative size makes the
             // Bitmap constructor throw, so Sc and the plate sizes must be positive.

@@ -38,14 +38,19 @@ public abstract class ReportCase : IDisposable
     protected static string Line(string document, string start) =>
         document.Split('\n').Select(l => l.TrimEnd('\r')).First(l => l.StartsWith(start));
 
-    /// <summary>True when the picture the report handed over has nothing drawn in its first or last column.</summary>
+    /// <summary>True when the picture the report handed over has nothing drawn in its first or last column or its last row.</summary>
     protected static bool SidesClear(string document, string fileName)
     {
         string shown = document.Split('\n').Select(l => l.Trim()).First(l => l.StartsWith("[picture: ") && l.EndsWith(fileName + "]"));
         using (var picture = new Bitmap(shown.Substring("[picture: ".Length).TrimEnd(']')))
+        {
             for (int y = 0; y < picture.Height; y++)
                 if (picture.GetPixel(0, y).ToArgb() != Color.White.ToArgb() || picture.GetPixel(picture.Width - 1, y).ToArgb() != Color.White.ToArgb())
                     return false;
+            for (int x = 0; x < picture.Width; x++)
+                if (picture.GetPixel(x, picture.Height - 1).ToArgb() != Color.White.ToArgb())
+                    return false;
+        }
         return true;
     }
 }
@@ -97,20 +102,12 @@ public class BoltedBeamReportTests : ReportCase
     [Fact]
     public void BlockShearPicturesHoldTheWholePlates()
     {
-        Type("SBC_IB_Fa1_TxtBox", "20");
+        // A plate 1 narrower than its two edge distances keeps Fa1 = 90, so it is drawn 45 + 90 + 45 high.
+        Type("SBC_IB_bfp_TxtBox", "80");
         Type("SBC_IB_Fa2_TxtBox", "120");
-        // At full scale: at half scale the second plate-1 figure runs a few pixels past the picture.
-        for (int i = 0; i < 10; i++) Window.Click("ScaleUpBtn");
-        try
-        {
-            string document = Report();
-            Assert.True(SidesClear(document, "BlockShearP1P2.png"));
-            Assert.True(SidesClear(document, "BlockShearI.png"));
-        }
-        finally
-        {
-            for (int i = 0; i < 10; i++) Window.Click("ScaleDownBtn");
-        }
+        string document = Report();
+        Assert.True(SidesClear(document, "BlockShearP1P2.png"));
+        Assert.True(SidesClear(document, "BlockShearI.png"));
     }
 
     [Fact]
