@@ -700,7 +700,7 @@ namespace ConnectionDesign
             // 3.14.
             double Ad = Math.Round(3.14 * 0.01 * Lbolt * Lbolt / 4, 2);
             // theta is rounded to 0.01 rad before cos and sin are taken.
-            double theta = R(Math.Atan2(Ly, Lx2));
+            double theta = R(Math.Atan2(Lx2, Ly));
             double tau1x = R(tau1 * Math.Cos(theta));
             double tau1y = R(tau1 * Math.Sin(theta));
             x = "θ=" + R(theta * 180 / 3.14) + "°  ,τ_1x=τ_1  cos\u2061θ=" + tau1x + "  kg/cm^2   ,τ_1y=τ_1  sin\u2061θ=" + tau1y + "  kg/cm^2";

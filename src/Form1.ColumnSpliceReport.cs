@@ -52,10 +52,10 @@ namespace ConnectionDesign
             // Mat.Ry, Fy in kg/cm² times GetZTwo() with a 1e-6 factor gives the value printed in
             // T.m. Only column 2's Z is used here, matching the "Z_min" label in the report.
             double MrUp = R(Mat.Ry * Fy * SCCIBolted.GetZTwo() * 1e-6);
-            // Summed Fy·Z of both columns, in the same T.m units as MrUp, divided by the column
+            // Summed Ry·Fy·Z of both columns, in the same T.m units as MrUp, divided by the column
             // height converted from mm to m, gives a shear in T. A zero ColHeight divides by zero
             // and yields Infinity instead of throwing.
-            double Vr = R((Fy * SCCIBolted.GetZOne() * 1e-6 + Fy * SCCIBolted.GetZTwo() * 1e-6) / (colHeight*0.001));
+            double Vr = R((Mat.Ry * Fy * SCCIBolted.GetZOne() * 1e-6 + Mat.Ry * Fy * SCCIBolted.GetZTwo() * 1e-6) / (colHeight*0.001));
             double Mux = 0;
             Double.TryParse(SCC_IB_Mux_TxtBox.Text, out Mux);
             double Pu = 0;
@@ -674,7 +674,7 @@ namespace ConnectionDesign
             double Ad = Math.Round(0.0314 * dbWeb * dbWeb / 4, 2);
             // Theta stays in radians for Cos and Sin. It is only converted to degrees, with 3.14
             // as π, when printed.
-            double Theta = R(Math.Atan2(y, x));
+            double Theta = R(Math.Atan2(x, y));
             double tau1x = R(tau1 * Math.Cos(Theta));
             double tau1y = R(tau1 * Math.Sin(Theta));
             Text = "θ=" + R(Theta * 180 / 3.14) + "°" + "  ,τ_1x=τ_1  cos\u2061θ=" + tau1x + "  kg/cm^2" + "   ," + 

@@ -80,6 +80,14 @@ public class BoltedBeamReportTests : ReportCase
     }
 
     [Fact]
+    public void WebBoltTorsionAlongTheBeamComesFromTheOffsetAcross()
+    {
+        // A deep web plate: the farthest bolt is 90 along the beam and 170 across from the group's centre.
+        Type("SBC_IB_hwp_TxtBox", "400");
+        Assert.Contains("τ_1x=τ_1  cos\u2061θ=3494.4  kg/cm^2   ,τ_1y=τ_1  sin\u2061θ=1909  kg/cm^2", Report());
+    }
+
+    [Fact]
     public void WebBlockShearNetAreaDeductsTheHoles()
     {
         Assert.Contains("A_nv=A_gv-2(N_x-0.5)d_b t_w=3620 mm^2", Report());
@@ -176,8 +184,14 @@ public class BoltedColumnReportTests : ReportCase
     public void WebBoltsTakeTheAxialShareInKgAndFailSlipAboveTheirResistance()
     {
         string document = Report();
-        Assert.Contains("τ=√((V_y/(nA_d )+τ_1y )^2+(τ_1x+V_x/(nA_d ))^2 )=4414.4  kg/cm^2", document);
-        Assert.Contains("Check τA_d=8.9 ≤φR_n    N.A", document);
+        Assert.Contains("τ=√((V_y/(nA_d )+τ_1y )^2+(τ_1x+V_x/(nA_d ))^2 )=4715.5  kg/cm^2", document);
+        Assert.Contains("Check τA_d=9.5 ≤φR_n    N.A", document);
+    }
+
+    [Fact]
+    public void RequiredShearTakesRy()
+    {
+        Assert.Contains("V_r=(∑▒〖R_y Zf_y 〗)/H_c =28.3 T", Report());
     }
 
     [Fact]
