@@ -49,7 +49,7 @@ Public Class frmSection
       frmMain.Connection.BeamSection.tf = CDbl(txttf.Text)
       frmMain.Connection.BeamSection.tw = CDbl(txttw.Text)
       frmMain.Connection.BeamSection.k = CDbl(txtk.Text)
-      frmMain.Connection.BeamSection.e = CDbl(txte.Text)
+      frmMain.Connection.BeamSection.e = Val(txte.Text)
       frmMain.Connection.BeamSection.s = CDbl(txtS.Text)
       frmMain.Connection.BeamSection.W = CDbl(txtW.Text)
       frmMain.Connection.BeamSection.type = PictureBox1.Image.Tag
@@ -60,7 +60,7 @@ Public Class frmSection
       frmMain.Connection.ColumnSection.tf = CDbl(txttf.Text)
       frmMain.Connection.ColumnSection.tw = CDbl(txttw.Text)
       frmMain.Connection.ColumnSection.k = CDbl(txtk.Text)
-      frmMain.Connection.ColumnSection.e = CDbl(txte.Text)
+      frmMain.Connection.ColumnSection.e = Val(txte.Text)
       frmMain.Connection.ColumnSection.s = CDbl(txtS.Text)
       frmMain.Connection.ColumnSection.W = CDbl(txtW.Text)
       frmMain.Connection.ColumnSection.type = PictureBox1.Image.Tag
@@ -74,7 +74,7 @@ Public Class frmSection
     frmMain.Connection.BeamSection1.tf = CDbl(txttf.Text)
     frmMain.Connection.BeamSection1.tw = CDbl(txttw.Text)
     frmMain.Connection.BeamSection1.k = CDbl(txtk.Text)
-    frmMain.Connection.BeamSection1.e = CDbl(txte.Text)
+    frmMain.Connection.BeamSection1.e = Val(txte.Text)
     frmMain.Connection.BeamSection1.s = CDbl(txtS.Text)
     frmMain.Connection.BeamSection1.W = CDbl(txtW.Text)
     frmMain.Connection.BeamSection1.type = PictureBox1.Image.Tag
@@ -152,7 +152,7 @@ Public Class frmSection
 
   Private Sub txte_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txte.Enter
     ' Saves e on entry so that leaving the box can take the old offset back out of B.
-    Current_e = txte.Text
+    Current_e = Val(txte.Text)
   End Sub
 
   Dim Current_e As Double
@@ -163,7 +163,7 @@ Public Class frmSection
       ' Splits out the old e before adding the new one, so B stays the flange width plus the
       ' current gap. For example, B=200 with old e=0 and new e=20 gives B=220.
       dblB = (txtB.Text - Current_e) / 2
-      txtB.Text = (dblB * 2) + txte.Text
+      txtB.Text = (dblB * 2) + Val(txte.Text)
     End If
   End Sub
 

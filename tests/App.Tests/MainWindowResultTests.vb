@@ -86,6 +86,22 @@ Public Class MainWindowResultTests
     End Sub
 
     <Fact>
+    Public Sub ClearingTheOffsetOfADoubleBeamKeepsItsWidth()
+        Dim f As frmMain = MainWindow.Open()
+        Try
+            PickSection(f.BtnBeam, "2IPE300", Sub(dialog)
+                                                  dialog.ActiveControl = dialog.txte
+                                                  dialog.txte.Text = ""
+                                                  dialog.ActiveControl = dialog.txtH
+                                                  Assert.Equal("300", dialog.txtB.Text)
+                                              End Sub)
+            Assert.Equal(0, f.Connection.BeamSection.e)
+        Finally
+            PickSection(f.BtnBeam, "IPE400")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ErrorListShowsCheck66()
         Dim f As frmMain = MainWindow.Open()
         Dim de As String = f.txtDE.Text
