@@ -398,13 +398,6 @@ Public Class clsSeismicConnector
             Me.FRbw = Me.WebNumber * 33941 * 0.9 * (Me.twcol ^ 3) * (Me.Fy ^ 0.5) / Me.HCol
         End If
 
-        ' Non-I columns are doubled again here, on top of the WebNumber factor already inside Rw
-        ' and FRbw.
-        If Me.ColumnType <> sectype.IShape Then
-            Me.Rw = Me.Rw * 2
-            Me.FRbw = Me.FRbw * 2
-        End If
-
         Me.Ratio4_St = Me.Pbf / Me.Rw
         If Me.Ratio4_St > 1 Then Me.err_st(9) = True
         Me.Ratio5_St = Me.Pbf / Me.FRbw

@@ -102,6 +102,20 @@ Public Class MainWindowResultTests
     End Sub
 
     <Fact>
+    Public Sub ADoubleColumnsWebsCarryTwiceOneWeb()
+        Dim f As frmMain = MainWindow.Open()
+        Try
+            PickSection(f.BtnCol, "IPE300")
+            Dim one As clsSeismicConnector = f.Connection.SeismicConnector
+            PickSection(f.BtnCol, "2IPE300")
+            Assert.Equal(2 * one.Rw, f.Connection.SeismicConnector.Rw, 6)
+            Assert.Equal(2 * one.FRbw, f.Connection.SeismicConnector.FRbw, 6)
+        Finally
+            PickSection(f.BtnCol, "IPB300")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ErrorListShowsCheck66()
         Dim f As frmMain = MainWindow.Open()
         Dim de As String = f.txtDE.Text
