@@ -14,7 +14,7 @@ namespace ConnectionDesign.WeldedConnection
     public static class Electrod
     {
         /// <summary>
-        /// Returns the electrode strength for the grade. Grades without a branch here return 0.
+        /// Returns the electrode strength for the grade, in kg/cm^2.
         /// </summary>
         public static double GetElecFu(ElectrodFu E)
         {
@@ -22,6 +22,7 @@ namespace ConnectionDesign.WeldedConnection
             if (E == ElectrodFu.E60) return 4200;
             else if (E == ElectrodFu.E70) return 4900;
             else if (E == ElectrodFu.E80) return 5500;
+            else if (E == ElectrodFu.E90) return 6200;
             return df;
         }
     }
