@@ -454,11 +454,11 @@ namespace ConnectionDesign
             // For plate 2 only half of tensionP2 is compared, because the inner plate is split
             // into two pieces, one on each side of the web.
             if((tensionP2 / 2) <= Math.Min(RnP1_2, RnP2_2) * 0.75)
-                Text = "Check  T_2/2≤Min(φR_n1,φR_(n2) )  ⟹  T=" + R(tension / 2) +
+                Text = "Check  T_2/2≤Min(φR_n1,φR_(n2) )  ⟹  T=" + R(tensionP2 / 2) +
                   "     App";
             else
             {
-                Text = "Check  T_2/2≤Min(φR_n1,φR_(n2) )  ⟹  T=" + R(tension / 2) +
+                Text = "Check  T_2/2≤Min(φR_n1,φR_(n2) )  ⟹  T=" + R(tensionP2 / 2) +
                   "    N.A" ;
                 Report += " کنترل برش قالبی در مسیر برش 1 درورق 2 فیل شد\n";
             }

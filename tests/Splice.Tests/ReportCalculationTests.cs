@@ -200,6 +200,7 @@ public class BoltedColumnReportTests : ReportCase
         string document = Report();
         Assert.Contains("A_nv=A_gv-(N-0.5)d_b=4480  mm^2", document);
         Assert.Contains("R_n1=0.6f_y A_gv+U_bs f_u A_nt=101.4 T", document);
+        Assert.Contains("Check  T_2/2≤Min(φR_n1,φR_(n2) )  ⟹  T=9.2     App", document);
     }
 
     [Fact]
